@@ -1,0 +1,10 @@
+using CloudinarySDK.Api;
+using CloudinarySDK.Api.Response;
+using CloudinarySDK.Serialization;
+
+namespace CloudinarySDK
+{
+    public class GettingStream
+    {
+    }
+}

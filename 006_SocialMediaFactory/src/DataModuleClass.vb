@@ -1,0 +1,136 @@
+Imports SocialMedia_Factory.Enums
+Imports SQLiteEasy
+
+Class SettingModule
+
+    Private _TheSettings_DB As OptionsTable
+
+    ''' <summary>
+    ''' Each read opens a new connection and blocks on .Result until row 1 is loaded, so every
+    ''' access re-reads the file and the backing field is only the latest copy.
+    ''' </summary>
+    Public ReadOnly Property TheSettings_DB As OptionsTable
+        Get
+            ' The path depends on Application.StartupPath, so the Settings folder must sit beside
+            ' the executable.
+            Dim db = New SQLiteAsyncConnection(Application.StartupPath & "\Settings\Wtoolkit.db3", True, Nothing)
+            _TheSettings_DB = db.GetAsync(Of OptionsTable)(1).Result
+            Return _TheSettings_DB
+        End Get
+    End Property
+
+
+    Private _TheCloudsLogins_DB As CloudsLogins
+
+    ''' <summary>
+    ''' Logins come from the same Wtoolkit.db3 file as the options, again as the row with key 1.
+    ''' </summary>
+    Public ReadOnly Property TheCloudsLogins_DB As CloudsLogins
+        Get
+            Dim db = New SQLiteAsyncConnection(Application.StartupPath & "\Settings\Wtoolkit.db3", True, Nothing)
+            _TheCloudsLogins_DB = db.GetAsync(Of CloudsLogins)(1).Result
+            Return _TheCloudsLogins_DB
+        End Get
+    End Property
+
+    Private _TheManipulationSettings_DB As ImageManipulationCls
+
+    ''' <summary>
+    ''' Image manipulation settings live in their own file, ImageManipulation.db3, not Wtoolkit.db3.
+    ''' </summary>
+    Public ReadOnly Property TheManipulationSettings_DB As ImageManipulationCls
+        Get
+            Dim db = New SQLiteAsyncConnection(Application.StartupPath & "\Settings\ImageManipulation.db3", True, Nothing)
+            _TheManipulationSettings_DB = db.GetAsync(Of ImageManipulationCls)(1).Result
+            Return _TheManipulationSettings_DB
+        End Get
+    End Property
+End Class
+
+''' <summary>
+''' One row of saved options; SettingModule reads only the row whose ID is 1.
+''' </summary>
+Public Class OptionsTable
+    ''' <summary>
+    ''' GetAsync looks rows up by this key, so the settings row must keep ID 1.
+    ''' </summary>
+    <PrimaryKeyAttribute()>
+    Property ID As Integer
+
+
+    Property ImageServers As ImagesUploadServersEnum
+
+    Property ShowImageSize As Boolean
+
+    Property ProxyUse As Boolean
+    Property ProxyServers As Integer
+    Property ProxyIP As String
+    Property ProxyPort As String
+
+    Property BannerColumnsNum As Integer
+    Property BannerMarginSpace As Integer
+    Property BannerMarginBackground As String
+    Property BannerImgExt As Integer
+
+
+    Property BannerOutput As String
+
+
+    Property PDF2IMGDPI As Integer
+    Property PDF2IMGImgExt As Integer
+    Property PDF2IMGAllPages As Boolean
+    Property PDF2IMGSpecificPage As Boolean
+    Property PDF2IMGSpecificPages As Boolean
+
+    Property ParseImgUrlsHref As Boolean
+    Property ParseImgUrlsSrc As Boolean
+    Property ParseImgUrlsImgExt As Integer
+    Property ParseImgUrlsShowSize As Boolean
+
+    Property WEB2IMGImgExt As Integer
+    Property WEB2IMGQuality As Integer
+    Property WEB2IMGWidth As Integer
+
+    Property GIFDelay As Integer
+    Property GIFQuality As Integer
+    Property GIFLoop As Boolean
+    Property GIFNormalize As Boolean
+
+    Property PdfServers As PDFUploadServersEnum
+    Property WebpageServers As WebpageServersEnum
+    Property TextbinServers As TextBinServersEnum
+
+    Property NotificationsEnabled As Boolean
+    Property NotificationDuration As Integer
+    Property NotificationAnimation As Integer
+    Property NotificationDirection As Integer
+
+    Property VgyUserKey As String
+    Property ImgurClientID As String
+    Property PasteeeToken As String
+
+    Property RebrandlyAPIKey As String
+    Property TinyCCAPIKEY As String
+    Property TinyCCLoginName As String
+    Property BitlyAPIKEY As String
+
+
+    Property MultiThumbnailImgExt As Integer
+    Property MultiThumbnailColumnsNum As Integer
+    Property MultiThumbnailRowsNum As Integer
+    Property MultiThumbnailMarginSpace As Integer
+    Property MultiThumbnailPaddingSpace As Integer
+    Property MultiThumbnailWidth As Integer
+
+
+    Property SpeedMeterSelectedAdapter As Integer
+    Property SpeedMeterEnabled As Boolean
+
+
+    Property ShortenEnabled As Boolean
+    Property ShortenServers As ShortenServersEnum
+
+
+    Property FileServers As FilesUploadServersEnum
+    Property FileCompressBeforeUpload As Boolean
+End Class

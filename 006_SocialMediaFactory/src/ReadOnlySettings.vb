@@ -1,0 +1,22 @@
+Imports CloudsLoginAPI
+Imports CalneLinSharingSDK
+Imports ShortenSDK
+Imports PrireLorBrowser
+
+Module ReadOnlySettings
+    Public Property LLGN As Enums.LatestLogin
+
+    Public Property CLoginAPI As New CloudsLoginAPI.CL(Application.StartupPath & "\Settings\CLogins.db3")
+
+    Public Property IHSDK As New CalneLinSharingSDK.HClient
+
+    Public Property SHSDK As ShortenSDK.IClient = New ShortenSDK.SClient
+
+    ''' <summary>
+    ''' Must stay above RO_Seting and RO_ImageManipulation: initializers run in declaration order
+    ''' and both read opt.
+    ''' </summary>
+    Private opt As New SettingModule
+    Public Property RO_Seting As OptionsTable = opt.TheSettings_DB
+    Public Property RO_ImageManipulation As ImageManipulationCls = opt.TheManipulationSettings_DB
+End Module

@@ -1,0 +1,4 @@
+Partial Class _ImageManipulation
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class _ImageUploader
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Merges with the designer's Partial Class, which declares all controls and layout.
+''' </summary>
+Class _html2PDF
+
+End Class

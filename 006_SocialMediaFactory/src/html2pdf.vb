@@ -1,0 +1,6 @@
+''' <summary>
+''' Login and close end ShowDialog with OK or Cancel via DialogResult.
+''' </summary>
+Public Class html2pdf
+
+End Class

@@ -1,0 +1,3 @@
+Public Class GetToken
+
+End Class

@@ -1,0 +1,7 @@
+''' <summary>
+''' Declares no members. It is only a type in fendaZa.
+''' </summary>
+Public Class AppendPage
+
+
+End Class

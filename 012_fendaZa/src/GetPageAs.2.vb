@@ -1,0 +1,9 @@
+Imports Newtonsoft.Json
+Imports Newtonsoft.Json.Linq
+''' <summary>
+''' Declares no members. It is only a type in fendaZa.
+''' </summary>
+Public Class GetPageAs
+
+
+End Class

@@ -1,0 +1,5 @@
+Namespace Classes
+#Region "Callback Classes"
+
+#End Region
+End Namespace

@@ -1,0 +1,6 @@
+Namespace Classes
+
+End Namespace
+#Region "Interfaces"
+
+#End Region

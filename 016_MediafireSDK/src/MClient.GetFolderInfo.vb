@@ -1,0 +1,70 @@
+Imports Newtonsoft.Json
+Imports Newtonsoft.Json.Linq
+Imports System.IO
+Imports System.Net.Http
+
+Partial Public Class MClient
+    Implements IClient
+
+
+#Region "Folders related"
+
+    ''' <summary>
+    ''' See: http://www.mediafire.com/developers/core_api/1.5/file/#get_info
+    ''' </summary>
+    ''' <param name="FolderName">Name of the folder</param>
+    ''' <param name="Async">Run this method asynchronously</param>
+    ''' <param name="SSL">Use SSL call</param>
+    ''' <param name="ResponseFormat">Response format: XML or JSON (always use JSON, we can't
+    ''' map a XML response to a JSON object)</param>
+    Public Async Function GetFolderInfo(FolderName As String, Optional [Async] As String = "1", Optional SSL As Boolean = True,
+                                          Optional ResponseFormat As String = ResponseFormatType.JSON) As Task(Of JSON.JSON_GetFolderMetadataByFoldername)
+
+        ' A Nothing FolderName fails here with NullReferenceException; names shorter than
+        ' three characters are refused before any request is sent.
+        If FolderName.Length < 3 Then Throw ExceptionCls.CreateException(Error_PathIsTooShort, 129)
+
+        Dim tmpF As Dictionary(Of String, String) = New Dictionary(Of String, String)()
+
+        tmpF.Add(MediaFireParameters.SessionToken, authToken)
+        tmpF.Add(MediaFireParameters.ResponseFormat, ResponseFormatType.JSON)
+        tmpF.Add(MediaFireParameters.UseSSL, If(SSL, "1", "0"))
+        tmpF.Add(MediaFireParameters.FileName, FolderName)
+        tmpF.Add(MediaFireParameters.Async, [Async])
+        tmpF.Add(MediaFireParameters.ResponseDetailLevel, "full")
+
+        Using tmpAPICl As HttpClient = New HttpClient()
+            Dim rm As New HttpRequestMessage
+
+            rm.RequestUri = New Uri(APIbase & QueryForReadConnector & tmpF.AsQueryString())
+            rm.Method = HttpMethod.Get
+
+            ' ResponseContentRead buffers the full body before SendAsync completes.
+            Using hrm As HttpResponseMessage = Await tmpAPICl.SendAsync(rm, HttpCompletionOption.ResponseContentRead).ConfigureAwait(False)
+                Using Content As HttpContent = hrm.Content
+
+                    Dim ParsedResult As String
+                    ParsedResult = Await Content.ReadAsStringAsync
+
+                    ' Deserialized ahead of the status check so a failed call still exposes
+                    ' _ErrorMessage; a non-JSON body throws from JsonConvert instead.
+                    Dim RR = JsonConvert.DeserializeObject(Of JSON.JSON_GetFolderMetadataByFoldername)(ParsedResult)
+
+                    If hrm.StatusCode = Net.HttpStatusCode.OK Then
+                        ' The raw tree keeps fields the typed class doesn't model.
+                        RR.JSON = JToken.Parse(ParsedResult)
+                        ' Keeps the requested folder name on the result.
+                        RR.response.FolderNameToGet = FolderName
+                        Return RR
+                    Else
+                        Throw ExceptionCls.CreateException(RR.response._ErrorMessage, hrm.StatusCode)
+                    End If
+                End Using
+            End Using
+        End Using
+
+    End Function
+
+#End Region
+
+End Class
