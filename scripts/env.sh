@@ -10,6 +10,7 @@ install_prerequisites() {
     command -v ffmpeg >/dev/null || need+=(ffmpeg)
     command -v openssl >/dev/null || need+=(openssl)
     command -v apache2 >/dev/null || need+=(apache2)
+    ldconfig -p | grep -q "libsqlite3.so.0" || need+=(libsqlite3-0)
     if [ ${#need[@]} -gt 0 ]; then
         echo "installing: ${need[*]}"
         apt-get update -qq >/dev/null && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${need[@]}" >/dev/null || { echo "apt-get install failed"; return 1; }

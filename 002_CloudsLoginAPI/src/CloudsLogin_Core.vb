@@ -7,25 +7,25 @@ Partial Public Class CL
     Dim dbName As String = String.Empty
     ''' <summary>
     ''' Every method opens its own connection to dbPath, so a CL built here has an empty path. Use
-    ''' the two-argument constructor for real work.
+    ''' the constructor that takes the path for real work.
     ''' </summary>
     Sub New()
     End Sub
-    Sub New(databasePath As String, databaseName As String)
+    Sub New(databasePath As String, Optional databaseName As String = Nothing)
         dbPath = databasePath
         dbName = databaseName
     End Sub
     ''' <summary>
     ''' The table is created only when no file exists at dbPath. When the file is already there,
     ''' nothing is opened and the function ends with the Boolean default, False. Success means the
-    ''' creation statement's result equals exactly 1.
+    ''' table was created from CloudsLoginTB.
     ''' </summary>
     Public Async Function CreateDB() As Task(Of Boolean)
         Try
             If Not File.Exists(dbPath) Then
                 Dim dbc As New SQLiteAsyncConnection(dbPath, True)
-                Dim a As Integer = Await dbc.ExecuteAsync(My.Resources.LoginTableCreation)
-                Return a.Equals(1)
+                Dim a As CreateTableResult = Await dbc.CreateTableAsync(Of Enums.CloudsLoginTB)()
+                Return a.Equals(CreateTableResult.Created)
             End If
         Catch ex As SQLiteException
             MsgBox(ex.Message)
@@ -36,9 +36,9 @@ Partial Public Class CL
     ''' Serializes only the fields this cloud uses and inserts one row stamped with DateTime.Now.
     ''' Arguments a cloud does not use are dropped; for example, a Username given for Dropbox is not
     ''' stored. Returns False when a duplicate is reported or when the insert does not add exactly
-    ''' one row.
+    ''' one row. A login saved with no note is stored under "Selected", the note the lookups read.
     ''' </summary>
-    Public Async Function AddNewToLogin(CloudID As Enums.CloudsEnum, Optional Username As String = Nothing, Optional Password As String = Nothing, Optional Token As String = Nothing, Optional RefreshToken As String = Nothing, Optional DefaultDir As String = Nothing, Optional Note As String = Nothing) As Task(Of Boolean)
+    Public Async Function InsertNewLogin(CloudID As Enums.CloudsEnum, Optional Username As String = Nothing, Optional Password As String = Nothing, Optional Token As String = Nothing, Optional RefreshToken As String = Nothing, Optional DefaultDir As String = Nothing, Optional Note As String = Nothing) As Task(Of Boolean)
         Try
             Dim dbc As New SQLiteAsyncConnection(dbPath, True)
             ' A cloud with no case below keeps this empty instance, so its row stores JSON with
@@ -53,7 +53,7 @@ Partial Public Class CL
                     Info = New Enums.LoginInfo With {.Token = Token, .DefaultDir = DefaultDir}
                 Case Enums.CloudsEnum.Yandex
                     Info = New Enums.LoginInfo With {.Token = Token, .DefaultDir = DefaultDir}
-                Case Enums.CloudsEnum.Zoho
+                Case Enums.CloudsEnum.ZohoDocs
                     Info = New Enums.LoginInfo With {.Token = Token, .DefaultDir = DefaultDir}
                 Case Enums.CloudsEnum.Mirrored
                     ' Mirrored keeps a token and no folder.
@@ -87,13 +87,13 @@ Partial Public Class CL
                     Info = New Enums.LoginInfo With {.Username = Username, .Password = Password, .DefaultDir = DefaultDir}
                 Case Enums.CloudsEnum.HiDrive
                     Info = New Enums.LoginInfo With {.Username = Username, .Password = Password, .DefaultDir = DefaultDir}
-                Case Enums.CloudsEnum.FourShared
+                Case Enums.CloudsEnum._4Shared
                     Info = New Enums.LoginInfo With {.Username = Username, .Password = Password, .DefaultDir = DefaultDir}
                 Case Enums.CloudsEnum.FilesFM
                     Info = New Enums.LoginInfo With {.Username = Username, .Password = Password, .DefaultDir = DefaultDir}
                 Case Enums.CloudsEnum.OwnDrive
                     Info = New Enums.LoginInfo With {.Username = Username, .Password = Password, .DefaultDir = DefaultDir}
-                Case Enums.CloudsEnum.Koofer
+                Case Enums.CloudsEnum.Koofr
                     Info = New Enums.LoginInfo With {.Username = Username, .Password = Password, .DefaultDir = DefaultDir}
                 Case Enums.CloudsEnum.Box
                     Info = New Enums.LoginInfo With {.Username = Username, .Password = Password, .DefaultDir = DefaultDir}
@@ -151,6 +151,9 @@ Partial Public Class CL
             If loginB Then
                 Return False
             End If
+            If Note Is Nothing Then
+                Note = "Selected"
+            End If
             ' LoginDate is local time, not UTC.
             Dim a As Integer = Await dbc.InsertAsync(New Enums.CloudsLoginTB With {.CloudID = CloudID, .LoginDetails = LoginJSON, .LoginDate = DateTime.Now, .Note = Note})
             Return a.Equals(1)
@@ -182,7 +185,7 @@ Partial Public Class CL
     Public Async Function DeleteLogin(LoginInfo As Enums.CloudsLoginTB) As Task(Of Boolean)
         Try
             Dim dbd As New SQLiteAsyncConnection(dbPath, True)
-            Dim a As Integer = Await dbd.DeleteAsync(Of Enums.CloudsLoginTB)(LoginInfo)
+            Dim a As Integer = Await dbd.DeleteAsync(LoginInfo)
             Return a.Equals(1)
         Catch ex As NotNullConstraintViolationException
             MsgBox(ex.Message)
@@ -208,12 +211,12 @@ Partial Public Class CL
     End Function
     ''' <summary>
     ''' Returns True when at least one row matches. After a SQLite error, the message is shown and
-    ''' False is returned, so AddNewToLogin goes on to insert.
+    ''' False is returned, so InsertNewLogin goes on to insert.
     ''' </summary>
     Public Async Function CheckIfLoginDetailsDuplicate(CloudID As Enums.CloudsEnum, LoginJSON As String) As Task(Of Boolean)
         Try
             Dim db As New SQLiteAsyncConnection(dbPath, True)
-            Dim b As List(Of Enums.CloudsLoginTB) = Await db.Table(Of Enums.CloudsLoginTB).Where(Function(v) v.CloudID.Equals(CloudID)).Where(Function(v) v.Note = LoginJSON).ToListAsync
+            Dim b As List(Of Enums.CloudsLoginTB) = Await db.Table(Of Enums.CloudsLoginTB).Where(Function(v) v.CloudID.Equals(CloudID)).Where(Function(v) v.LoginDetails = LoginJSON).ToListAsync
             Dim c As Integer = b.Count
             Return If(c.Equals(0), False, True)
         Catch ex As SQLiteException
@@ -296,6 +299,20 @@ Partial Public Class CL
         End Try
     End Function
     ''' <summary>
+    ''' Reads the logins of one cloud stored under the given note. NotNull tells whether there is
+    ''' one, MaxDate is the newest by LoginDate, List holds them all and Default is an empty login
+    ''' of this cloud dated now. LoginDetails is read back from its JSON into a LoginInfo.
+    ''' </summary>
+    Public Async Function CheckIfTheresLogins(CloudID As Enums.CloudsEnum, Note As String) As Task(Of Enums.CheckIfTheresLoginsJSON)
+        Dim db As New SQLiteAsyncConnection(dbPath, True)
+        Dim a As List(Of Enums.CloudsLoginTB) = Await db.Table(Of Enums.CloudsLoginTB).Where(Function(v) v.CloudID.Equals(CloudID)).Where(Function(v) v.Note = Note).ToListAsync
+        Dim b As List(Of Enums.DeserializeLogin) = a.Select(Function(v) New Enums.DeserializeLogin With {.ID = v.ID, .CloudID = v.CloudID, .LoginDetails = JsonConvert.DeserializeObject(Of Enums.LoginInfo)(v.LoginDetails), .LoginDate = v.LoginDate, .Note = v.Note}).ToList
+        Return New Enums.CheckIfTheresLoginsJSON With {.NotNull = b.Count > 0,
+                                                       .MaxDate = b.OrderByDescending(Function(v) v.LoginDate).FirstOrDefault,
+                                                       .List = b,
+                                                       .[Default] = New Enums.DeserializeLogin With {.CloudID = CloudID, .LoginDetails = New Enums.LoginInfo, .LoginDate = DateTime.Now, .Note = Note}}
+    End Function
+    ''' <summary>
     ''' Builds one LatestLogin from each cloud's login under the note "Selected". A cloud with
     ''' nothing found leaves its fields as New LatestLogin set them. Any exception other than a
     ''' not-null violation ends the whole scan and reaches the caller. A caught one returns Nothing,
@@ -314,7 +331,7 @@ Partial Public Class CL
             If mYandex.NotNull Then
                 NewLogins.Yandex_Token = mYandex.MaxDate.LoginDetails.Token
             End If
-            Dim mZoho As Enums.CheckIfTheresLoginsJSON = Await CheckIfTheresLogins(Enums.CloudsEnum.Zoho, "Selected")
+            Dim mZoho As Enums.CheckIfTheresLoginsJSON = Await CheckIfTheresLogins(Enums.CloudsEnum.ZohoDocs, "Selected")
             If mZoho.NotNull Then
                 NewLogins.Zoho_Token = mZoho.MaxDate.LoginDetails.Token
             End If
@@ -352,7 +369,7 @@ Partial Public Class CL
                 NewLogins.Box_User = mBox.MaxDate.LoginDetails.Username
                 NewLogins.Box_Pass = mBox.MaxDate.LoginDetails.Password
             End If
-            Dim mKoofer As Enums.CheckIfTheresLoginsJSON = Await CheckIfTheresLogins(Enums.CloudsEnum.Koofer, "Selected")
+            Dim mKoofer As Enums.CheckIfTheresLoginsJSON = Await CheckIfTheresLogins(Enums.CloudsEnum.Koofr, "Selected")
             If mKoofer.NotNull Then
                 NewLogins.Koofer_User = mKoofer.MaxDate.LoginDetails.Username
                 NewLogins.Koofer_Pass = mKoofer.MaxDate.LoginDetails.Password
@@ -362,7 +379,7 @@ Partial Public Class CL
                 NewLogins.CloudMe_User = mCloudMe.MaxDate.LoginDetails.Username
                 NewLogins.CloudMe_Pass = mCloudMe.MaxDate.LoginDetails.Password
             End If
-            Dim mFourShared As Enums.CheckIfTheresLoginsJSON = Await CheckIfTheresLogins(Enums.CloudsEnum.FourShared, "Selected")
+            Dim mFourShared As Enums.CheckIfTheresLoginsJSON = Await CheckIfTheresLogins(Enums.CloudsEnum._4Shared, "Selected")
             If mFourShared.NotNull Then
                 NewLogins.FourShared_User = mFourShared.MaxDate.LoginDetails.Username
                 NewLogins.FourShared_Pass = mFourShared.MaxDate.LoginDetails.Password
@@ -474,6 +491,7 @@ Partial Public Class CL
             If mUpThere.NotNull Then
                 NewLogins.UpThere_User = mUpThere.MaxDate.LoginDetails.Username
                 NewLogins.UpThere_Pass = mUpThere.MaxDate.LoginDetails.Password
+                NewLogins.UpThere_RootPath = CStr(mUpThere.MaxDate.LoginDetails.DefaultDir)
             End If
             Dim mUploadMagnet As Enums.CheckIfTheresLoginsJSON = Await CheckIfTheresLogins(Enums.CloudsEnum.UploadMagnet, "Selected")
             If mUploadMagnet.NotNull Then
@@ -484,6 +502,8 @@ Partial Public Class CL
             If mHostr.NotNull Then
                 NewLogins.Hostr_User = mHostr.MaxDate.LoginDetails.Username
                 NewLogins.Hostr_Pass = mHostr.MaxDate.LoginDetails.Password
+                NewLogins.Hostr_Username = mHostr.MaxDate.LoginDetails.Username
+                NewLogins.Hostr_Password = mHostr.MaxDate.LoginDetails.Password
             End If
             Dim mRGHost As Enums.CheckIfTheresLoginsJSON = Await CheckIfTheresLogins(Enums.CloudsEnum.RGHost, "Selected")
             If mRGHost.NotNull Then
@@ -493,6 +513,8 @@ Partial Public Class CL
             If mGett.NotNull Then
                 NewLogins.Gett_User = mGett.MaxDate.LoginDetails.Username
                 NewLogins.Gett_Pass = mGett.MaxDate.LoginDetails.Password
+                NewLogins.Gett_Username = mGett.MaxDate.LoginDetails.Username
+                NewLogins.Gett_Password = mGett.MaxDate.LoginDetails.Password
                 ' Gett's token is exposed as its API key, next to user and password.
                 NewLogins.Gett_APIKey = mGett.MaxDate.LoginDetails.Token
             End If
@@ -504,7 +526,7 @@ Partial Public Class CL
             End If
             Dim mWeTransfer As Enums.CheckIfTheresLoginsJSON = Await CheckIfTheresLogins(Enums.CloudsEnum.WeTransfer, "Selected")
             If mWeTransfer.NotNull Then
-                ' Only the WeTransfer token is read, although AddNewToLogin also stores a user and
+                ' Only the WeTransfer token is read, although InsertNewLogin also stores a user and
                 ' password for it.
                 NewLogins.WeTransfer_Token = mWeTransfer.MaxDate.LoginDetails.Token
             End If

@@ -4,12 +4,12 @@ Imports SQLiteEasy
 ''' All types here are nested in this class, so outside code names them through it, e.g.
 ''' Enums.CloudsEnum.Dropbox.
 ''' </summary>
-Public Class Enums
+Partial Public Class Enums
 
     ''' <summary>
     ''' This class contains everything related to the CloudsLoginAPI.
     ''' </summary>
-    Public Class CloudsLoginTB
+    Partial Public Class CloudsLoginTB
         ''' <summary>
         ''' SQLiteEasy assigns this value on insert, so a new row should leave ID at its default.
         ''' </summary>
@@ -39,7 +39,7 @@ Public Class Enums
     ''' <summary>
     ''' This class is to create a LoginDetails Template.
     ''' </summary>
-    Public Class LoginInfo
+    Partial Public Class LoginInfo
         ''' <summary>
         ''' The "Username" property is a String property in the "LoginInfo" class that represents the username of the user. It is
         ''' used to store and retrieve the username of a person who is logging in or being used for
@@ -234,6 +234,15 @@ Public Class Enums
         Public Property VeryStream_APILogin As String
         Public Property VeryStream_APIKey As String
         Public Property WeTransfer_Token As String
+        Public Property AllwayCloud_Token As String
+        Public Property Gett_Username As String
+        Public Property Gett_Password As String
+        Public Property Hostr_Username As String
+        Public Property Hostr_Password As String
+        Public Property MediaFire_SessionToken As String
+        Public Property Solnenex_BaseUri As String
+        Public Property UpThere_Token As String
+        Public Property UpThere_RootPath As String
     End Class
 
     ''' <summary>
@@ -251,7 +260,7 @@ Public Class Enums
         pCloud = 2
         Mirrored = 3
         Dailymotion = 4
-        Koofer = 5
+        Koofr = 5
         HiDrive = 6
         Box = 7
         DriveOnWeb = 8
@@ -260,7 +269,7 @@ Public Class Enums
         OpenDrive = 11
         OwnDrive = 12
         SmartFile = 13
-        FourShared = 14
+        _4Shared = 14
         MagentaCLOUD = 15
         StorageMadeEasy = 16
         MyDrive = 17
@@ -273,7 +282,7 @@ Public Class Enums
         PicturePush = 24
         TeraCloud = 25
         AllSync = 26
-        Zoho = 27
+        ZohoDocs = 27
         Yandex = 28
         Fembed = 29
         MediaFire = 30
@@ -287,9 +296,16 @@ Public Class Enums
         Gett = 38
         VeryStream = 39
         ''' <summary>
-        ''' WeTransfer = 40 is the highest value, so a newly added service should take 41 or above.
+        ''' WeTransfer = 40 is the highest reserved value; TeraBox and DriveSc follow it, so a newly
+        ''' added service should take 43 or above.
         ''' </summary>
         WeTransfer = 40
+        TeraBox = 41
+        DriveSc = 42
+        ''' <summary>
+        ''' No cloud: the value a new CloudsLoginTB starts with.
+        ''' </summary>
+        NULL = -1
     End Enum
 
 End Class

@@ -29,7 +29,7 @@ Partial Public Class CioClient : Implements ICioClient
     ''' <param name="filename">Name of the input file</param>
     ''' <param name="outputformat">Output format</param>
     ''' <returns>JSON_StartaNewConversion</returns>
-    Public Async Function StartNewConversion(url As String, filename As String, outputformat As OutputFormat) As Task(Of JSON.JSON_StartaNewConversion) Implements ICioClient.StartNewConversion
+    Public Async Function StartNewConversion(url As String, filename As String, outputformat As OutputFormat) As Task(Of JSON.JSON_StartaNewConversion) Implements ICioClient.StartNewConversion, ICioClient.WebPageUrl2Img
         ' This assignment is process-wide and replaces the whole protocol set rather than
         ' adding to it. Every later connection in the application, not only this client's, is
         ' limited to TLS 1.2.
@@ -225,9 +225,8 @@ Partial Public Class CioClient : Implements ICioClient
         Using client
 
             Dim request As HttpRequestMessage = New HttpRequestMessage()
-            ' This uses the same address and method as StartNewConversion; only the body
-            ' fields differ.
-            request.RequestUri = New Uri("https://api.convertio.co/convert")
+            ' The listing has its own address under /convert.
+            request.RequestUri = New Uri("https://api.convertio.co/convert/list")
             request.Method = HttpMethod.Post
 
             '' Generate request

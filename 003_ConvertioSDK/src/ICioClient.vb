@@ -8,6 +8,8 @@ Imports System.IO
 ''' JobID is the value passed to GetStatusOfConversion and GetConversionAsBase64.
 ''' </summary>
 Public Interface ICioClient
+    Function StartNewConversion(url As String, filename As String, outputformat As CioClient.outputformatEnum) As Task(Of JSON_StartaNewConversion)
+    Function GetConversionAsBytesStream(ConversionJobID As String) As Task(Of JSON_GetConversionAsBytesStream)
     Function WebPageUrl2Img(WebPageUrl As String, FileName As String, output_format As CioClient.outputformatEnum) As Task(Of JSON_StartaNewConversion)
     Function GetStatusOfConversion(ConversionJobID As String) As Task(Of JSON_GetStatusOfConversion)
     Function GetConversionAsBase64(ConversionJobID As String) As Task(Of JSON_GetConversionAsBase64)

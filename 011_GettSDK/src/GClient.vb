@@ -11,11 +11,12 @@ Imports Newtonsoft.Json
 Public Class GClient
     Implements IClient
     ''' <summary>
-    ''' Prefixed to every request URL; it starts empty, so callers must set it before any call.
+    ''' Prefixed to every request URL: the host of the service's public API.
     ''' </summary>
-    Public Property APIbase As String = ""
+    Public Property APIbase As String = "https://open.ge.tt"
     Private _accessToken As String
     Private _refreshToken As String
+    Private ReadOnly HTTPMethods As New HTTPMethods(Me)
     Public Sub New(ByVal Access_Token As String, Refresh_Token As String)
         AccessToken = Access_Token
         RefreshToken = Refresh_Token
@@ -46,6 +47,7 @@ Public Class GClient
         End Sub
     End Structure
     Private Structure StringState
+        <JsonProperty("refreshtoken")>
         Private _text As String
         Public Sub New(text As String)
             Me._text = text
@@ -148,11 +150,19 @@ Public Class GClient
             Case UploadTypes.BytesArry
                 ' A byte array upload only checks the object's type.
                 If Not TypeOf FileToUpload Is Byte() Then Throw ExceptionCls.CreateException("Expected Byte() , Found Something Else", "404")
-                fres = Await HTTPMethods.Put(Of JSON_GetUploadUrl)(FileToUpload, UploadTypes.Stream, fileName:=FileName, ReportCls:=ReportCls)
+                fres = Await HTTPMethods.Put(Of JSON_GetUploadUrl)(FileToUpload, UploadTypes.BytesArry, fileName:=FileName, ReportCls:=ReportCls)
                 If fres.file_uploaded = False Then Throw ExceptionCls.CreateException("Error while trying to Upload File", "5000")
 
         End Select
         Return fres
+    End Function
+    ''' <summary>
+    ''' Uploads a stream under the given name, as the program's cloud export calls every client.
+    ''' True when the service reports the file uploaded.
+    ''' </summary>
+    Public Async Function Upload2Me(FileToUpload As System.IO.Stream, FileName As String, ReportCls As IProgress(Of ReportStatus), token As CancellationToken) As Task(Of Boolean)
+        Dim res = Await Upload(FileToUpload, UploadTypes.Stream, FileName, ReportCls, Nothing, token)
+        Return res.file_uploaded
     End Function
 
     ''' <summary>

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Declares no members, so it carries no state or behavior.
 ''' </summary>
-Public Class GetToken
+Partial Public Class GetToken
 
 End Class

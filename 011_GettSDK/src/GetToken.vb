@@ -1,3 +1,3 @@
-Public Class GetToken
+Partial Public Class GetToken
 
 End Class

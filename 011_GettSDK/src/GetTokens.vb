@@ -5,7 +5,7 @@ Imports Newtonsoft.Json.Linq
 Imports GettSDK.JSON
 Imports System.Web
 
-Public Class GetToken
+Partial Public Class GetToken
     Shared Async Function Get1DayToken(Email As String, Password As String, Apikey As String) As Task(Of JSON_Get1DayToken)
 
         Using client = New HttpClient
@@ -24,7 +24,7 @@ Public Class GetToken
                         Select p.Name,
                                Value = p.GetValue(Properties, Nothing)).
                         ToDictionary(Function(p) p.Name,
-                                     Function(p) p.Value)
+                                     Function(p) CStr(p.Value))
             Dim content = New FormUrlEncodedContent(form)
 
             ' Posts to the base address itself, so the route must be the full token endpoint URL.

@@ -131,6 +131,22 @@ Namespace JSON
         Public Property content As String
     End Class
 
+    ''' <summary>
+    ''' The same download reply as JSON_GetConversionAsBase64, read as the file's bytes.
+    ''' </summary>
+    Public Class JSON_GetConversionAsBytesStream
+        Public Property code As Integer
+        Public Property status As String
+        Public Property [error] As String
+        Public Property JSON As JToken
+        Public ReadOnly Property BytesStream As IO.Stream
+            Get
+                Return New IO.MemoryStream(Convert.FromBase64String(data.content))
+            End Get
+        End Property
+        Public Property data As JSON_GetConversionAsBase64_Data
+    End Class
+
     Public Class JSON_ListAllConversions
         Public Property code As Integer
         Public Property status As String
