@@ -9,8 +9,8 @@ Namespace CloudinarySDK.JSON
         ''' </summary>
         <JsonProperty("next_cursor", NullValueHandling:=NullValueHandling.Ignore)>
         Property MoreCursor As String
-        Property time As Boolean
-        Property total_count As Boolean
+        Property time As Long
+        Property total_count As Integer
         Property resources As List(Of JSON_FileMetadata)
     End Class
 End Namespace

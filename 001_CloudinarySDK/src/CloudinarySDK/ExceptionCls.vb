@@ -1,0 +1,17 @@
+Namespace CloudinarySDK
+    Public Class CloudinaryException
+        Inherits Exception
+
+        Sub New(errorMessage As String, errorCode As String)
+            MyBase.New(errorMessage)
+        End Sub
+
+    End Class
+    Public Class ExceptionCls
+
+        Public Shared Function CreateException(ByVal errorMesage As String, ByVal errorCode As String) As CloudinaryException
+            Return New CloudinaryException(errorMesage, errorCode)
+        End Function
+
+    End Class
+End Namespace

@@ -1,0 +1,17 @@
+Namespace UpthereSDK
+    Public Class UpthereException
+        Inherits Exception
+
+        Sub New(errorMessage As String, errorCode As String)
+            MyBase.New(errorMessage)
+        End Sub
+
+    End Class
+    Public Class ExceptionCls
+
+        Public Shared Function CreateException(ByVal errorMesage As String, ByVal errorCode As String) As UpthereException
+            Return New UpthereException(errorMesage, errorCode)
+        End Function
+
+    End Class
+End Namespace
