@@ -59,7 +59,7 @@ Public Module Program
         Dim want = String.Join(",", hosts)
         If Not IO.File.Exists(pfx) OrElse Not IO.File.Exists(hostsFile) OrElse IO.File.ReadAllText(hostsFile) <> want Then
             If Not IO.File.Exists(ca & ".crt") Then
-                OpenSsl("req -x509 -newkey rsa:2048 -nodes -days 3650 -subj ""/CN=WebServices stand-in CA"" -keyout """ & ca & ".key"" -out """ & ca & ".crt""")
+                OpenSsl("req -x509 -newkey rsa:2048 -nodes -days 3650 -subj ""/CN=WebServices stand-in CA " & Guid.NewGuid().ToString("N") & """ -keyout """ & ca & ".key"" -out """ & ca & ".crt""")
             End If
             Dim leaf = IO.Path.Combine(Store.Root, "server")
             Dim ext = leaf & ".ext"
