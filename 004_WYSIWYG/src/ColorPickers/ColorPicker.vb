@@ -65,7 +65,7 @@ Namespace ColorPickers
             ' choosing a colour.
             If picColorView.Visible = True Then
                 'Release Mouse Capture
-                NativeIni.ReleaseCapture()
+                picColorView.Capture = False
                 'Hide the standard palette view
                 picColorView.Visible = False
             End If
@@ -113,7 +113,7 @@ Namespace ColorPickers
             If picColorView.Visible = True Then
                 '
                 'Release Mouse Capture
-                NativeIni.ReleaseCapture()
+                picColorView.Capture = False
 
                 'Hide the standard palette view
                 picColorView.Visible = False
@@ -133,8 +133,8 @@ Namespace ColorPickers
     Private Sub picColorView_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles picColorView.MouseLeave
         ' Capture is taken again while the palette is open, so a later press outside it still
         ' reaches picColorView_MouseDown and closes it.
-        If picColorView.Visible = True And NativeIni.GetCapture() <> picColorView.Handle.ToInt32 Then
-            NativeIni.SetCapture(picColorView.Handle.ToInt32)
+        If picColorView.Visible = True And Not picColorView.Capture Then
+            picColorView.Capture = True
         End If
     End Sub
 
@@ -150,8 +150,8 @@ Namespace ColorPickers
             picColorView.Invalidate()
 
         End If
-        If picColorView.Visible = True And NativeIni.GetCapture() <> picColorView.Handle.ToInt32 Then
-            NativeIni.SetCapture(picColorView.Handle.ToInt32)
+        If picColorView.Visible = True And Not picColorView.Capture Then
+            picColorView.Capture = True
         End If
     End Sub
 
@@ -259,7 +259,7 @@ Namespace ColorPickers
                 Me.Invalidate()
 
                 'Release Mouse Capture
-                NativeIni.ReleaseCapture()
+                picColorView.Capture = False
                 'Hide the standard palette view
                 picColorView.Visible = False
 
@@ -271,7 +271,7 @@ Namespace ColorPickers
             Case 50
 
                 'Release Mouse Capture
-                NativeIni.ReleaseCapture()
+                picColorView.Capture = False
                 'Hide the standard palette view
                 picColorView.Visible = False
 

@@ -29,6 +29,52 @@ Friend Class frmParagraphProperties
     Private m_numWordSpacingPrevText As String
     Private m_cboLineSpacingPrevText As String
 #Region "Events"
+    ''' <summary>
+    ''' Reads the alignment, margins, indent, word spacing and line height of the editor's
+    ''' ClickElement into the controls, normalized as OK compares them ("0" or blank kept as "").
+    ''' </summary>
+    Private Sub frmParagraphProperties_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim ppStyle As String = m_htmlEditor.ClickElement.Style
+        cboAlignment.Items.Clear()
+        cboAlignment.Items.AddRange(New Object() {"(Default)", "Left", "Right", "Center", "Justify", "Distributed"})
+        cboLineSpacing.Items.Clear()
+        cboLineSpacing.Items.AddRange(New Object() {"Single", "1.5 lines", "Double"})
+
+        Dim align As String = m_htmlEditor.method_31(ppStyle, "text-align", EditorStyleMode.All).ToLower
+        If align = "" Then align = CStr(m_htmlEditor.ClickElement.GetAttribute("align")).ToLower
+        Select Case align
+            Case "left" : cboAlignment.SelectedIndex = 1
+            Case "right" : cboAlignment.SelectedIndex = 2
+            Case "center" : cboAlignment.SelectedIndex = 3
+            Case "justify"
+                cboAlignment.SelectedIndex = If(m_htmlEditor.method_31(ppStyle, "text-justify", EditorStyleMode.All).ToLower = "inter-ideograph", 5, 4)
+            Case Else : cboAlignment.SelectedIndex = 0
+        End Select
+        m_cboAlignmentPrevItemIndex = cboAlignment.SelectedIndex
+
+        numMarginLeft.Text = m_htmlEditor.method_31(ppStyle, "margin-left", EditorStyleMode.Block)
+        m_numMarginLeftPrevText = If(numMarginLeft.Text.Trim = "0", "", numMarginLeft.Text)
+        numMarginRight.Text = m_htmlEditor.method_31(ppStyle, "margin-right", EditorStyleMode.Block)
+        m_numMarginRightPrevText = If(numMarginRight.Text.Trim = "0", "", numMarginRight.Text)
+        numTextIndent.Text = m_htmlEditor.method_31(ppStyle, "text-indent", EditorStyleMode.All)
+        m_numTextIndentPrevText = If(numTextIndent.Text.Trim = "0", "", numTextIndent.Text)
+        numMarginTop.Text = m_htmlEditor.method_31(ppStyle, "margin-top", EditorStyleMode.Block)
+        m_numMarginTopPrevText = numMarginTop.Text
+        numMarginBottom.Text = m_htmlEditor.method_31(ppStyle, "margin-bottom", EditorStyleMode.Block)
+        m_numMarginBottomPrevText = numMarginBottom.Text
+        numWordSpacing.Text = m_htmlEditor.method_31(ppStyle, "word-spacing", EditorStyleMode.All)
+        m_numWordSpacingPrevText = If(numWordSpacing.Text.Trim = "0", "", numWordSpacing.Text)
+
+        Dim lineHeight As String = m_htmlEditor.method_31(ppStyle, "line-height", EditorStyleMode.All)
+        Select Case lineHeight
+            Case "", "100%" : cboLineSpacing.SelectedIndex = 0
+            Case "150%" : cboLineSpacing.SelectedIndex = 1
+            Case "200%" : cboLineSpacing.SelectedIndex = 2
+            Case Else : cboLineSpacing.Text = lineHeight
+        End Select
+        m_cboLineSpacingPrevText = If(cboLineSpacing.SelectedIndex = 0, "", lineHeight)
+    End Sub
+
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
         Dim CkIsChanged As Boolean = False

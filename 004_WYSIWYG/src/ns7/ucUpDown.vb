@@ -2,7 +2,7 @@ Imports System.Windows.Forms.VisualStyles
 Imports System.Text.RegularExpressions
 
 Namespace ns7
-Friend Class ucUpDown
+Partial Friend Class ucUpDown
 
     Private Enum SpinButton As Integer
         None = 0

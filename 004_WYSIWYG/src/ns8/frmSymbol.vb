@@ -25,6 +25,43 @@ Partial Friend Class frmSymbol
 #End Region
 
 #Region "Events"
+    ''' <summary>
+    ''' Fills the grid with the symbols of strSymbols (four hex digits each), 16 to a row. Each
+    ''' cell shows its character and keeps it in Tag for the insert handlers.
+    ''' </summary>
+    Private Sub frmSymbol_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Const columnCount As Integer = 16
+        gridSymbols.Rows.Clear()
+        gridSymbols.Columns.Clear()
+        gridSymbols.AllowUserToAddRows = False
+        gridSymbols.AllowUserToDeleteRows = False
+        gridSymbols.AllowUserToResizeColumns = False
+        gridSymbols.AllowUserToResizeRows = False
+        gridSymbols.ReadOnly = True
+        gridSymbols.RowHeadersVisible = False
+        gridSymbols.ColumnHeadersVisible = False
+        gridSymbols.SelectionMode = DataGridViewSelectionMode.CellSelect
+        gridSymbols.DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+        gridSymbols.DefaultCellStyle.Font = New Font("Arial Unicode MS", 12.0!)
+        For column As Integer = 1 To columnCount
+            gridSymbols.Columns.Add("col" & column, "")
+            gridSymbols.Columns(column - 1).Width = (gridSymbols.ClientSize.Width - SystemInformation.VerticalScrollBarWidth) \ columnCount
+        Next
+        Dim symbolCount As Integer = strSymbols.Length \ 4
+        For first As Integer = 0 To symbolCount - 1 Step columnCount
+            Dim row As DataGridViewRow = gridSymbols.Rows(gridSymbols.Rows.Add())
+            row.Height = 26
+            For column As Integer = 0 To columnCount - 1
+                If first + column >= symbolCount Then Exit For
+                Dim symbol As Char = ChrW(Convert.ToInt32(strSymbols.Substring((first + column) * 4, 4), 16))
+                row.Cells(column).Value = symbol.ToString
+                row.Cells(column).Tag = symbol
+            Next
+        Next
+        gridSymbols.CurrentCell = gridSymbols.Rows(0).Cells(0)
+        btnCancel.Text = strCancel
+    End Sub
+
     Private Sub gridSymbols_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) _
         Handles gridSymbols.CellDoubleClick
         ' Tag must hold a value Convert.ToChar accepts, such as a Char or a one-character String;

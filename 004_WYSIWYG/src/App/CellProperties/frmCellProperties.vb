@@ -29,6 +29,89 @@ Friend Class frmCellProperties
         editor = newEditor
     End Sub
 
+    Private Shared Function ReadColor(ByVal value As String) As Color
+        If String.IsNullOrEmpty(value) Then Return Color.Transparent
+        Return System.Drawing.ColorTranslator.FromHtml(value)
+    End Function
+
+    ''' <summary>
+    ''' Reads the cell around the editor's ClickElement into the controls and keeps each value in
+    ''' its Old field for OK's change check.
+    ''' </summary>
+    Private Sub frmCellProperties_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        cboHorizontalAlignment.Items.Clear()
+        cboHorizontalAlignment.Items.AddRange(New Object() {"(Default)", "Left", "Right", "Center", "Justify", "Distributed"})
+        cboVerticalAlignment.Items.Clear()
+        cboVerticalAlignment.Items.AddRange(New Object() {"(Default)", "Top", "Middle", "Baseline", "Bottom"})
+        For Each picker As ColorPickers.ColorPicker In New ColorPickers.ColorPicker() {clrBorderColor, clrLightBorder, clrDarkBorder, clrBackground}
+            picker.DefaultColor = Color.Transparent
+            picker.DefaultCaption = NativeIni.Translate("ToolTipText", "btnAutomatic", "Automatic", editor.LanguageConfig)
+            picker.MoreColorsCaption = NativeIni.Translate("ToolTipText", "btnMoreColors", "More Colors...", editor.LanguageConfig)
+        Next
+
+        Dim TD As HtmlElement
+        TD = editor.ClickElement
+        While TD IsNot Nothing AndAlso TD.TagName.ToUpper <> "TD"
+            TD = TD.Parent
+        End While
+        If TD Is Nothing Then Return
+
+        Dim CellStyle As String = TD.Style
+        Dim HAlign As String = editor.method_31(CellStyle, "text-align", EditorStyleMode.Normal).ToLower
+        If HAlign = "" Then HAlign = TD.GetAttribute("align").ToLower
+        Select Case HAlign
+            Case "left" : cboHorizontalAlignment.SelectedIndex = 1
+            Case "right" : cboHorizontalAlignment.SelectedIndex = 2
+            Case "center" : cboHorizontalAlignment.SelectedIndex = 3
+            Case "justify"
+                cboHorizontalAlignment.SelectedIndex = If(editor.method_31(CellStyle, "text-justify", EditorStyleMode.Normal).ToLower = "inter-ideograph", 5, 4)
+            Case Else : cboHorizontalAlignment.SelectedIndex = 0
+        End Select
+        OldHorizontalAlignment = cboHorizontalAlignment.SelectedIndex
+
+        Select Case TD.GetAttribute("vAlign").ToLower
+            Case "top" : cboVerticalAlignment.SelectedIndex = 1
+            Case "middle" : cboVerticalAlignment.SelectedIndex = 2
+            Case "baseline" : cboVerticalAlignment.SelectedIndex = 3
+            Case "bottom" : cboVerticalAlignment.SelectedIndex = 4
+            Case Else : cboVerticalAlignment.SelectedIndex = 0
+        End Select
+        OldVerticalAlignment = cboVerticalAlignment.SelectedIndex
+
+        chkNoWrap.Checked = TD.GetAttribute("noWrap").ToLower = "true"
+        OldCellNoWrap = chkNoWrap.Checked
+
+        OldWidth = editor.method_31(CellStyle, "width", EditorStyleMode.Normal)
+        If OldWidth = "" Then OldWidth = TD.GetAttribute("width")
+        chkSpecifyWidth.Checked = OldWidth <> ""
+        txtWidth.Text = OldWidth.Replace("%", "")
+        optWidthInPercent.Checked = OldWidth.EndsWith("%")
+        optWidthInPixels.Checked = Not OldWidth.EndsWith("%")
+        chkSpecifyWidth_CheckedChanged(chkSpecifyWidth, EventArgs.Empty)
+
+        OldHeight = editor.method_31(CellStyle, "height", EditorStyleMode.Normal)
+        If OldHeight = "" Then OldHeight = TD.GetAttribute("height")
+        chkSpecifyHeight.Checked = OldHeight <> ""
+        txtHeight.Text = OldHeight.Replace("%", "")
+        optHeightInPercent.Checked = OldHeight.EndsWith("%")
+        optHeightInPixels.Checked = Not OldHeight.EndsWith("%")
+        chkSpecifyHeight_CheckedChanged(chkSpecifyHeight, EventArgs.Empty)
+
+        OldBorderColor = ReadColor(TD.GetAttribute("borderColor"))
+        clrBorderColor.Color = OldBorderColor
+        OldBorderColorLight = ReadColor(TD.GetAttribute("borderColorLight"))
+        clrLightBorder.Color = OldBorderColorLight
+        OldBorderColorDark = ReadColor(TD.GetAttribute("borderColorDark"))
+        clrDarkBorder.Color = OldBorderColorDark
+        OldBackColor = ReadColor(TD.GetAttribute("bgColor"))
+        clrBackground.Color = OldBackColor
+
+        OldBackgroundPicture = TD.GetAttribute("background")
+        chkUseBackgroundPicture.Checked = OldBackgroundPicture <> ""
+        txtFileName.Text = OldBackgroundPicture
+        chkUseBackgroundPicture_CheckedChanged(chkUseBackgroundPicture, EventArgs.Empty)
+    End Sub
+
     Private Sub chkSpecifyWidth_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSpecifyWidth.CheckedChanged
         If chkSpecifyWidth.Checked = True Then
             txtWidth.Enabled = True

@@ -26,25 +26,25 @@ Friend Class frmHoriLineProperties
     End Sub
 
     Private Sub frmHoriLineProperties_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Me.Text = HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "Caption", "Horizontal Line Properties", htmlEditor.LanguageConfig)
-        lblSize.Text = HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "lblSize", "Size", htmlEditor.LanguageConfig)
+        Me.Text = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "Caption", "Horizontal Line Properties", htmlEditor.LanguageConfig)
+        lblSize.Text = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "lblSize", "Size", htmlEditor.LanguageConfig)
         ' The colon is added here, so translated captions for width and height leave it out.
-        lblWidth.Text = HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "lblWidth", "Width", htmlEditor.LanguageConfig) & ":"
-        optPercentOfWindow.Text = HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "optPercentOfWindow", "Percent of window", htmlEditor.LanguageConfig)
-        optPixels.Text = HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "optPixels", "Pixels", htmlEditor.LanguageConfig)
-        lblHeight.Text = HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "lblHeight", "Height", htmlEditor.LanguageConfig) & ":"
-        lblPixels.Text = HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "lblPixels", "Pixels", htmlEditor.LanguageConfig)
-        lblAlignment.Text = HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "lblAlignment", "Alignment", htmlEditor.LanguageConfig)
-        optLeft.Text = HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "optLeft", "Left", htmlEditor.LanguageConfig)
-        optCenter.Text = HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "optCenter", "Center", htmlEditor.LanguageConfig)
-        optRight.Text = HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "optRight", "Right", htmlEditor.LanguageConfig)
-        lblColor.Text = HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "lblColor", "Color", htmlEditor.LanguageConfig)
-        chkSolidLine.Text = HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "chkSolidLine", "Solid line(no shading)", htmlEditor.LanguageConfig)
-        btnOK.Text = HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "btnOK", "OK", htmlEditor.LanguageConfig)
-        btnCancel.Text = HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "btnCancel", "Cancel", htmlEditor.LanguageConfig)
+        lblWidth.Text = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "lblWidth", "Width", htmlEditor.LanguageConfig) & ":"
+        optPercentOfWindow.Text = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "optPercentOfWindow", "Percent of window", htmlEditor.LanguageConfig)
+        optPixels.Text = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "optPixels", "Pixels", htmlEditor.LanguageConfig)
+        lblHeight.Text = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "lblHeight", "Height", htmlEditor.LanguageConfig) & ":"
+        lblPixels.Text = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "lblPixels", "Pixels", htmlEditor.LanguageConfig)
+        lblAlignment.Text = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "lblAlignment", "Alignment", htmlEditor.LanguageConfig)
+        optLeft.Text = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "optLeft", "Left", htmlEditor.LanguageConfig)
+        optCenter.Text = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "optCenter", "Center", htmlEditor.LanguageConfig)
+        optRight.Text = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "optRight", "Right", htmlEditor.LanguageConfig)
+        lblColor.Text = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "lblColor", "Color", htmlEditor.LanguageConfig)
+        chkSolidLine.Text = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "chkSolidLine", "Solid line(no shading)", htmlEditor.LanguageConfig)
+        btnOK.Text = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "btnOK", "OK", htmlEditor.LanguageConfig)
+        btnCancel.Text = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("HorizontalLinePropertiesDlg", "btnCancel", "Cancel", htmlEditor.LanguageConfig)
         ' These two captions come from the ToolTipText section, not from the dialog's own section.
-        clrLine.DefaultCaption = HtmlEditor.Dialogs.NativeIni.smethod_0("ToolTipText", "btnAutomatic", "Automatic", htmlEditor.LanguageConfig)
-        clrLine.MoreColorsCaption = HtmlEditor.Dialogs.NativeIni.smethod_0("ToolTipText", "btnMoreColors", "More Colors...", htmlEditor.LanguageConfig)
+        clrLine.DefaultCaption = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("ToolTipText", "btnAutomatic", "Automatic", htmlEditor.LanguageConfig)
+        clrLine.MoreColorsCaption = Global.HtmlEditor.Dialogs.NativeIni.smethod_0("ToolTipText", "btnMoreColors", "More Colors...", htmlEditor.LanguageConfig)
         clrLine.DefaultColor = Color.Transparent
         
         Dim sStyle As String = htmlEditor.ClickElement.Style
@@ -124,6 +124,58 @@ Friend Class frmHoriLineProperties
         htmlEditor.IsChanged = False
     End Sub
     
+    ''' <summary>
+    ''' Writes the choices back onto the line: a width or height held in its style is updated there,
+    ''' otherwise the width and size attributes. The editor is marked changed only if a value
+    ''' differs from what Load read.
+    ''' </summary>
+    Private Sub btnOK_Click(sender As System.Object, e As System.EventArgs)
+        Dim element As Object = htmlEditor.ClickElement
+        Dim sStyle As String = element.Style
+        Dim changed As Boolean = False
+
+        Dim newWidth As String = numWidth.Text.Trim & If(optPercentOfWindow.Checked, "%", "")
+        If htmlEditor.method_29(sStyle, "width", App.Core.EditorStyleMode.Normal) Then
+            sStyle = htmlEditor.SetStyleProperty(sStyle, "width", If(optPixels.Checked, newWidth & "px", newWidth), App.Core.EditorStyleMode.Normal)
+        Else
+            element.SetAttribute("width", newWidth)
+        End If
+        ' Load showed no width as 100 percent and cut pixel widths to their number.
+        If newWidth <> If(sWidth = "", "100%", sWidth) Then changed = True
+
+        Dim newHeight As String = numHeight.Text.Trim
+        If htmlEditor.method_29(sStyle, "height", App.Core.EditorStyleMode.Normal) Then
+            sStyle = htmlEditor.SetStyleProperty(sStyle, "height", If(newHeight.Contains("%"), newHeight, newHeight & "px"), App.Core.EditorStyleMode.Normal)
+        Else
+            element.SetAttribute("size", newHeight)
+        End If
+        If newHeight <> If(sHeight = "", "2", sHeight) Then changed = True
+
+        Dim newAlign As String = If(optLeft.Checked, "left", If(optRight.Checked, "right", "center"))
+        element.SetAttribute("align", newAlign)
+        If newAlign <> sAlign Then changed = True
+
+        ' The picker's DefaultColor (Transparent, "Automatic") means no colour attribute.
+        If clrLine.Color = clrLine.DefaultColor Then
+            htmlEditor.RemoveAttribute(element, "color")
+        Else
+            element.SetAttribute("color", ColorTranslator.ToHtml(clrLine.Color))
+        End If
+        If clrLine.Color <> sColor Then changed = True
+
+        If chkSolidLine.Checked Then
+            element.SetAttribute("noshade", "noshade")
+        Else
+            htmlEditor.RemoveAttribute(element, "noshade")
+        End If
+        If chkSolidLine.Checked <> bSolidLine Then changed = True
+
+        element.Style = sStyle
+        If changed Then htmlEditor.IsChanged = True
+        Me.DialogResult = DialogResult.OK
+        Me.Close()
+    End Sub
+
     Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub

@@ -1,7 +1,7 @@
 Imports HtmlEditor.Dialogs
 
 Namespace App.Dialogs2
-Class UndoTextBox
+Partial Class UndoTextBox
     Inherits TextBox
 
     ''' <summary>
@@ -112,11 +112,11 @@ Class UndoTextBox
         Dim previousState As Snapshot = Me.undoList(0)
         Me.undoList.RemoveAt(0)
 
-        NativeIni.HideCaret(Me.Handle)
+        If NativeIni.HasUser32 Then NativeIni.HideCaret(Me.Handle)
         Text = previousState._text
         Me.SelectionStart = previousState._cursorPosition
         ScrollToCaret()
-        NativeIni.ShowCaret(Me.Handle)
+        If NativeIni.HasUser32 Then NativeIni.ShowCaret(Me.Handle)
 
         currentState = previousState
         isRestoring = False
@@ -136,11 +136,11 @@ Class UndoTextBox
         CleanUpUndoList()
 
         Dim redoState As Snapshot = redoStack.Pop()
-        NativeIni.HideCaret(Me.Handle)
+        If NativeIni.HasUser32 Then NativeIni.HideCaret(Me.Handle)
         Text = redoState._text
         Me.SelectionStart = redoState._cursorPosition
         ScrollToCaret()
-        NativeIni.ShowCaret(Me.Handle)
+        If NativeIni.HasUser32 Then NativeIni.ShowCaret(Me.Handle)
 
         currentState = redoState
 
@@ -171,9 +171,8 @@ Class UndoTextBox
 
         Me._suppressKey = False
 
-        ' High bit set means left Alt is down now. Ctrl+Alt combinations are then left to the base
-        ' control.
-        Dim bool As Boolean = (NativeIni.GetAsyncKeyState(VK_LMENU) And &H8000) <> 0
+        ' True while Alt is down. Ctrl+Alt combinations are then left to the base control.
+        Dim bool As Boolean = (Control.ModifierKeys And Keys.Alt) = Keys.Alt
 
         MyBase.OnPreviewKeyDown(e)
 
@@ -224,7 +223,7 @@ Class UndoTextBox
         If Me.ReadOnly Then
             ' Keeps the caret hidden in read-only mode. It is done on every click as well as on
             ' focus.
-            NativeIni.HideCaret(Me.Handle.ToInt32)
+            If NativeIni.HasUser32 Then NativeIni.HideCaret(Me.Handle.ToInt32)
         End If
 
     End Sub
@@ -233,7 +232,7 @@ Class UndoTextBox
         MyBase.OnGotFocus(e)
 
         If Me.ReadOnly Then
-            NativeIni.HideCaret(Me.Handle.ToInt32)
+            If NativeIni.HasUser32 Then NativeIni.HideCaret(Me.Handle.ToInt32)
         End If
 
     End Sub

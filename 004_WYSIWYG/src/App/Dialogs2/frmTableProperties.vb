@@ -89,6 +89,125 @@ Partial Friend Class frmTableProperties
         End If
     End Sub
 
+    Private Shared ReadOnly alignValues As String() = {"", "left", "center", "right"}
+
+    Private Shared Function ReadColor(value As String) As System.Drawing.Color
+        If String.IsNullOrEmpty(value) Then Return System.Drawing.Color.Transparent
+        Return System.Drawing.ColorTranslator.FromHtml(value)
+    End Function
+
+    ''' <summary>
+    ''' Reads the table the editor points at (its ClickElement) into the controls and keeps each
+    ''' value in its m_ field, so OK can tell what changed.
+    ''' </summary>
+    Private Sub frmTableProperties_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim table As Object = m_HtmlEditor.ClickElement
+
+        cboAlignment.Items.Clear()
+        cboAlignment.Items.AddRange(New Object() {"Default", "Left", "Center", "Right"})
+        For Each picker As ColorPicker In New ColorPicker() {clrBorderColor, clrLightBorder, clrDarkBorder, clrBackground}
+            picker.DefaultColor = System.Drawing.Color.Transparent
+            picker.DefaultCaption = NativeIni.GetString("ToolTipText", "btnAutomatic", "Automatic", m_HtmlEditor.LanguageConfig)
+            picker.MoreColorsCaption = NativeIni.GetString("ToolTipText", "btnMoreColors", "More Colors...", m_HtmlEditor.LanguageConfig)
+        Next
+
+        m_Align = CStr(table.GetAttribute("align")).ToLower
+        cboAlignment.SelectedIndex = Math.Max(0, Array.IndexOf(alignValues, m_Align))
+
+        m_Width = table.GetAttribute("width")
+        m_WidthUnit = If(m_Width.EndsWith("%"), "%", "")
+        chkSpecifyWidth.Checked = m_Width <> ""
+        txtWidth.Text = m_Width.Replace("%", "")
+        optWidthInPercent.Checked = m_WidthUnit = "%"
+        optWidthInPixels.Checked = m_WidthUnit = ""
+        chkSpecifyWidth_CheckedChanged(chkSpecifyWidth, EventArgs.Empty)
+
+        m_Height = table.GetAttribute("height")
+        m_HeightUnit = If(m_Height.EndsWith("%"), "%", "")
+        chkSpecifyHeight.Checked = m_Height <> ""
+        txtHeight.Text = m_Height.Replace("%", "")
+        optHeightInPercent.Checked = m_HeightUnit = "%"
+        optHeightInPixels.Checked = m_HeightUnit = ""
+        chkSpecifyHeight_CheckedChanged(chkSpecifyHeight, EventArgs.Empty)
+
+        numCellSpacing.Value = CDec(Val(table.GetAttribute("cellSpacing")))
+        numCellPadding.Value = CDec(Val(table.GetAttribute("cellPadding")))
+
+        m_BorderSize = CInt(Val(table.GetAttribute("border")))
+        numBorderSize.Value = m_BorderSize
+        m_BorderColor = ReadColor(table.GetAttribute("borderColor"))
+        clrBorderColor.Color = m_BorderColor
+        m_BorderLightColor = ReadColor(table.GetAttribute("borderColorLight"))
+        clrLightBorder.Color = m_BorderLightColor
+        m_BorderDarkColor = ReadColor(table.GetAttribute("borderColorDark"))
+        clrDarkBorder.Color = m_BorderDarkColor
+        m_CollapseBorder = m_HtmlEditor.method_31(table.Style, "border-collapse", App.Core.EditorStyleMode.Normal).ToLower = "collapse"
+        chkCollapseTableBorder.Checked = m_CollapseBorder
+
+        m_BackgroundColor = ReadColor(table.GetAttribute("bgColor"))
+        clrBackground.Color = m_BackgroundColor
+        m_Background = table.GetAttribute("background")
+        chkUseBackgroundPicture.Checked = m_Background <> ""
+        txtFileName.Text = m_Background
+        chkUseBackgroundPicture_CheckedChanged(chkUseBackgroundPicture, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Writes the controls onto the table: an attribute is removed where its control is left at
+    ''' "not set". The editor is marked changed only if a value differs from Load's.
+    ''' </summary>
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim table As Object = m_HtmlEditor.ClickElement
+        Dim changed As Boolean = False
+
+        Dim newAlign As String = alignValues(Math.Max(0, cboAlignment.SelectedIndex))
+        If newAlign = "" Then m_HtmlEditor.RemoveAttribute(table, "align") Else table.SetAttribute("align", newAlign)
+        If newAlign <> m_Align Then changed = True
+
+        Dim newWidth As String = If(chkSpecifyWidth.Checked AndAlso txtWidth.Text.Trim <> "", txtWidth.Text.Trim & If(optWidthInPercent.Checked, "%", ""), "")
+        If newWidth = "" Then m_HtmlEditor.RemoveAttribute(table, "width") Else table.SetAttribute("width", newWidth)
+        If newWidth <> m_Width Then changed = True
+
+        Dim newHeight As String = If(chkSpecifyHeight.Checked AndAlso txtHeight.Text.Trim <> "", txtHeight.Text.Trim & If(optHeightInPercent.Checked, "%", ""), "")
+        If newHeight = "" Then m_HtmlEditor.RemoveAttribute(table, "height") Else table.SetAttribute("height", newHeight)
+        If newHeight <> m_Height Then changed = True
+
+        If CStr(table.GetAttribute("cellSpacing")) <> numCellSpacing.Value.ToString Then
+            table.SetAttribute("cellSpacing", numCellSpacing.Value.ToString)
+            changed = True
+        End If
+        If CStr(table.GetAttribute("cellPadding")) <> numCellPadding.Value.ToString Then
+            table.SetAttribute("cellPadding", numCellPadding.Value.ToString)
+            changed = True
+        End If
+
+        table.SetAttribute("border", CInt(numBorderSize.Value).ToString)
+        If CInt(numBorderSize.Value) <> m_BorderSize Then changed = True
+
+        Dim pickers As ColorPicker() = {clrBorderColor, clrLightBorder, clrDarkBorder, clrBackground}
+        Dim names As String() = {"borderColor", "borderColorLight", "borderColorDark", "bgColor"}
+        Dim previous As System.Drawing.Color() = {m_BorderColor, m_BorderLightColor, m_BorderDarkColor, m_BackgroundColor}
+        For i As Integer = 0 To pickers.Length - 1
+            If pickers(i).Color = pickers(i).DefaultColor Then
+                m_HtmlEditor.RemoveAttribute(table, names(i))
+            Else
+                table.SetAttribute(names(i), System.Drawing.ColorTranslator.ToHtml(pickers(i).Color))
+            End If
+            If pickers(i).Color <> previous(i) Then changed = True
+        Next
+
+        table.Style = m_HtmlEditor.SetStyleProperty(table.Style, "border-collapse", If(chkCollapseTableBorder.Checked, "collapse", Nothing), App.Core.EditorStyleMode.Normal)
+        If chkCollapseTableBorder.Checked <> m_CollapseBorder Then changed = True
+
+        Dim newBackground As String = If(chkUseBackgroundPicture.Checked, txtFileName.Text.Trim, "")
+        If newBackground = "" Then m_HtmlEditor.RemoveAttribute(table, "background") Else table.SetAttribute("background", newBackground)
+        If newBackground <> m_Background Then changed = True
+
+        If changed Then m_HtmlEditor.IsChanged = True
+        Me.DialogResult = DialogResult.OK
+        Me.Close()
+    End Sub
+
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
