@@ -10,7 +10,7 @@ Partial Public Class DClient
     Implements IClient
 
     Public Async Function CopyFolder(SourceParentID As String, TargetParentID As String, FolderName As String, OverwriteMode As Boolean?) As Task(Of JSON_FolderMetadata)
-        Return Await Me.CopyFolder(SourceParentID, TargetParentID, FolderName, OverwriteMode)
+        Return Await Me.CopyFolder(CLng(SourceParentID), CLng(TargetParentID), FolderName, OverwriteMode)
     End Function
 
     Public Async Function CopyFiles(FileSourceParentID As String, TargetParentID As String, FileName As String, Overwrite As Boolean?) As Task(Of JSON_FileFolderMetadata)
@@ -60,7 +60,7 @@ Partial Public Class DClient
     End Function
 
     Public Async Function CopyFileFolder(SourceParentID As String, TargetParentID As String, FileFolderName As String, OverwriteMode As Boolean?) As Task(Of JSON_FileFolderMetadata)
-        Return Await Me.CopyFileFolder(SourceParentID, TargetParentID, FileFolderName, OverwriteMode)
+        Return Await Me.CopyFiles(SourceParentID, TargetParentID, FileFolderName, OverwriteMode)
     End Function
 
 End Class

@@ -82,7 +82,7 @@ Partial Public Class DClient
         ' This blocks the calling thread until the move ends, and any failure arrives wrapped in
         ' an AggregateException. The argument order differs from MoveFile, and the Integer nodeId
         ' becomes a String.
-        Return MoveFile(nodeId, targetNodeId, filename, Overwrite).Result
+        Return MoveFile(CStr(nodeId), targetNodeId, filename, Overwrite).Result
 
     End Function
     Async Function MoveFileCallS(node_id As String, differentStorageNodeId As Integer, newFolderName As String, Overwrite As Boolean?) As Task(Of JSON_FileMetadata) Implements IClient.MoveFile

@@ -25,8 +25,8 @@ Partial Public Class DClient
     ''' <returns>Object of JSON_FolderMetadata upon success</returns>
     Public Async Function MoveFolder(SourceFolderID As Integer, ParentFolderID As Integer, FolderName As String, Optional keepMetaData As Boolean? = Nothing) As Task(Of JSON_FolderMetadata) Implements IClient.MoveFolder
 
-        ' Folders and files use the same move request, so this only forwards to MoveFileFolder.
-        Dim ourReturn As JSON_FolderMetadata = Await MoveFileFolder(SourceFolderID, ParentFolderID, FolderName, keepMetaData)
+        ' Folders and files use the same move request, so this only forwards to MoveFolder(String, ...).
+        Dim ourReturn As JSON_FolderMetadata = Await MoveFolder(CStr(SourceFolderID), ParentFolderID, FolderName, keepMetaData)
 
         Return ourReturn
 

@@ -67,49 +67,6 @@ Partial Public Class DClient
         End Using
     End Function
 
-    Public Async Function DeleteFile(fileId As Integer) As Task(Of JSON_DeleteFile)
-        ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
-        Using client As New HttpClient()
-            client.DefaultRequestHeaders.Accept.Add(New MediaTypeWithQualityHeaderValue(""))
-            client.DefaultRequestHeaders.Add("", authToken)
-            client.DefaultRequestHeaders.UserAgent.ParseAdd("")
-            client.DefaultRequestHeaders.ConnectionClose = True
-            client.Timeout = Threading.Timeout.InfiniteTimeSpan
-            Dim request As New HttpRequestMessage()
-            request.Method = HttpMethod.Delete
-            request.RequestUri = New Uri(APIbase & "")
-            ' A single id is wrapped in a one-element list, so this sends the same request shape
-            ' as the list overload.
-            Dim body As DeleteNodesBody = New DeleteNodesBody With {.G = New List(Of Integer) From {fileId}}
-            Dim content As New StringContent(JsonConvert.SerializeObject(body), Encoding.UTF8, "")
-            request.Content = content
-            Dim response As HttpResponseMessage = Await client.SendAsync(request, HttpCompletionOption.ResponseContentRead).ConfigureAwait(False)
-            Using responseContent As HttpContent = response.Content
-                Dim json As String = Await responseContent.ReadAsStringAsync()
-                ' Only 204 No Content counts as success, and its body is not parsed. Every other
-                ' status, 200 included, ends in an exception.
-                If response.StatusCode = HttpStatusCode.NoContent Then
-                    Dim result As JSON_DeleteFile = New JSON_DeleteFile With {.Success = True}
-                    Return result
-                End If
-                ' A non-204 body that is empty or not JSON makes parsing throw before the service
-                ' exception is raised.
-                Dim errorResult As JSON_DeleteFile = JsonConvert.DeserializeObject(Of JSON_DeleteFile)(json)
-                errorResult.JSON = JToken.Parse(json)
-                errorResult.Success = False
-                Throw ExceptionCls.CreateException(errorResult._ErrorMessage, CStr(CInt(response.StatusCode)))
-            End Using
-        End Using
-    End Function
-
-    ''' <summary>
-    ''' This sends the same node-delete request as DeleteFile, with the folder id as the node id.
-    ''' </summary>
-    Public Async Function DeleteFolder(folderId As Integer) As Task(Of JSON_DeleteFile)
-        Dim result As JSON_DeleteFile = Await DeleteFile(folderId)
-        Return result
-    End Function
-
     Public Async Function DeleteRoom(roomId As Integer) As Task(Of JSON_DeleteFile)
         Dim result As JSON_DeleteFile = Await DeleteFile(roomId)
         Return result

@@ -136,6 +136,42 @@ Partial Public Class DClient
 #Region "Initialize Upload"
     Public Async Function FileUploadInit(ByVal name As String, ByVal parentID As String) As Task(Of JSON.JSON_CreateNewFolder) Implements IClient.FileUploadInit
 
+        ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
+
+        Using client As New HttpClient()
+            client.DefaultRequestHeaders.Accept.Add(New MediaTypeWithQualityHeaderValue("application/json"))
+            client.DefaultRequestHeaders.Add("X-Sds-Auth-Token", ConnectionSettings.authToken)
+            client.DefaultRequestHeaders.UserAgent.ParseAdd("PRILATEC")
+            client.DefaultRequestHeaders.ConnectionClose = True
+            client.Timeout = System.Threading.Timeout.InfiniteTimeSpan
+
+            Dim msg As New HttpRequestMessage()
+            msg.Method = HttpMethod.Post
+            msg.RequestUri = New Uri(ConnectionSettings.APIbase & "nodes/files/uploads")
+
+            Dim c As New CreateFileUploadRequest() With {
+                .name = name,
+                .parentId = parentID
+            }
+
+            msg.Content = New StringContent(JsonConvert.SerializeObject(c), Encoding.UTF8, "application/json")
+
+            Dim responsenocontent As HttpResponseMessage = Await client.SendAsync(msg, HttpCompletionOption.ResponseContentRead).ConfigureAwait(False)
+
+            ' The reply holds the upload channel (uploadId, uploadUrl, token: JSON_GetUploadLink) in JSON.
+            Using response As HttpContent = responsenocontent.Content
+                Dim jsonText As String = Await response.ReadAsStringAsync()
+                Dim cf As JSON.JSON_CreateNewFolder = JsonConvert.DeserializeObject(Of JSON.JSON_CreateNewFolder)(jsonText)
+                If responsenocontent.StatusCode = HttpStatusCode.Created Then
+                    cf.JSON = JToken.Parse(jsonText)
+                    cf.Success = True
+                    Return cf
+                Else
+                    Throw ExceptionCls.CreateException(cf._ErrorMessage, responsenocontent.StatusCode)
+                End If
+            End Using
+
+        End Using
 
     End Function
 #End Region

@@ -44,13 +44,13 @@ Partial Public Class DClient
         ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 
         Dim par As New Dictionary(Of String, String)
-        par.Add("roomId", roomID)
+        par.Add("roomId", roomID?.ToString())
         par.Add("parentName", parentName)
-        par.Add("rec", rec)
+        par.Add("rec", rec?.ToString())
         par.Add("filter", filter)
-        par.Add("offset", offset)
+        par.Add("offset", offset?.ToString())
         ' When callers don't pass a limit, at most 500 nodes come back.
-        par.Add("limit", limit)
+        par.Add("limit", limit?.ToString())
         ' The sort parameter is left out when sortBy is Nothing. With sortBy "name" and no
         ' sortDesc it becomes "name:asc".
         par.Add("sort", If(sortBy Is Nothing, Nothing, sortBy & ":" & If(sortDesc.HasValue, sortDesc.ToString(), "asc")))
@@ -400,6 +400,7 @@ Partial Public Class DClient
                                              Optional [search] As String = Nothing,
                                              Optional filter As String = Nothing,
                                              Optional offset As Integer? = Nothing) As Task(Of JSON_ListRoot) Implements IClient.FoldersGetParentId
+        Return Await RootListFiles(roomID:=parentId, rec:=rec, direction:=direction, sortDesc:=sortDesc, sortBy:=sortBy, [search]:=[search], filter:=filter, offset:=offset)
     End Function
 
 #End Region

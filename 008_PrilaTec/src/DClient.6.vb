@@ -1,7 +1,7 @@
 Imports System.Net
 Imports System.Net.Http
 Imports System.Threading
-Imports DrAutilities
+Imports PrilaTec.DrAutilities
 Imports PrilaTec.JSON
 Imports PrilaTec.Support
 Imports Newtonsoft.Json

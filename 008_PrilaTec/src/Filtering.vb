@@ -10,7 +10,7 @@ Public Class Filtering
             Get
                 ' CObj gives both branches the type Object, so any value other than both is
                 ' written by its enum member name. both becomes "type:eq:files,folders".
-                Return String.Concat("type:", DrAutilities.FormulaEnum.eq, ":", If(Me.FilesFolders = DrAutilities.FilesFoldersEnum.both, "files,folders", CObj(Me.FilesFolders)))
+                Return "type:" & DrAutilities.FormulaEnum.eq.ToString() & ":" & If(Me.FilesFolders = DrAutilities.FilesFoldersEnum.both, "files,folders", Me.FilesFolders.ToString())
             End Get
         End Property
     End Class
@@ -24,7 +24,7 @@ Public Class Filtering
                 If Permission Is Nothing Then Return Nothing
                 ' The permissions are joined with ":", so two entries give three segments
                 ' after "perm:eq:".
-                Return String.Concat("perm:", DrAutilities.FormulaEnum.eq, ":", String.Join(":", Permission))
+                Return "perm:" & DrAutilities.FormulaEnum.eq.ToString() & ":" & String.Join(":", Permission)
             End Get
         End Property
     End Class
@@ -38,7 +38,7 @@ Public Class Filtering
                 If String.IsNullOrEmpty(NameKeyword) Then Return Nothing
                 ' The operator is written by its enum member name, so eq with the keyword
                 ' "report" gives "name:eq:report".
-                Return String.Concat("name:", [Operator], ":", NameKeyword)
+                Return "name:" & [Operator].ToString() & ":" & NameKeyword
             End Get
         End Property
     End Class
@@ -61,7 +61,7 @@ Public Class Filtering
         Public ReadOnly Property FilterString() As String
             Get
                 If String.IsNullOrEmpty(NameKeyword) Then Return Nothing
-                Return String.Concat("createdBy:", [Operator], ":", NameKeyword)
+                Return "createdBy:" & [Operator].ToString() & ":" & NameKeyword
             End Get
         End Property
     End Class
@@ -76,7 +76,7 @@ Public Class Filtering
         Friend ReadOnly Property ShareAccessKeyFilter() As String
             Get
                 If String.IsNullOrEmpty(ValueKeyword) Then Return Nothing
-                Return String.Concat("key:", [Operator], ":", ValueKeyword)
+                Return "key:" & [Operator].ToString() & ":" & ValueKeyword
             End Get
         End Property
     End Class
@@ -86,7 +86,7 @@ Public Class Filtering
         Public ReadOnly Property FilterString() As String
             Get
                 If String.IsNullOrEmpty(NodeIDKeyword) Then Return Nothing
-                Return String.Concat("nodeId:", [Operator], ":", NodeIDKeyword)
+                Return "nodeId:" & [Operator].ToString() & ":" & NodeIDKeyword
             End Get
         End Property
     End Class
@@ -96,7 +96,7 @@ Public Class Filtering
         Public ReadOnly Property FilterString() As String
             Get
                 If String.IsNullOrEmpty(UserIDKeyword) Then Return Nothing
-                Return String.Concat("userId:", [Operator], ":", UserIDKeyword)
+                Return "userId:" & [Operator].ToString() & ":" & UserIDKeyword
             End Get
         End Property
     End Class
@@ -117,7 +117,7 @@ Public Class ListRootFiltering
         <System.ComponentModel.Browsable(False)>
         Public ReadOnly Property FilterString() As String
             Get
-                Return String.Concat("type:", DrAutilities.FormulaEnum.eq, ":", If(Me.FilesFolders = DrAutilities.FilesFoldersEnum.both, "files,folders", CObj(Me.FilesFolders)))
+                Return "type:" & DrAutilities.FormulaEnum.eq.ToString() & ":" & If(Me.FilesFolders = DrAutilities.FilesFoldersEnum.both, "files,folders", Me.FilesFolders.ToString())
             End Get
         End Property
     End Class
@@ -128,7 +128,7 @@ Public Class ListRootFiltering
         Public ReadOnly Property FilterString() As String
             Get
                 If Permission Is Nothing Then Return Nothing
-                Return String.Concat("perm:", DrAutilities.FormulaEnum.eq, ":", String.Join(":", Permission))
+                Return "perm:" & DrAutilities.FormulaEnum.eq.ToString() & ":" & String.Join(":", Permission)
             End Get
         End Property
     End Class
@@ -140,7 +140,7 @@ Public Class ListRootFiltering
             Get
                 If Permission Is Nothing Then Return Nothing
                 ' The output matches FilterPerm, but with the "child" field name.
-                Return String.Concat("child:", DrAutilities.FormulaEnum.eq, ":", String.Join(":", Permission))
+                Return "child:" & DrAutilities.FormulaEnum.eq.ToString() & ":" & String.Join(":", Permission)
             End Get
         End Property
     End Class
@@ -152,7 +152,7 @@ Public Class ListRootFiltering
         Public ReadOnly Property FilterString() As String
             Get
                 If String.IsNullOrEmpty(NameKeyword) Then Return Nothing
-                Return String.Concat("name:", [Operator], ":", NameKeyword)
+                Return "name:" & [Operator].ToString() & ":" & NameKeyword
             End Get
         End Property
     End Class
@@ -179,7 +179,7 @@ Public Class ListRootFiltering
         Public ReadOnly Property FilterString() As String
             Get
                 If String.IsNullOrEmpty(VersionKeyword) Then Return Nothing
-                Return String.Concat("branchVersion:", [Operator], ":", VersionKeyword)
+                Return "branchVersion:" & [Operator].ToString() & ":" & VersionKeyword
             End Get
         End Property
     End Class

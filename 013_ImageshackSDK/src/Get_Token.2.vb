@@ -9,7 +9,7 @@ Imports System.Threading
 Imports System.Threading.Tasks
 Imports ImageshackSDK.Events
 
-Public Class Get_Token
+Partial Public Class Get_Token
 
 
     Public Async Function [Get](

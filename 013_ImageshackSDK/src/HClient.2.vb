@@ -18,7 +18,7 @@ Partial Public Class HClient : Implements ImageshackSDK.IClient
     ''' used for albums.
     ''' </summary>
     Public Async Function ListAllAlbums(DesiredPage As String,
-                                        LimitResultSize As String) As Task(Of JSON.JSON_ListAllAlbums) Implements IClient.ListAllAlbums
+                                        LimitResultSize As String) As Task(Of JSON.JSON_ListAllAlbums)
         Dim httpHandler As HttpClientHandler = New HttpClientHandler()
         ' The proxy is set only when proxi.SetProxi is true, and whether it is then used follows
         ' J.SetProxi. Both flags must be true for requests to go through it. The address is the
@@ -96,7 +96,7 @@ Partial Public Class HClient : Implements ImageshackSDK.IClient
     ''' </summary>
     Public Async Function CreateAlbum(albumtitle As String,
                                       albumdescription As String,
-                                      albumprivate_pass As String) As Task(Of JSON.JSON_CreateAlbum) Implements IClient.CreateAlbum
+                                      albumprivate_pass As String) As Task(Of JSON.JSON_CreateAlbum)
         Dim httpHandler As HttpClientHandler = New HttpClientHandler()
         If proxi.SetProxi Then
 #If DEBUG Then
@@ -146,7 +146,7 @@ Partial Public Class HClient : Implements ImageshackSDK.IClient
     Public Async Function EditAlbum(albumid As String,
                                     albumtitle As String,
                                     albumdescription As String,
-                                    albumprivate_pass As String) As Task(Of JSON.JSON_EditAlbum) Implements IClient.EditAlbum
+                                    albumprivate_pass As String) As Task(Of JSON.JSON_EditAlbum)
         Dim httpHandler As HttpClientHandler = New HttpClientHandler()
         If proxi.SetProxi Then
 #If DEBUG Then
@@ -241,7 +241,7 @@ Partial Public Class HClient : Implements ImageshackSDK.IClient
     ''' <summary>
     ''' Adds one image to one album; both ids go into the path.
     ''' </summary>
-    Public Async Function AddImageToAlbum(albumid As String, imageID As String) As Task(Of JSON.JSON_AddImageToAlbum) Implements IClient.AddImageToAlbum
+    Public Async Function AddImageToAlbum(albumid As String, imageID As String) As Task(Of JSON.JSON_AddImageToAlbum)
 
         Dim httpHandler As HttpClientHandler = New HttpClientHandler()
         If proxi.SetProxi Then
@@ -291,7 +291,7 @@ Partial Public Class HClient : Implements ImageshackSDK.IClient
     ''' </summary>
     Public Async Function ListAllImages(albumid As String,
                                         pagetolist As String, ' "1"
-                                        maxResults As String) As Task(Of JSON.JSON_ListAllImages) Implements IClient.ListAllImages
+                                        maxResults As String) As Task(Of JSON.JSON_ListAllImages)
 
 
         Dim httpHandler As HttpClientHandler = New HttpClientHandler()
@@ -344,7 +344,7 @@ Partial Public Class HClient : Implements ImageshackSDK.IClient
     ''' Page and limit come from the class members PageToList and LimitResultSize, not from
     ''' arguments, so callers set them on the instance before calling.
     ''' </summary>
-    Public Async Function User_GetUserTags(username As String) As Task(Of JSON.JSON_GetUserTags) Implements IClient.User_GetUserTags
+    Public Async Function User_GetUserTags(username As String) As Task(Of JSON.JSON_GetUserTags)
 
         Dim httpHandler As HttpClientHandler = New HttpClientHandler()
         If proxi.SetProxi Then
@@ -388,7 +388,7 @@ Partial Public Class HClient : Implements ImageshackSDK.IClient
     ''' <summary>
     ''' Reads storage usage for the named user, with the same filters as the other user calls.
     ''' </summary>
-    Public Async Function GetUserUsage(username As String) As Task(Of JSON.JSON_GetUserUsage) Implements IClient.GetUserUsage
+    Public Async Function GetUserUsage(username As String) As Task(Of JSON.JSON_GetUserUsage)
         Dim httpHandler As HttpClientHandler = New HttpClientHandler()
         If proxi.SetProxi Then
 #If DEBUG Then
@@ -439,7 +439,7 @@ Partial Public Class HClient : Implements ImageshackSDK.IClient
     ''' </summary>
     Public Async Function ListMyImages(
                                         PageToList As String,
-                                        LimitResultSize As String) As Task(Of JSON.JSON_ListMyImages) Implements IClient.ListMyImages
+                                        LimitResultSize As String) As Task(Of JSON.JSON_ListMyImages)
 
         Dim httpHandler As HttpClientHandler = New HttpClientHandler()
         If proxi.SetProxi Then
@@ -485,7 +485,7 @@ Partial Public Class HClient : Implements ImageshackSDK.IClient
         End Using
     End Function
 
-    Public Async Function AddImageToAccountFromURL(imageURL As String) As Task(Of JSON.JSON_AddImageToAccountFromURL) Implements IClient.AddImageToAccountFromURL
+    Public Async Function AddImageToAccountFromURL(imageURL As String) As Task(Of JSON.JSON_AddImageToAccountFromURL)
 
         Dim httpHandler As HttpClientHandler = New HttpClientHandler()
         If proxi.SetProxi Then

@@ -33,7 +33,7 @@ Public Class ReportStatus
     Public Property Finished As Boolean
 End Class
 
-Public Class Get_Token
+Partial Public Class Get_Token
     ''' <summary>
     ''' Posts the credentials as form fields and returns the response body parsed as
     ''' JSON_Authentication. Sign-in failure arrives as data, not as an exception.
