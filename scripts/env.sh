@@ -23,9 +23,11 @@ nunit_console() {
     echo "$root/nunit.consolerunner/3.16.3/tools/nunit3-console.exe"
 }
 
-# Starts every stand-in that stubs/ holds a start script for (each prints what it exports).
+# Starts every stand-in that stubs/ holds a start script for (each prints what it exports and defines a
+# function NAME_stop); all of them are stopped when the calling script exits.
 start_standins() {
     local s
+    trap 'for f in $(compgen -A function | grep "_stop$"); do $f; done' EXIT
     for s in stubs/*/start.sh; do
         [ -f "$s" ] || continue
         # shellcheck disable=SC1090
