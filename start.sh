@@ -18,7 +18,7 @@ fi
 [ -f "$exe" ] || { echo "$which has no start yet: $exe is not built" >&2; exit 1; }
 start_standins >&2 || exit 1
 if [ -n "${DISPLAY:-}" ]; then
-    exec mono "$exe" "$@"
+    mono "$exe" "$@"
 else
-    exec xvfb-run -a -s "-screen 0 1280x1024x24" mono "$exe" "$@"
+    xvfb-run -a -s "-screen 0 1280x1024x24" mono "$exe" "$@"
 fi
