@@ -5,7 +5,7 @@ Imports System.Threading.Tasks
 Imports Newtonsoft.Json
 Imports Newtonsoft.Json.Linq
 
-Public Class ProxyCheck
+Partial Public Class ProxyCheck
 
     ''' <summary>
     ''' Esegue il check dei dati di un proxy
@@ -34,6 +34,10 @@ Public Class ProxyCheck
                             ' Keeps the whole parsed response, so fields the class does not map
                             ' can still be read.
                             rjs.JSON = JToken.Parse(rJSON)
+                            ' The proxy's details stand under a key that changes with the address:
+                            ' read the first object-valued property of the reply.
+                            Dim details = rjs.JSON.Children(Of JProperty)().FirstOrDefault(Function(p) p.Value.Type = JTokenType.Object)
+                            rjs._1852824918 = If(details Is Nothing, Nothing, details.Value.ToObject(Of SolriRio.JSON._1852824918)())
                             Return rjs
                         End Using
                     End If

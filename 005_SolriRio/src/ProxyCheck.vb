@@ -2,7 +2,7 @@ Imports System
 Imports System.Threading
 Imports System.Threading.Tasks
 
-Public Class ProxyCheck
+Partial Public Class ProxyCheck
 
 
     ''' <summary>

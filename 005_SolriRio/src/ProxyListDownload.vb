@@ -28,7 +28,7 @@ Public Class ProxyListDownload
                             Dim rJSON As String = Await content.ReadAsStringAsync
                             Dim a = New List(Of String)()
 
-                            For Each s As String In rJSON.Split(New String() {Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries)
+                            For Each s As String In rJSON.Split(New String() {vbCrLf, vbLf}, StringSplitOptions.RemoveEmptyEntries)
                                 a.Add(s)
                             Next
 

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Declares no members. It is only a type in fendaZa.
 ''' </summary>
-Public Class AppendPage
+Partial Public Class AppendPage
 
 
 End Class

@@ -12,7 +12,7 @@ Imports Newtonsoft
 ''' Shared helpers for appending content to a hosted page, with progress, proxy and cancellation
 ''' types nested inside.
 ''' </summary>
-Public Class AppendPage
+Partial Public Class AppendPage
 #Disable Warning BC40000 ' Type or member is obsolete
     Shared Async Function PUT_AppendPage(ByVal TheWebPageUrl As String,
                                   ByVal TheNewContent As Object,
@@ -34,6 +34,45 @@ Public Class AppendPage
                                                          nnRepo.TotalBytes = If(eventArgs.TotalBytes.HasValue, eventArgs.TotalBytes, 0)
                                                          ReportCls.Report(nnRepo)
                                                      End Function
+
+        Dim Handler As New HttpClientHandler()
+        If _proxi IsNot Nothing AndAlso _proxi.SetProxi = True Then
+            Handler.Proxy = New Net.WebProxy($"{_proxi.ProxiIP}:{_proxi.ProxiPort}")
+            Handler.UseProxy = True
+        End If
+        progressHandler.InnerHandler = Handler
+
+        ' The progress handler reports to ReportCls, so it joins the pipeline only when one is given.
+        Using DoWebRequest As New HttpClient(If(ReportCls Is Nothing, CType(Handler, HttpMessageHandler), progressHandler))
+            ' The password is sent as the raw Authorization value, as PUT_ReplacePage does.
+            DoWebRequest.DefaultRequestHeaders.Add("Authorization", TheAuthorityPassword)
+
+            Dim UploadContent As HttpContent
+            Select Case UploadType
+                Case SentType.file
+                    UploadContent = New StreamContent(File.OpenRead(CStr(TheNewContent)))
+                Case SentType.TXT
+                    UploadContent = New StringContent(CStr(TheNewContent), Encoding.UTF8)
+                Case SentType.Byte
+                    UploadContent = New ByteArrayContent(CType(TheNewContent, Byte()))
+                Case Else
+                    UploadContent = New StreamContent(CType(TheNewContent, Stream))
+            End Select
+
+            ' The same PUT as a replace, to the page's address with append=true: the content is added
+            ' after the page's current content.
+            Using Request As New HttpRequestMessage(HttpMethod.Put, TheWebPageUrl & "?append=true")
+                Request.Content = UploadContent
+                Using Fun As HttpResponseMessage = Await DoWebRequest.SendAsync(Request, HttpCompletionOption.ResponseHeadersRead, token).ConfigureAwait(False)
+                    ' A non-success status (a wrong password) throws HttpRequestException.
+                    Fun.EnsureSuccessStatusCode()
+                    Dim GetResult As String = Await Fun.Content.ReadAsStringAsync()
+                    Dim CSH_AppendPage = Newtonsoft.Json.JsonConvert.DeserializeObject(Of JSON.JSON_AppendPage)(GetResult)
+                    CSH_AppendPage.JSON = Newtonsoft.Json.Linq.JToken.Parse(GetResult)
+                    Return CSH_AppendPage
+                End Using
+            End Using
+        End Using
     End Function
 
     ''' <summary>

@@ -8,7 +8,7 @@ Imports Newtonsoft
 ''' Creates a page by posting its content as multipart form data. The four SentType values decide
 ''' how TheWebPageContent is read.
 ''' </summary>
-Public Class CreateNewPage
+Partial Public Class CreateNewPage
     Public Enum SentType
         file
         TXT
@@ -29,7 +29,9 @@ Public Class CreateNewPage
             ' string, the temp file path and the form file name.
             Dim TheWebPageUrlNew As String = Replace(PageAddressName.Trim, " ", "")
 
-            Dim handler = New WebRequestHandler()
+            ' Under Mono a WebRequestHandler without a proxy goes direct: it is given the system's
+            ' default proxy, as .NET Framework uses by itself.
+            Dim handler = New WebRequestHandler() With {.Proxy = WebRequest.DefaultWebProxy}
 
             If _proxi IsNot Nothing Then
                 ' The proxy is used only when SetProxi is True, and the process's default

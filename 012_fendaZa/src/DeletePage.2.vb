@@ -7,7 +7,7 @@ Imports Newtonsoft.Json
 ''' DELETE counterpart of PUT_ReplacePage, with the same buffer limit, proxy, header, status and
 ''' parsing rules.
 ''' </summary>
-Public Class DeletePage
+Partial Public Class DeletePage
 
     ''' <summary>
     ''' This Sub Is For Delete Web Pages Via the file api

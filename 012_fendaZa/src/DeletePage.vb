@@ -4,7 +4,7 @@ Imports System.Net.Http.Formatting
 Imports System.Net.Http.Handlers
 Imports System.Threading
 Imports Newtonsoft
-Public Class DeletePage
+Partial Public Class DeletePage
 
     ''' <summary>
     ''' Deletes a page with a GET request that carries the page name and its password in the query
@@ -18,7 +18,9 @@ Public Class DeletePage
             ' Spaces are removed, the same way CreateNewPage forms page names.
             Dim TheWebPageUrlNew As String = Replace(TheWebPageUrl.Trim, " ", "")
 
-            Dim handler = New WebRequestHandler()
+            ' Under Mono a WebRequestHandler without a proxy goes direct: it is given the system's
+            ' default proxy, as .NET Framework uses by itself.
+            Dim handler = New WebRequestHandler() With {.Proxy = WebRequest.DefaultWebProxy}
 
             If _proxi IsNot Nothing Then
                 If _proxi.SetProxi = True Then
@@ -60,11 +62,7 @@ Public Class DeletePage
     End Class
 End Class
 Namespace JSON
-        Public Class JSON_DeletePage
-            Public Property JSON As Newtonsoft.Json.Linq.JToken
-            Public Property status As String
-            Public Property message As String
-            Public Property error_msg As String
-            Public Property error_type As String
+        ' Its members stand in JSON/JSON_DeletePage.vb.
+        Partial Public Class JSON_DeletePage
         End Class
     End Namespace

@@ -3,7 +3,7 @@ Imports Newtonsoft.Json.Linq
 ''' <summary>
 ''' Declares no members. It is only a type in fendaZa.
 ''' </summary>
-Public Class GetPageAs
+Partial Public Class GetPageAs
 
 
 End Class

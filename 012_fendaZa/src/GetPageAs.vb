@@ -6,7 +6,7 @@ Imports System.Threading
 Imports System.IO
 Imports Newtonsoft
 
-Public Class GetPageAs
+Partial Public Class GetPageAs
 
     ''' <summary>
     ''' Downloads a page's content to FileSavePath. Unlike the other calls there is no Try, so
@@ -16,7 +16,9 @@ Public Class GetPageAs
         ' Spaces are percent-encoded here rather than removed, so the address keeps them.
         Dim TheWebPageUrlNew As String = Replace(ContentAddressURL.Trim, " ", "%20")
 
-        Dim handler = New WebRequestHandler()
+        ' Under Mono a WebRequestHandler without a proxy goes direct: it is given the system's
+        ' default proxy, as .NET Framework uses by itself.
+        Dim handler = New WebRequestHandler() With {.Proxy = WebRequest.DefaultWebProxy}
 
         If _proxi IsNot Nothing Then
             If _proxi.SetProxi = True Then

@@ -63,9 +63,10 @@ Public Class SClient
 
     Public Async Function ShortenViaTeknik(_Url As String) As Task(Of JSON_Teknik) Implements IClient.ShortenViaTeknik
 
-        ' The shortener's reply is placed into shorturl of a new object rather than returned as
-        ' is.
-        Return New JSON_Teknik With {.shorturl = Await CreateShortener(JSON_Teknik.CL(Of JSON_Teknik).CreateTask("https://t.ekn.io/shorten?url={0}", _Url))}
+        ' The short link of the reply's result is also placed into its shorturl.
+        Dim reply = Await CreateShortener(JSON_Teknik.CL(Of JSON_Teknik).CreateTask("https://t.ekn.io/shorten?url={0}", _Url))
+        If reply.result IsNot Nothing Then reply.shorturl = reply.result.shortUrl
+        Return reply
     End Function
 
     Public Async Function TwoGP(_Url As String) As Task(Of JSON_TwoGP) Implements IClient.TwoGP
@@ -104,6 +105,13 @@ Public Class SClient
     Public Async Function ShortenViaSooGd(_Url As String) As Task(Of JSON_ISGD) Implements IClient.ShortenViaSooGd
 
         Return Await CreateShortener(JSON_ISGD.CL(Of JSON_ISGD).CreateTask("https://soo.gd/create.php?format=json", _Url))
+    End Function
+
+    ''' <summary>
+    ''' Runs a request made by CL(Of T).CreateTask and gives its reply.
+    ''' </summary>
+    Private Async Function CreateShortener(Of T)(request As Task(Of T)) As Task(Of T)
+        Return Await request
     End Function
 
     Private Function Key(k As Integer) As String

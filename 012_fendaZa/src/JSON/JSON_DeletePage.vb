@@ -4,7 +4,7 @@ Namespace JSON
 ''' <summary>
 ''' Same fields as JSON_ReplacePage. DELETE_DeletePage assigns JSON after deserializing.
 ''' </summary>
-Public Class JSON_DeletePage 'Sth like Savepage
+Partial Public Class JSON_DeletePage 'Sth like Savepage
     Public Property JSON As JToken 'Result In JsON Format
     Property status As String 'true Or false
     Property message As String ' page is successfully removed Or Not

@@ -3,6 +3,7 @@ Imports Newtonsoft.Json.Linq
 
 Namespace JSON
 Public Class JSON_ISGD
+    Inherits JSON_Base
     <JsonProperty("errormessage", NullValueHandling:=NullValueHandling.Ignore)>
     Property _ErrorMessage As String
     <JsonProperty("errorcode", NullValueHandling:=NullValueHandling.Ignore)>
@@ -14,7 +15,9 @@ Public Class JSON_ISGD
 End Class
 
 Public Class JSON_Teknik
+    Inherits JSON_Base
     Property Success As Boolean
+    Property shorturl As String
     Property JSON As JToken
     Property result As Result
 End Class
@@ -25,10 +28,12 @@ Public Class Result
 End Class
 
 Public Class JSON_TwoGP
+    Inherits JSON_Base
     Property Success As Boolean
     Property JSON As JToken
     Property [error] As _Error
     Property url As String
+    Property shorturl As String
     Property target_host As String
     Property host As String
     Property stat_url As String
