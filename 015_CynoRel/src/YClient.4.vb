@@ -156,7 +156,7 @@ Partial Public Class YClient
         Using client As New HttpClient()
             client.DefaultRequestHeaders.Add("Authorization", "OAuth " & Me.authToken)
             Dim message As New HttpRequestMessage()
-            message.RequestUri = New Uri(SUP_PUT & YdXutilities.AsQueryString(props))
+            message.RequestUri = New Uri(SUP_PUT & "/publish" & YdXutilities.AsQueryString(props))
             message.Method = HttpMethod.Put
             Using response = Await client.SendAsync(message, HttpCompletionOption.ResponseContentRead).ConfigureAwait(False)
                 Using content = response.Content
@@ -213,7 +213,7 @@ Partial Public Class YClient
         Using client As New HttpClient()
             client.DefaultRequestHeaders.Add("Authorization", "OAuth " & Me.authToken)
             Dim message As New HttpRequestMessage()
-            message.RequestUri = New Uri(SUP_GET & YdXutilities.AsQueryString(props))
+            message.RequestUri = New Uri(SUP_GET & "/upload" & YdXutilities.AsQueryString(props))
             message.Method = HttpMethod.Get
             Using response = Await client.SendAsync(message, HttpCompletionOption.ResponseContentRead).ConfigureAwait(False)
                 Using content = response.Content

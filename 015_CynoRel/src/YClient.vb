@@ -30,7 +30,7 @@ Partial Public Class YClient
         Using client As New HttpClient()
             client.DefaultRequestHeaders.Add("Authorization", "OAuth " + authToken)
             Using request As New HttpRequestMessage()
-                request.RequestUri = New Uri(APIbase + "/v1/disk/resources" + YdXutilities.AsQueryString(queryString))
+                request.RequestUri = New Uri(APIbase + "/resources" + YdXutilities.AsQueryString(queryString))
                 request.Method = HttpMethod.Get
                 Using response As HttpResponseMessage = Await client.SendAsync(request, HttpCompletionOption.ResponseContentRead).ConfigureAwait(False)
                     Using content As HttpContent = response.Content

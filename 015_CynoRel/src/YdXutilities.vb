@@ -10,7 +10,7 @@ Public Class YdXutilities
    ''' <returns></returns>
     Public Shared Function AsQueryString(aParamsParam As Dictionary(Of String, String)) As String
         ' An empty dictionary yields an empty string. Example: {a: "x y", b: "1"} gives
-        ' "a=x+y&b=1".
+        ' "?a=x+y&b=1".
         Dim query As String = ""
 
         For Each kvp In aParamsParam
@@ -20,6 +20,29 @@ Public Class YdXutilities
             query = query & HttpUtility.UrlEncode(kvp.Key) & "=" & HttpUtility.UrlEncode(kvp.Value)
         Next
 
-        Return query
+        Return If(query = "", query, "?" & query)
     End Function
 End Class
+
+''' <summary>The permanently value of a delete: False moves to the trash, True erases.</summary>
+Public Enum DELType
+    [False]
+    [True]
+End Enum
+
+''' <summary>Sort keys of a listing, sent by name.</summary>
+Public Enum eFileSort
+    name
+    path
+    created
+    modified
+    size
+End Enum
+
+Public Enum SortType
+    name
+    path
+    created
+    modified
+    size
+End Enum

@@ -30,7 +30,7 @@ Partial Public Class MClient
         _postOptions.Add(C.search_all, r.yes)
         ' The Boolean? and Integer values are converted to String implicitly, which needs Option
         ' Strict Off. The defaults 1 and 100 become "1" and "100".
-        _postOptions.Add(C.recent_changes, showDetails)
+        _postOptions.Add(C.recent_changes, If(showDetails.HasValue, showDetails.ToString(), Nothing))
         _postOptions.Add(C.chunk_number, chunkNumber)
         _postOptions.Add(C.chunk_size, chunkSize)
         _postOptions.Add(C.fast_search, r.yes)
@@ -95,7 +95,7 @@ Partial Public Class MClient
         _postOptions.Add(C.query, query)
         ' When recursive is False, the key is still added, holding Nothing.
         _postOptions.Add(C.recursive, If(recursive, r.all, Nothing))
-        _postOptions.Add(C.recent_changes, showDetails)
+        _postOptions.Add(C.recent_changes, If(showDetails.HasValue, showDetails.ToString(), Nothing))
         _postOptions.Add(C.chunk_number, chunkNumber)
         _postOptions.Add(C.chunk_size, chunkSize)
         _postOptions.Add(C.fast_search, r.yes)

@@ -50,23 +50,23 @@ Partial Public Class MClient
     End Function
 
     ''' <summary>
-    ''' All URIs go in a single request as one pipe-joined string, so {"x","y"} becomes "x|y".
+    ''' All quick keys go in a single request as one comma-joined string, so {"x","y"} becomes "x,y".
     ''' </summary>
     Public Async Function TrashFiles(uri As List(Of String)) As Task(Of JSON_NoResponse) Implements IClient.TrashFiles
-        Return Await TrashFile(String.Join("|", uri))
+        Return Await TrashFile(String.Join(",", uri))
     End Function
     ''' <summary>
-    ''' The uri argument may already hold several pipe-joined URIs, as TrashFiles passes.
+    ''' The uri argument is a file's quick key, or several comma-joined, as TrashFiles passes.
     ''' </summary>
     Public Async Function TrashFile(uri As String) As Task(Of JSON_NoResponse) Implements IClient.TrashFile
         Dim query As New Dictionary(Of String, String)()
         query.Add("session_token", authToken)
         query.Add("response_format", "json")
-        query.Add("tag_name", uri)
+        query.Add("quick_key", uri)
         Dim http As New HttpClient
         Using http
             Dim msg As New HttpRequestMessage
-            msg.RequestUri = New Uri(APIbase & "" & FMutilities.AsQueryString(query))
+            msg.RequestUri = New Uri(APIbase & "file/delete.php" & FMutilities.AsQueryString(query))
             msg.Method = HttpMethod.Post
             Using response = Await http.SendAsync(msg, HttpCompletionOption.ResponseContentRead).ConfigureAwait(False)
                 Using content As HttpContent = response.Content
@@ -85,20 +85,20 @@ Partial Public Class MClient
         End Using
     End Function
     ''' <summary>
-    ''' All URIs go in a single request as one pipe-joined string, so {"x","y"} becomes "x|y".
+    ''' All quick keys go in a single request as one comma-joined string, so {"x","y"} becomes "x,y".
     ''' </summary>
     Public Async Function DeleteFiles(uri As List(Of String)) As Task(Of JSON_NoResponse) Implements IClient.DeleteFiles
-        Return Await DeleteFile(String.Join("|", uri))
+        Return Await DeleteFile(String.Join(",", uri))
     End Function
     Public Async Function DeleteFile(uri As String) As Task(Of JSON_NoResponse) Implements IClient.DeleteFile
         Dim query As New Dictionary(Of String, String)()
         query.Add("session_token", authToken)
         query.Add("response_format", "json")
-        query.Add("tag_name", uri)
+        query.Add("quick_key", uri)
         Dim http As New HttpClient
         Using http
             Dim msg As New HttpRequestMessage
-            msg.RequestUri = New Uri(APIbase & "" & FMutilities.AsQueryString(query))
+            msg.RequestUri = New Uri(APIbase & "file/purge.php" & FMutilities.AsQueryString(query))
             msg.Method = HttpMethod.Post
             Using response = Await http.SendAsync(msg, HttpCompletionOption.ResponseContentRead).ConfigureAwait(False)
                 Using content As HttpContent = response.Content

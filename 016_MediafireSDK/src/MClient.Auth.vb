@@ -148,7 +148,7 @@ Partial Public Class MClient
         }
 
         Dim post = New HttpRequestMessage With {
-            .RequestUri = New Uri(CurrentClientState.APIbase & url_folder_move & _POSTparams.AsQueryString),
+            .RequestUri = New Uri(CurrentClientState.APIbase & url_folder_trash & _POSTparams.AsQueryString),
             .Method = HttpMethod.Post
         }
 

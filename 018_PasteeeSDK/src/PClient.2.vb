@@ -52,13 +52,13 @@ Partial Public Class PClient
 
         Dim form As Dictionary(Of String, String) = New Dictionary(Of String, String)
         form.Add("page", CStr(PageNumber))
-        form.Add("key", CStr(ItemsPerPage))
+        form.Add("perpage", CStr(ItemsPerPage))
         Dim Content As FormUrlEncodedContent = New FormUrlEncodedContent(form)
         Using MemberHTTPClient As New HttpClient
             MemberHTTPClient.DefaultRequestHeaders.Add("X-Auth-Token", authToken)
 
             Dim UserReq As New HttpRequestMessage
-            UserReq.RequestUri = New Uri("https://API.Paste.ee/v1/pastes/")
+            UserReq.RequestUri = New Uri("https://API.Paste.ee/v1/pastes/?" & Await Content.ReadAsStringAsync)
 
             UserReq.Method = HttpMethod.Get
             Using Response As HttpResponseMessage = Await MemberHTTPClient.SendAsync(UserReq, HttpCompletionOption.ResponseContentRead).ConfigureAwait(False)

@@ -13,7 +13,7 @@ Imports System.Threading
 ''' Client bound to one access token; every call passes it through SetOAuth2, so no method takes a
 ''' token of its own.
 ''' </summary>
-Public Class PClient
+Partial Public Class PClient
     Implements IClient
     ''' <summary>
     ''' Selects how SubmitNewPaste reads txt: as a file path, as a MemoryStream, or as the paste
@@ -83,14 +83,14 @@ Public Class PClient
             ContentString = txt.ToString
         End If
 
-        Using MyMediaTypeFormatter As New JsonMediaTypeFormatter
-            With MyMediaTypeFormatter
-                .Indent = False
-                ' Properties that are null are left out of the JSON rather than sent as null.
-                .SerializerSettings.NullValueHandling = NullValueHandling.Ignore
-            End With
+        Dim MyMediaTypeFormatter As New JsonMediaTypeFormatter
+        With MyMediaTypeFormatter
+            .Indent = False
+            ' Properties that are null are left out of the JSON rather than sent as null.
+            .SerializerSettings.NullValueHandling = NullValueHandling.Ignore
+        End With
 
-            Using works As New WebWorks(MyMediaTypeFormatter)
+        Using works As New WebWorks(MyMediaTypeFormatter)
                 works.SetOperationName("submitNewPaste")
                 works.SetOAuth2(authToken)
                 If TheFileType = SentType.[string] Then
@@ -101,8 +101,8 @@ Public Class PClient
 
                 works.SetContentTimeOut(180)
 
-                If Nothing IsNot _proxi Then
-                    works.SetProxy(_proxi.ProxyAddress, _proxi.Username, _proxi.Password)
+                If Nothing IsNot _proxi AndAlso _proxi.SetProxi Then
+                    works.SetProxy(_proxi.ProxiIP, _proxi.ProxiPort)
                 End If
                 Dim resp As JSON_SubmitNewPaste = Nothing
                 Dim resp1 As WebWorks.ResponseBody(Of JSON_GetPaste) = Nothing
@@ -148,52 +148,6 @@ Public Class PClient
                 ' Still Nothing unless the location request succeeded and a content entry was
                 ' posted.
                 Return resp
-            End Using
-        End Using
-    End Function
-    Public Async Function UserInfo() As Task(Of JSON_UserInfo) Implements IClient.UserInfo
-        Using MyMediaTypeFormatter As New JsonMediaTypeFormatter
-            With MyMediaTypeFormatter
-                .Indent = False
-                .SerializerSettings.NullValueHandling = NullValueHandling.Ignore
-            End With
-
-            Using works As New WebWorks(MyMediaTypeFormatter)
-                works.SetOperationName("userInfo")
-                works.SetOAuth2(authToken)
-
-                works.SetContentTimeOut(30)
-
-                Dim resp As WebWorks.ResponseBody(Of JSON_UserInfo)
-                resp = Await works.GetHttpResponseBodyAsync(Of JSON_UserInfo)()
-
-                Return resp.Body
-            End Using
-        End Using
-    End Function
-    ''' <summary>
-    ''' Page and page size are sent unchanged as "page" and "per_page", defaulting to 1 and 25.
-    ''' </summary>
-    Public Async Function ListPastes(Optional ByVal PageNumber As Integer = 1, Optional ByVal ItemsPerPage As Integer = 25) As Task(Of JSON_ListPastes) Implements IClient.ListPastes
-        Using MyMediaTypeFormatter As New JsonMediaTypeFormatter
-            With MyMediaTypeFormatter
-                .Indent = False
-                .SerializerSettings.NullValueHandling = NullValueHandling.Ignore
-            End With
-
-            Using works As New WebWorks(MyMediaTypeFormatter)
-                works.SetOperationName("listPastes")
-                works.SetOAuth2(authToken)
-
-                works.SetContentTimeOut(30)
-
-                works.AddArgument("page", PageNumber)
-                works.AddArgument("per_page", ItemsPerPage)
-                Dim resp As WebWorks.ResponseBody(Of JSON_ListPastes)
-                resp = Await works.GetHttpResponseBodyAsync(Of JSON_ListPastes)()
-
-                Return resp.Body
-            End Using
         End Using
     End Function
     ''' <summary>
@@ -204,49 +158,5 @@ Public Class PClient
     End Function
     Public Async Function DownloadPaste(ByVal PasteID As String, ByVal FileSaveDir As String, ByVal FileName As String, Optional ByVal ReportCls As IProgress(Of ReportStatus) = Nothing, Optional ByVal _proxi As ProxyConfig = Nothing, Optional ByVal TimeOut As Integer = 60, Optional token As CancellationToken = Nothing) As Task Implements IClient.DownloadPaste
         Await DownOps.DownloadPaste(authToken, PasteID, FileSaveDir, FileName, ReportCls, _proxi, TimeOut, token)
-    End Function
-    Public Async Function DeletePaste(ByVal PasteID As String) As Task(Of JSON_DeletePaste) Implements IClient.DeletePaste
-        Using MyMediaTypeFormatter As New JsonMediaTypeFormatter
-            With MyMediaTypeFormatter
-                .Indent = False
-                .SerializerSettings.NullValueHandling = NullValueHandling.Ignore
-            End With
-
-            Using works As New WebWorks(MyMediaTypeFormatter)
-                works.SetOperationName("deletePaste")
-                works.SetOAuth2(authToken)
-                ' The paste id travels as the "id" argument on a DELETE request.
-                works.SetContentHttpDelete()
-                works.AddArgument("id", PasteID)
-
-                works.SetContentTimeOut(30)
-
-                Dim resp As WebWorks.ResponseBody(Of JSON_DeletePaste)
-                resp = Await works.GetHttpResponseBodyAsync(Of JSON_DeletePaste)()
-
-                Return resp.Body
-            End Using
-        End Using
-    End Function
-    Public Async Function GetSyntaxesList() As Task(Of JSON_GetSyntaxesList) Implements IClient.GetSyntaxesList
-        Using MyMediaTypeFormatter As New JsonMediaTypeFormatter
-            With MyMediaTypeFormatter
-                .Indent = False
-                .SerializerSettings.NullValueHandling = NullValueHandling.Ignore
-            End With
-
-            Using works As New WebWorks(MyMediaTypeFormatter)
-                works.SetOperationName("getSyntaxesList")
-                works.SetOAuth2(authToken)
-                works.SetContentHttpGet()
-
-                works.SetContentTimeOut(30)
-
-                Dim resp As WebWorks.ResponseBody(Of JSON_GetSyntaxesList)
-                resp = Await works.GetHttpResponseBodyAsync(Of JSON_GetSyntaxesList)()
-
-                Return resp.Body
-            End Using
-        End Using
     End Function
 End Class

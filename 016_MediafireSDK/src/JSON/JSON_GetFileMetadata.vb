@@ -3,7 +3,7 @@ Imports Newtonsoft.Json
 Namespace JSON
 Public Class JSON_GetFileMetadata
     Property JSON As Newtonsoft.Json.Linq.JToken
-    Property response As JSON_GetFolderMetadata_Response
+    Property response As JSON_JSON_GetFileMetadata_Response
 End Class
 
 ''' <summary>
