@@ -4,6 +4,8 @@
 # STANDIN_SRC (project folder), STANDIN_PORT and STANDIN_DATA may be set before; standin_stop stops it.
 STANDIN_SRC=${STANDIN_SRC:-stubs/WebServices}
 STANDIN_PORT=${STANDIN_PORT:-18080}
+# A port another program holds is passed over for the next free one.
+while (exec 3<>"/dev/tcp/127.0.0.1/$STANDIN_PORT") 2>/dev/null; do STANDIN_PORT=$((STANDIN_PORT + 1)); done
 STANDIN_DATA=${STANDIN_DATA:-$(pwd)/stubs/.work/data-$STANDIN_PORT}
 standin_stop() { [ -n "${STANDIN_PID:-}" ] && kill "$STANDIN_PID" 2>/dev/null; STANDIN_PID=; }
 standin_stop

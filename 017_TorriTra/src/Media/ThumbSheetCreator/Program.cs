@@ -25,11 +25,9 @@ namespace TorriTra.Media.ThumbSheetCreator {
 
         public static string CommonOptionsFilename {
             get {
-                // CodeBase is a URI, hence the prefix handling below.
-                string result = System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase;
+                // CodeBase is a URI; its local path is the executable's full path on every system.
+                string result = new Uri(System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase).LocalPath;
                 result = Path.Combine(Path.GetDirectoryName(result), Path.GetFileNameWithoutExtension(result) + ".ini");
-                if (result.StartsWith("file:"))
-                    result = result.Substring(6);
                 return result;
             }
         }
