@@ -9,6 +9,7 @@ install_prerequisites() {
     command -v xauth >/dev/null || need+=(xauth)
     command -v ffmpeg >/dev/null || need+=(ffmpeg)
     command -v openssl >/dev/null || need+=(openssl)
+    command -v gs >/dev/null || need+=(ghostscript)
     command -v apache2 >/dev/null || need+=(apache2)
     ldconfig -p | grep -q "libsqlite3.so.0" || need+=(libsqlite3-0)
     if [ ${#need[@]} -gt 0 ]; then

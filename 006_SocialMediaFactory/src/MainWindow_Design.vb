@@ -11,7 +11,7 @@ Partial Public Class MainWindow
         _SettingsDesign.Location = New Point(0, 0)
         ' Tab index 6 is the shortener settings page; reordering the tabs changes which page
         ' opens.
-        _SettingsDesign.Pages_TabControl.SelectTab(6)
+        _SettingsDesign.ImageTabControl1.SelectTab(6)
         _SettingsDesign.ShowDialog()
 
     End Sub
@@ -83,8 +83,9 @@ Partial Public Class MainWindow
         ' BeginInit and EndInit bracket the row adds. EndInit runs after the Try, so the pair
         ' stays matched even when loading fails.
         DirectCast(ShortenerLinks_DGV, System.ComponentModel.ISupportInitialize).BeginInit()
+        ShortenerLinks_DGV.Rows.Clear()
         Try
-            Using MyConnection As New SQLiteEasy.SQLiteConnection(Application.StartupPath & "\Settings\SMFdb.db3", True)
+            Using MyConnection As New SQLiteEasy.SQLiteConnection(TheHistory.DatabasePath(), True)
 
                 Dim getResult = MyConnection.Query(Of TheHistory)("SELECT * FROM TheHistory WHERE OutputType = ? AND InsertedDate BETWEEN ? AND ?",
                     TheHistory.Output_Type.ShortUrl, StartDate, EndDate)
