@@ -134,3 +134,70 @@ Public Class OptionsTable
     Property FileServers As FilesUploadServersEnum
     Property FileCompressBeforeUpload As Boolean
 End Class
+
+''' <summary>
+''' The stored cloud logins of Wtoolkit.db3 (row 1), one column for each member of Enums.CloudLoginsEnum.
+''' </summary>
+Public Class CloudsLogins
+    <PrimaryKeyAttribute()>
+    Property ID As Integer
+    Property DropboxToken As String
+    Property YandexToken As String
+    Property ZohoToken As String
+    Property MediafireUser As String
+    Property MediafirePass As String
+    Property PcloudUser As String
+    Property PcloudPass As String
+    Property SolnenexUser As String
+    Property SolnenexPass As String
+    Property SolnenexRoom As String
+    Property KoofrUser As String
+    Property KoofrPass As String
+    Property BoxUser As String
+    Property BoxPass As String
+    Property CloudMeUser As String
+    Property CloudMePass As String
+    Property FourSharedUser As String
+    Property FourSharedPass As String
+    Property SmartFileUser As String
+    Property SmartFilePass As String
+    Property HiDriveUser As String
+    Property HiDrivePass As String
+    Property DriveOnWebUser As String
+    Property DriveOnWebPass As String
+    Property PowerFolderUser As String
+    Property PowerFolderPass As String
+    Property OpenDriveUser As String
+    Property OpenDrivePass As String
+    Property OwnDriveUser As String
+    Property OwnDrivePass As String
+    Property MagentaCLOUDUser As String
+    Property MagentaCLOUDPass As String
+    Property StorageMadeEasyUser As String
+    Property StorageMadeEasyPass As String
+    Property MyDriveUser As String
+    Property MyDrivePass As String
+    Property SwissDiskUser As String
+    Property SwissDiskPass As String
+    Property WoelkliUser As String
+    Property WoelkliPass As String
+    Property ZaclysUser As String
+    Property ZaclysPass As String
+    Property oCloudUser As String
+    Property oCloudPass As String
+    Property FilesfmUser As String
+    Property FilesfmPass As String
+    Property PicturePushUser As String
+    Property PicturePushPass As String
+    Property TeraCloudUser As String
+    Property TeraCloudPass As String
+    Property CloudinaryCloudName As String
+    Property CloudinaryAPIKey As String
+    Property CloudinaryAPISecret As String
+    Property AllwayCloudUser As String
+    Property AllwayCloudPass As String
+    Property AllSyncUser As String
+    Property AllSyncPass As String
+    Property UpThereUser As String
+    Property UpTherePass As String
+End Class

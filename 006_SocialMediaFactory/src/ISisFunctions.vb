@@ -245,8 +245,8 @@ Namespace Global.ISisFunctions
             Dim adapters = monitor.Adapters
             Dim chosen As Integer = SocialMedia_Factory.ReadOnlySettings.RO_Seting.SpeedMeterSelectedAdapter
             Dim watched As SocialMedia_Factory.NetworkAdapter() = If(chosen >= 0 AndAlso chosen < adapters.Length, {adapters(chosen)}, adapters)
-            For Each a In watched
-                monitor.StartMonitoring(a)
+            For Each adapter In watched
+                monitor.StartMonitoring(adapter)
             Next
             Try
                 While Not cts.IsCancellationRequested

@@ -1,7 +1,7 @@
 Imports CalneLinNotifications
 Imports SQLiteEasy
 
-Public Class InsertToHistory
+Partial Public Class InsertToHistory
     ' This will insert to the history table in SM db
     Public Shared Async Function saveToHistory(type_ As String, input_ As String, output_ As String, size_ As String) As Task(Of Boolean)
         Try

@@ -1,4 +1,4 @@
-Public Class InsertToHistory
+Partial Public Class InsertToHistory
 
     ''' <summary>
     ''' Always returns True, whatever arguments are passed.

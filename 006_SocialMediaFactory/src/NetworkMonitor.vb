@@ -65,8 +65,8 @@ Public Class NetworkMonitor
             Select(Function(ni) New NetworkAdapter(ni)).ToArray()
         AddHandler _timer.Elapsed, Sub()
                                        SyncLock _watched
-                                           For Each a In _watched
-                                               a.Refresh()
+                                           For Each adapter In _watched
+                                               adapter.Refresh()
                                            Next
                                        End SyncLock
                                    End Sub

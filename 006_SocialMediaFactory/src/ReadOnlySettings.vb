@@ -4,11 +4,11 @@ Imports ShortenSDK
 Imports PrireLorBrowser
 
 Module ReadOnlySettings
-    Public Property LLGN As Enums.LatestLogin
+    Public Property LLGN As CloudsLoginAPI.Enums.LatestLogin
 
     Public Property CLoginAPI As New CloudsLoginAPI.CL(Application.StartupPath & "\Settings\CLogins.db3")
 
-    Public Property IHSDK As New CalneLinSharingSDK.HClient
+    Public Property IHSDK As New ImageshackSDK.HClient
 
     Public Property SHSDK As ShortenSDK.IClient = New ShortenSDK.SClient
 
