@@ -3,7 +3,7 @@ Imports System.Net.Http
 Imports System.Net.Http.Headers
 Imports System.Net.Http.Handlers
 
-Public Class GettingStream
+Partial Public Class GettingStream
 
     ''' <summary>
     ''' Downloads the resource with the specified URI as a memory stream.
@@ -56,7 +56,7 @@ Public Class GettingStream
 
             Else
 
-                msgHandler_Proxy = New ProgressMessageHandler(New HttpClientHandler With {.Proxy = _proxi})
+                msgHandler_Proxy = New ProgressMessageHandler(New HttpClientHandler With {.Proxy = New Net.WebProxy($"{_proxi.ProxiIP}:{_proxi.ProxiPort}")})
                 msgClient_Proxy = New Net.Http.HttpClient(msgHandler_Proxy)
                 msgClient_Proxy.Timeout = TimeSpan.FromSeconds(TimeOut)
 

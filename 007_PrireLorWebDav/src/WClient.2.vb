@@ -263,7 +263,9 @@ Partial Public Class WClient
                         Dim FSAbsoluteUri = FSPathFull.AbsoluteUri
                         Dim FSHost = FSPathFull.Host
                         Dim FSReplaceWith = "{0}:{1}@{2}:{3}"
-                        FSPathWithAuth = FSAbsoluteUri.Replace(FSHost, String.Format(FSReplaceWith, User.Replace("@", "%40"), Pass, FSPathFull.Host, "443"))
+                        ' The host and port part of the address becomes user:pass@host:port, with
+                        ' the server's own port.
+                        FSPathWithAuth = FSAbsoluteUri.Replace(FSPathFull.Authority, String.Format(FSReplaceWith, User.Replace("@", "%40"), Pass, FSPathFull.Host, FSPathFull.Port))
 
                         Dim JSONresponse = New JSON.Item
                         ' The name is the last href segment after trailing "/" are trimmed,

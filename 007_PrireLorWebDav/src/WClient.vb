@@ -6,7 +6,7 @@ Imports PrireLor.WebDav.XMLresponse
 ''' Every setting below is Shared, so all WClient instances use the server, path and credentials
 ''' from the most recent constructor call.
 ''' </summary>
-Public Class WClient
+Partial Public Class WClient
     Implements IClient
 
 
@@ -147,7 +147,8 @@ Public Class WClient
     End Function
 
     Public Async Function CreateNewFolder(DestinationFolderPathFull As String, NewFolderName As String, Optional ByVal token As System.Threading.CancellationToken = Nothing) As Task(Of Boolean) Implements IClient.CreateNewFolder
-        Return Await CreateNewFolder(DestinationFolderPathFull, NewFolderName, token)
+        ' MKCOL appends the name directly, so the folder address gets its trailing "/" here.
+        Return Await MKCOL(DestinationFolderPathFull.TrimEnd("/"c) + "/", NewFolderName)
     End Function
 
     Public Async Function RenameFile(FilesPathFull As String, NewFileName As String, Optional ByVal token As System.Threading.CancellationToken = Nothing) As Task(Of Boolean) Implements IClient.RenameFile

@@ -97,5 +97,18 @@ Public NotInheritable Class DClient
         ''' If requested, cannot download file if the file's rev (Checksum) changed, and throws an exception.
         ''' </summary>
         rev = 2
+        ''' <summary>
+        ''' The program's choice: paths in the user's Dropbox, as path.
+        ''' </summary>
+        Dropbox = path
     End Enum
+
+    ''' <summary>
+    ''' Uploads the stream as the file name in the root folder, as the program's cloud export calls
+    ''' every client. True when the service stored it.
+    ''' </summary>
+    Public Async Function Upload2Me(FileToUpload As System.IO.Stream, FileName As String, ReportCls As IProgress(Of ReportStatus), token As System.Threading.CancellationToken) As Task(Of Boolean)
+        Dim result = Await File.Upload(FileToUpload, FileName, ReportCls, token)
+        Return result IsNot Nothing AndAlso result.id IsNot Nothing
+    End Function
 End Class

@@ -5,7 +5,7 @@ Public Class GeToken
     ''' secret and redirect address with it.
     ''' </summary>
     Public Shared Async Function from_code(code As String, appKey As String, appSecret As String, redirectUri As String, Optional cancellationToken As System.Threading.CancellationToken = Nothing) As Task(Of JSON.JSON_TokenFromCode)
-        Dim method As String = "?"
+        Dim method As String = "https://api.dropboxapi.com/oauth2/token"
         ' All five values travel in the query string of a POST that has no body.
         Dim dict As New Dictionary(Of String, String) From {
         {"code", code},
@@ -17,7 +17,7 @@ Public Class GeToken
 
         Using client As New System.Net.Http.HttpClient()
             Dim request As New System.Net.Http.HttpRequestMessage()
-            request.RequestUri = New Uri(String.Concat(method, DBXutilities.AsQueryString(dict).ToLower))
+            request.RequestUri = New Uri(String.Concat(method, DBXutilities.AsQueryString(dict)))
             request.Method = System.Net.Http.HttpMethod.Post
             ' ConfigureAwait(False) avoids resuming on the caller's UI context, and the whole body
             ' is buffered before this returns.

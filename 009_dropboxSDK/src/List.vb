@@ -134,34 +134,6 @@ Partial Public Class List
       End Using
    End Function
 
-   Public Async Function ListFolderContinue(cursor As String) As Task(Of JSON_ListFolderResult)
-      Using client As New HttpClient()
-         client.DefaultRequestHeaders.Add("", "" & AccessToken)
-         client.DefaultRequestHeaders.TryAddWithoutValidation("", "")
-         Dim request As New HttpRequestMessage()
-         request.RequestUri = New Uri(ApiEndpoint.BaseUrl & "")
-         request.Method = HttpMethod.Post
-         Dim args As New ListFolderContinueArg()
-         args.G = cursor
-         Dim body As ListFolderContinueArg = args
-         Dim requestContent As New StringContent(JsonConvert.SerializeObject(body), Encoding.UTF8, "")
-         request.Content = requestContent
-         Using response As HttpResponseMessage = Await client.SendAsync(request, HttpCompletionOption.ResponseContentRead).ConfigureAwait(False)
-            Using content As HttpContent = response.Content
-               Dim result As String = Await content.ReadAsStringAsync()
-               If response.IsSuccessStatusCode Then
-                  Dim folder As JSON_ListFolderResult = JsonConvert.DeserializeObject(Of JSON_ListFolderResult)(result)
-                  folder.JSON = JToken.Parse(result)
-                  Return folder
-               End If
-               If Not result.Contains("") Then Throw ExceptionCls.CreateException(result, CStr(CInt(response.StatusCode)))
-               Dim errors As JSON_ERRORS = JsonConvert.DeserializeObject(Of JSON_ERRORS)(result)
-               Throw ExceptionCls.CreateException(errors.error_summary, errors.ErrorReason.Reason.ToString())
-            End Using
-         End Using
-      End Using
-   End Function
-
    ''' <summary>
    ''' Rewrites path according to pathMode, then sends the same arguments as ListFolder.
    ''' </summary>

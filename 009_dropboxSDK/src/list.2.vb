@@ -12,7 +12,7 @@ Partial Public Class List : Implements IList
     ''' <param name="recursive">If true, the list folder operation will be applied recursively to all subfolders and the response will contain contents of all subfolders.</param>
     ''' <returns>JSON</returns>
     ''' <remarks>More info on dropbox api https://www.dropbox.com/developers/documentation/http/documentation </remarks>
-    Public Async Function ListFolderContents(Path As String, recursive As Boolean) As Task(Of JSON.JSON_ListAllFiles)
+    Public Async Function ListFolderContents(Path As String, recursive As Boolean) As Task(Of JSON.JSON_ListAllFiles) Implements IList.ListFolderContents
         ' Each call builds and disposes its own HttpClient. The bearer token is read from
         ' Dropbox.AccessToken on every call, so a changed token applies from the next request
         ' on.
@@ -81,7 +81,7 @@ Partial Public Class List : Implements IList
                                                      Optional IncludeDeleted As Boolean = False,
                                                      Optional IncludeHasExplicitSharedMembers As Boolean = False,
                                                      Optional IncludeMountedFolders As Boolean = False,
-                                                     Optional limit As Object = Nothing) As Task(Of JSON.JSON_ListFolderResult)
+                                                     Optional limit As Object = Nothing) As Task(Of JSON.JSON_ListFolderResult) Implements IList.ListFolderContentsProgress
         ' Each call builds and disposes its own HttpClient. All listing options are sent in
         ' the JSON body, and the token is read fresh on every call.
         Using client As New HttpClient
@@ -145,7 +145,7 @@ Partial Public Class List : Implements IList
     ''' Once a cursor has been retrieved from mode https://www.dropbox.com/developers/documentation/http/documentation#files-list_folder, use this resource to continue fetching changes in the folder. The list_folder Operation differs from the /list_folder/continue operation in that /list_folder will fetch metadata about all files & folders, whereas the /list_folder/continue operation will only fetch metadata about files & folders that changed since the specified cursor.
     ''' </summary>
     ''' <param name="Cursor">The cursor </param>
-    Public Async Function ListFolderContinue(Cursor As String) As Task(Of JSON.JSON_ListFolderResult)
+    Public Async Function ListFolderContinue(Cursor As String) As Task(Of JSON.JSON_ListFolderResult) Implements IList.ListFolderContinue
         ' Only the cursor goes into the body; no path or listing options are sent with it.
         Using client As New HttpClient
 
@@ -208,7 +208,7 @@ Partial Public Class List : Implements IList
     ''' <param name="IncludeMountedFolders">If true, the results will include entries under mounted folders.</param>
     ''' <param name="limit">The maximum number of results to return per request.</param>
     Public Async Function ListFolderGetLatestCursor(folder As String, recursive As Boolean,
-                   Optional includeDeleted As Boolean = False, Optional IncludeMediaInfo As Boolean = False, Optional IncludeHasExplicitSharedMembers As Boolean = False, Optional IncludeMountedFolders As Boolean = False, Optional limit As Integer? = Nothing) As Task(Of JSON.JSON_ListFolderResult)
+                   Optional includeDeleted As Boolean = False, Optional IncludeMediaInfo As Boolean = False, Optional IncludeHasExplicitSharedMembers As Boolean = False, Optional IncludeMountedFolders As Boolean = False, Optional limit As Integer? = Nothing) As Task(Of JSON.JSON_ListFolderResult) Implements IList.ListFolderGetLatestCursor
         Using client As New HttpClient
 
             'Authorization header
@@ -295,7 +295,7 @@ Partial Public Class List : Implements IList
                                                                     Optional IncludeDeleted As Boolean = False,
                                                                     Optional IncludeHasExplicitSharedMembers As Boolean = False,
                                                                     Optional IncludeMounted As Boolean = False,
-                                                                    Optional limit As Object = Nothing) As Task(Of JSON.JSON_LatestUploadedOrModifiedIntoFolder)
+                                                                    Optional limit As Object = Nothing) As Task(Of JSON.JSON_LatestUploadedOrModifiedIntoFolder) Implements IList.ListFolder_GetLatestCursor_LatestModified
         ' Posts to list_folder/get_latest_cursor. ItemPath is first rewritten according to
         ' PathType, then sent with the other options in the JSON body.
         Using client As New HttpClient

@@ -9,7 +9,7 @@ Namespace PrireLor.ZohoDocsSDK
     ''' the parsed reply on a success status, or throws an error built from the reply and the status
     ''' code. Every method creates and disposes its own HttpClient.
     ''' </summary>
-    Public Class File
+    Partial Public Class File
         Implements IFile
 
 

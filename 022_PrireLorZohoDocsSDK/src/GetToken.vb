@@ -1,7 +1,7 @@
 Imports System.Net.Http
 
 Namespace PrireLor.ZohoDocsSDK
-Public Class GetToken
+Partial Public Class GetToken
     ''' <summary>
     ''' Форматированная ссылка на получение временого кода.
     ''' </summary>

@@ -1,7 +1,7 @@
 Imports Newtonsoft.Json
 Imports Newtonsoft.Json.Linq
 
-Namespace PrireLor.ZohoDocsSDK
+Namespace PrireLor.ZohoDocsSDK.JSON
 Public Class JSON_CopyFolder
     Public Property JSON As JToken
     Public Property response As CFOD_Response

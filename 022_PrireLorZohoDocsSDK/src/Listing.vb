@@ -161,7 +161,7 @@ Namespace PrireLor.ZohoDocsSDK
         ''' <summary>
         ''' Recently accessed files and folders
         ''' </summary>
-        Private Async Function Recent(Recently_Accessed_Files As String) As Task(Of JSON_FilesFoldersMetadata) Implements IListing.List
+        Private Async Function Recent(Recently_Accessed_Files As String) As Task(Of JSON_FilesFoldersMetadata) Implements IListing.Recent
 
             System.Net.ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12
 

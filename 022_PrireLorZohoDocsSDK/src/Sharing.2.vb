@@ -8,7 +8,7 @@ Namespace PrireLor.ZohoDocsSDK
 ''' built by ExceptionCls. No state is kept between calls except the process-wide TLS setting that
 ''' each method writes.
 ''' </summary>
-Public Class Sharing
+Partial Public Class Sharing
     Implements ISharing
     ''' <summary>
     ''' Share your folders with other users.

@@ -11,7 +11,7 @@ Imports Newtonsoft.Json.Linq
 Imports PrireLor.ZohoDocsSDK.JSON
 
 Namespace PrireLor.ZohoDocsSDK
-Public Class Sharing
+Partial Public Class Sharing
     Implements ISharing
 
     ''' <summary>

@@ -11,7 +11,7 @@ Namespace PrireLor.ZohoDocsSDK
     ''' <summary>
     ''' Tag calls on the docs API. Each method opens and disposes its own HttpClient.
     ''' </summary>
-    Public Class Tags
+    Partial Public Class Tags
         Implements ITags
 
         Async Function ListTags() As Task(Of JSON_ListTags) Implements ITags.ListTags

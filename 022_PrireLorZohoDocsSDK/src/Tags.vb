@@ -8,59 +8,8 @@ Namespace PrireLor.ZohoDocsSDK
 ''' <summary>
 ''' Tag calls on the service. Replies carry both typed fields and the raw JToken.
 ''' </summary>
-Public Class Tags
+Partial Public Class Tags
     Implements ITags
-
-    Public Async Function ListTags() As Task(Of JSON_ListTags) Implements ITags.ListTags
-        '========================================================================================
-        Dim URL_API As String = ZohoDocsSDK.ApiEndPoints.ResourceType.Tags & "/org/" & AuthCls.org_id & ZohoDocsSDK.ApiEndPoints.ListTags
-
-        Dim response = Await AuthCls.ZohoApiClient.GetAsync(URL_API)
-
-        '========================================================================================
-        Dim ZhO_Reply As JSON_ListTags
-        If response.IsSuccessStatusCode Then
-            '==================================================================
-            Dim ResRes As String = Await response.Content.ReadAsStringAsync()
-            ZhO_Reply = JsonConvert.DeserializeObject(Of JSON_ListTags)(ResRes)
-            ZhO_Reply.JSON = JToken.Parse(ResRes)
-            '==================================================================
-            Return ZhO_Reply
-
-        Else
-            ' ListTags failures surface only the HTTP reason phrase. The other tag calls report
-            ' error_description.
-            Dim e As New WebException(response.ReasonPhrase)
-            Throw e
-        End If
-    End Function
-
-    Public Async Function AddFileTag(FileID As String, TagName As String) As Task(Of JSON_AddFileTag) Implements ITags.AddFileTag
-        '====================================================================================================
-        Dim URL_API As String = ZohoDocsSDK.ApiEndPoints.ResourceType.Files & "/org/" & AuthCls.org_id & "/" & FileID & "/metadata/tags"
-
-        ' FileID goes into the path without encoding. JsonConvert.ToString quotes and escapes the
-        ' tag name, so quotes or backslashes in it keep the body valid.
-        Dim tag As String = "{""tag_name"": " & JsonConvert.ToString(TagName) & "}"
-        Dim content = New StringContent(tag, System.Text.Encoding.UTF8, "application/json")
-
-        '====================================================================================================
-        Dim response = Await AuthCls.ZohoApiClient.PostAsync(URL_API, content)
-
-        Dim ZhO_Reply As JSON_AddFileTag
-        If response.IsSuccessStatusCode Then
-            '==================================================================
-            Dim ResRes As String = Await response.Content.ReadAsStringAsync()
-            ZhO_Reply = JsonConvert.DeserializeObject(Of JSON_AddFileTag)(ResRes)
-            ZhO_Reply.JSON = JToken.Parse(ResRes)
-            '==================================================================
-            Return ZhO_Reply
-        Else
-            Dim [ErroR] As JSON_Detail_Errors = JsonConvert.DeserializeObject(Of JSON_Detail_Errors)(Await response.Content.ReadAsStringAsync())
-            Dim e As New WebException([ErroR].error_description)
-            Throw e
-        End If
-    End Function
 
     ''' <summary>
     ''' Sends all tags in one request. Two names give {"tags": [{"tag_name": "a"},{"tag_name":

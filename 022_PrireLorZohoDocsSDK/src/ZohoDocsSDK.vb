@@ -8,7 +8,7 @@ Namespace PrireLor.ZohoDocsSDK
     ''' Every method sends one request to API_URL plus an endpoint, with the access token in the
     ''' query string, and returns the parsed reply. Nothing is kept between calls.
     ''' </summary>
-    Public Class File
+    Partial Public Class File
         Implements IFile
 
 
@@ -344,9 +344,9 @@ Namespace PrireLor.ZohoDocsSDK
 
             Select Case UploadType
 
-                ' In this branch FileToUpload is handed to UploadImg together with FileName to
-                ' build the multipart body.
-                Case UploadTypes.FilePath
+                ' In this branch FileToUpload (a path or a System.IO.Stream) is handed to
+                ' UploadImg together with FileName to build the multipart body.
+                Case UploadTypes.FilePath, UploadTypes.Stream
 
                     'Content
                     PostCont = ZhOutilities.UploadImg(FileToUpload, FileName)
@@ -389,8 +389,6 @@ Namespace PrireLor.ZohoDocsSDK
 
                         Loop
                     End Using
-
-                Case UploadTypes.Stream
 
             End Select
 
@@ -645,7 +643,7 @@ Namespace PrireLor.ZohoDocsSDK
     ''' <summary>
     ''' Holds only shared functions. No instance is needed to get a token or the login address.
     ''' </summary>
-    Public Class GetToken
+    Partial Public Class GetToken
 
         ''' <summary>
         ''' Generates a new authentication token for the user (To generate an AuthToken from a Web Application use Get_GenerateAuthToken_FromBrowser) 
@@ -676,17 +674,17 @@ Namespace PrireLor.ZohoDocsSDK
             'ID Return an xml
             'Error Return a json
 
-            If Not System.Text.RegularExpressions.Regex.IsMatch(RSPNS, "(\d+)") Then
+            If Not System.Text.RegularExpressions.Regex.IsMatch(RSPNS, "AUTHTOKEN=(\w+)") Then
                 '{"response":{"error":{"Code":"Wrong Email Address.","detail":"API_INVALID_USER"}}}
                 Dim objJsonT As JSON.JSON_ERROR = JsonConvert.DeserializeObject(Of JSON.JSON_ERROR)(RSPNS)
                 ' The detail field holds the error code, for example API_INVALID_USER, rather than
                 ' the readable message.
                 Return objJsonT.response.[error].detail
             Else
-                ' If the body holds any digit, the first run of digits is returned as the token.
-                ' Otherwise the body is read as the error JSON. Callers therefore get either a
-                ' token or an error code, both as a plain string, and must tell them apart.
-                Return (System.Text.RegularExpressions.Regex.Match(RSPNS, "(\d+)").Value)
+                ' The value of the AUTHTOKEN line is the token. Otherwise the body is read as the
+                ' error JSON. Callers therefore get either a token or an error code, both as a
+                ' plain string, and must tell them apart.
+                Return (System.Text.RegularExpressions.Regex.Match(RSPNS, "AUTHTOKEN=(\w+)").Groups(1).Value)
             End If
 
 
