@@ -9,7 +9,7 @@ Public Class AnonymousFiles_Cls
     ''' the returned link and the status back into the same row.
     ''' </summary>
     Public Shared Async Function Upload_AnonymousFiles(ByVal UploaderData As DataGridViewRow) As Task
-        Dim FileFullPath As String = CStr(UploaderData.Cells("Col_file").Value)
+        Dim FileFullPath As String = CStr(UploaderData.Cells("Col_imglocation").Value)
         Dim FileFullName As String = Path.GetFileNameWithoutExtension(FileFullPath)
         Dim Client As New fendaZa.britetroClient
 
@@ -21,7 +21,7 @@ Public Class AnonymousFiles_Cls
                                   Return Result
                               End Function)
 
-        UploaderData.Cells("Col_log").Value = My.Resources.ProgressUploader_uploading
+        UploaderData.Cells("Col_status").Value = My.Resources.ProgressUploader_uploading
         ' Waits two seconds before polling so the worker has time to set UploadStarted.
         Await Tasks.Task.Delay(2000)
 AA1:
@@ -44,24 +44,26 @@ AA1:
 
         ' A completed task returns its Result without blocking.
         If UploadTask.IsCompleted = True Then
-            UploaderData.Cells("Col_Link").Value = UploadTask.Result
-            UploaderData.Cells("Col_log").Value = My.Resources.ProgressUploader_Finished
+            UploaderData.Cells("Col_output").Value = UploadTask.Result
+            UploaderData.Cells("Col_status").Value = My.Resources.ProgressUploader_Finished
         Else
             Dim infiny As Boolean = True
             While infiny = True
 
                 If Client.IsBusy = False Then
-                    UploaderData.Cells("Col_Link").Value = UploadTask.Result
-                    UploaderData.Cells("Col_log").Value = My.Resources.ProgressUploader_Finished
+                    UploaderData.Cells("Col_output").Value = UploadTask.Result
+                    UploaderData.Cells("Col_status").Value = My.Resources.ProgressUploader_Finished
                     Exit While
                 Else
-                    ' A set StartFILEUploadCls.ForcEcancel disposes the client and leaves Col_Link
-                    ' unchanged.
+                    ' A set StartFILEUploadCls.ForcEcancel leaves the loop (the client is disposed
+                    ' below), marks the row failed and leaves Col_output unchanged.
                     If StartFILEUploadCls.ForcEcancel = True Then
-                        Client.Dispose()
+                        UploaderData.Cells("Col_status").Value = My.Resources.ProgressUploader_Failed
                         Exit While
                     Else
-                        ' Goes back to AA1 to check completion again.
+                        ' Waits half a second, so the form stays responsive, then goes back to AA1
+                        ' to check completion again.
+                        Await Task.Delay(500)
                         GoTo AA1
                     End If
                 End If

@@ -75,126 +75,91 @@ Partial Public Class _CloudsLogins
         End If
     End Sub
 
-    Private Sub B_UpThere_Click(sender As Object, e As MouseEventArgs) Handles B_UpThere.Click, P_UpThere.HeaderClick
+    Private Sub B_UpThere_Click(sender As Object, e As EventArgs) Handles B_UpThere.Click, P_UpThere.HeaderClick
 
     End Sub
-    Private Sub B_AllSync_Click(sender As Object, e As MouseEventArgs) Handles B_AllSync.Click
+    Private Sub B_AllwayCloud_Click(sender As Object, e As EventArgs) Handles B_AllwayCloud.Click, P_AllwayCloud.HeaderClick
     End Sub
-    Private Sub B_AllwayCloud_Click(sender As Object, e As MouseEventArgs) Handles B_AllwayCloud.Click, P_AllwayCloud.HeaderClick
-    End Sub
-    Private Sub B_Cloudinary_Click(sender As Object, e As MouseEventArgs) Handles B_Cloudinary.Click, P_Cloudinary.HeaderClick
-
-    End Sub
-
-
-    Private Sub B_TeraCloud_Click(sender As Object, e As MouseEventArgs) Handles B_TeraCloud.Click
-
-    End Sub
-
-
-    Private Sub B_PicturePush_Click(sender As Object, e As MouseEventArgs) Handles B_PicturePush.Click, P_PicturePush.HeaderClick
-
-    End Sub
-
-    Private Sub B_Filesfm_Click(sender As Object, e As MouseEventArgs) Handles B_Filesfm.Click, P_Filesfm.HeaderClick
-
+    Private Sub B_Cloudinary_Click(sender As Object, e As EventArgs) Handles B_Cloudinary.Click, P_Cloudinary.HeaderClick
+        If String.IsNullOrEmpty(T_Cloudinary_CloudName.Text) OrElse String.IsNullOrEmpty(T_Cloudinary_APIKey.Text) OrElse String.IsNullOrEmpty(T_Cloudinary_APISecret.Text) Then
+            MsgBox("Insert username and passord")
+            P_Cloudinary.Expanded = True
+            Exit Sub
+        End If
+        Dim form As New _CloudExplorer With {.GrandRoot = New CloudItemNode With {.Text = "Home", ._Name = "Home", ._Path = String.Empty, ._FileOrFolder = CloudItemNode.TyPe.Root},
+                                             .cld = New CloudinarySDK.CClient(T_Cloudinary_CloudName.Text, T_Cloudinary_APIKey.Text, T_Cloudinary_APISecret.Text),
+                                             .Cloudused = ExportToCloud_Cls.CloudNameEnum.Cloudinary,
+                                             ._GetOnlyTypes = _GetOnlyTypes}
+        If form.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ImagesStreamList = form.imgesStreamLst
+            DialogResult = Windows.Forms.DialogResult.OK
+        Else
+            DialogResult = Windows.Forms.DialogResult.Cancel
+        End If
     End Sub
 
-    Private Sub B_oCloud_Click(sender As Object, e As MouseEventArgs) Handles B_oCloud.Click, P_oCloud.HeaderClick
+    Private Sub B_Solnenex_Click(sender As Object, e As EventArgs) Handles B_Solnenex.Click, P_Solnenex.HeaderClick
 
     End Sub
 
-    Private Sub B_Zaclys_Click(sender As Object, e As MouseEventArgs) Handles B_Zaclys.Click, P_Zaclys.HeaderClick
+    Private Sub B_Zoho_Click(sender As Object, e As EventArgs) Handles B_Zoho.Click, P_Zoho.HeaderClick
+        If String.IsNullOrEmpty(T_Zoho_Token.Text) Then
+            MsgBox("Insert username and passord")
+            P_Zoho.Expanded = True
+            Exit Sub
+        End If
+        Dim form As New _CloudExplorer With {.GrandRoot = New CloudItemNode With {.Text = "Home", ._Name = "Home", ._ID = String.Empty, ._FileOrFolder = CloudItemNode.TyPe.Root},
+                                             .zho = New PrireLor.ZohoDocsSDK.ZClient(T_Zoho_Token.Text),
+                                             .Cloudused = ExportToCloud_Cls.CloudNameEnum.Zoho,
+                                             ._GetOnlyTypes = _GetOnlyTypes}
+        If form.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ImagesStreamList = form.imgesStreamLst
+            DialogResult = Windows.Forms.DialogResult.OK
+        Else
+            DialogResult = Windows.Forms.DialogResult.Cancel
+        End If
+    End Sub
 
+    Private Sub B_Yandex_Click(sender As Object, e As EventArgs) Handles B_Yandex.Click, P_Yandex.HeaderClick
+        If String.IsNullOrEmpty(T_Yandex_Token.Text) Then
+            MsgBox("Insert username and passord")
+            P_Yandex.Expanded = True
+            Exit Sub
+        End If
+        Dim form As New _CloudExplorer With {.GrandRoot = New CloudItemNode With {.Text = "Home", ._Name = "Home", ._Path = "/", ._ID = CStr(0), ._FileOrFolder = CloudItemNode.TyPe.Root},
+                                             .ydx = New CynoRel.YClient(T_Yandex_Token.Text, CynoRel.YClient.DestinationType.Yandex),
+                                             .Cloudused = ExportToCloud_Cls.CloudNameEnum.Yandex,
+                                             ._GetOnlyTypes = _GetOnlyTypes}
+        If form.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ImagesStreamList = form.imgesStreamLst
+            DialogResult = Windows.Forms.DialogResult.OK
+        Else
+            DialogResult = Windows.Forms.DialogResult.Cancel
+        End If
     End Sub
 
 
-
-
-    Private Sub B_Woelkli_Click(sender As Object, e As MouseEventArgs) Handles B_Woelkli.Click, P_Woelkli.HeaderClick
-
-    End Sub
-
-    Private Sub B_SwissDisk_Click(sender As Object, e As MouseEventArgs) Handles B_SwissDisk.Click, P_SwissDisk.HeaderClick
-
-    End Sub
-
-    Private Sub B_MyDrive_Click(sender As Object, e As MouseEventArgs) Handles B_MyDrive.Click, P_MyDrive.HeaderClick
-
-    End Sub
-
-    Private Sub B_StorageMadeEasy_Click(sender As Object, e As MouseEventArgs) Handles B_StorageMadeEasy.Click, P_StorageMadeEasy.HeaderClick
-
-    End Sub
-
-    Private Sub B_MagentaCLOUD_Click(sender As Object, e As MouseEventArgs) Handles B_MagentaCLOUD.Click, P_MagentaCLOUD.HeaderClick
-
-    End Sub
-
-    Private Sub B_OwnDrive_Click(sender As Object, e As MouseEventArgs) Handles B_OwnDrive.Click, P_OwnDrive.HeaderClick
-
-    End Sub
-
-    Private Sub B_OpenDrive_Click(sender As Object, e As MouseEventArgs) Handles B_OpenDrive.Click, P_OpenDrive.HeaderClick
-
-    End Sub
-
-    Private Sub B_PowerFolder_Click(sender As Object, e As MouseEventArgs) Handles B_PowerFolder.Click, P_PowerFolder.HeaderClick
-
-    End Sub
-
-    Private Sub B_DriveOnWeb_Click(sender As Object, e As MouseEventArgs) Handles B_DriveOnWeb.Click, P_DriveOnWeb.HeaderClick
-
-    End Sub
-
-    Private Sub B_HiDrive_Click(sender As Object, e As MouseEventArgs) Handles B_HiDrive.Click, P_HiDrive.HeaderClick
-
-    End Sub
-
-    Private Sub B_SmartFile_Click(sender As Object, e As MouseEventArgs) Handles B_SmartFile.Click, P_SmartFile.HeaderClick
-
-    End Sub
-
-    Private Sub B_4Shared_Click(sender As Object, e As MouseEventArgs) Handles B_4Shared.Click, P_4Shared.HeaderClick
-
-    End Sub
-
-    Private Sub B_CloudMe_Click(sender As Object, e As MouseEventArgs) Handles B_CloudMe.Click, P_CloudMe.HeaderClick
-
-    End Sub
-
-    Private Sub B_Koofr_Click(sender As Object, e As MouseEventArgs) Handles B_Koofr.Click, P_Koofr.HeaderClick
-
-    End Sub
-
-    Private Sub B_Box_Click(sender As Object, e As MouseEventArgs) Handles B_Box.Click, P_Box.HeaderClick
-
-    End Sub
-
-    Private Sub B_Solnenex_Click(sender As Object, e As MouseEventArgs) Handles B_Solnenex.Click, P_Solnenex.HeaderClick
-
-    End Sub
-
-    Private Sub B_pCloud_Click(sender As Object, e As MouseEventArgs) Handles B_pCloud.Click, P_pCloud.HeaderClick
-
-    End Sub
-
-    Private Sub B_Zoho_Click(sender As Object, e As MouseEventArgs) Handles B_Zoho.Click, P_Zoho.HeaderClick
-
-    End Sub
-
-    Private Sub B_Yandex_Click(sender As Object, e As MouseEventArgs) Handles B_Yandex.Click, P_Yandex.HeaderClick
+    Private Sub B_Mediafire_Click(sender As Object, e As EventArgs) Handles B_Mediafire.Click, P_Mediafire.HeaderClick
 
     End Sub
 
 
-    Private Sub B_Mediafire_Click(sender As Object, e As MouseEventArgs) Handles B_Mediafire.Click, P_Mediafire.HeaderClick
-
-    End Sub
-
-
-    Private Sub B_Dropbox_Click(sender As Object, e As MouseEventArgs) Handles B_Dropbox.Click, P_Dropbox.HeaderClick
-
+    Private Sub B_Dropbox_Click(sender As Object, e As EventArgs) Handles B_Dropbox.Click, P_Dropbox.HeaderClick
+        If String.IsNullOrEmpty(T_Dropbox_Token.Text) Then
+            MsgBox("Insert username and passord")
+            P_Dropbox.Expanded = True
+            Exit Sub
+        End If
+        Dim form As New _CloudExplorer With {.GrandRoot = New CloudItemNode With {.Text = "Home", ._Name = "Home", ._Path = String.Empty, ._FileOrFolder = CloudItemNode.TyPe.Root},
+                                             .dbx = New dropboxSDK.DClient(T_Dropbox_Token.Text, dropboxSDK.DClient.DestinationType.Dropbox),
+                                             .Cloudused = ExportToCloud_Cls.CloudNameEnum.Dropbox,
+                                             ._GetOnlyTypes = _GetOnlyTypes}
+        If form.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ImagesStreamList = form.imgesStreamLst
+            DialogResult = Windows.Forms.DialogResult.OK
+        Else
+            DialogResult = Windows.Forms.DialogResult.Cancel
+        End If
     End Sub
 
 End Class

@@ -1,5 +1,6 @@
 ''' <summary>
-''' A row of the archive explorer: one file of the archive, shown by its path inside the archive.
+''' A row of the archive explorer: one file of the archive, shown by its name under the node of its
+''' folder.
 ''' </summary>
 Public Class CompressFileNode
     Inherits WinControls.ListView.TreeListNode
@@ -14,6 +15,6 @@ Public Class CompressFileNode
         _Index = FileInfo.Index
         _FileName = FileInfo.FileName
         _Size = FileInfo.Size
-        Text = FileInfo.FileName
+        Text = FileInfo.FileName.Split("\"c).Last()
     End Sub
 End Class

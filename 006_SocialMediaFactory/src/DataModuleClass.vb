@@ -3,18 +3,43 @@ Imports SQLiteEasy
 
 Class SettingModule
 
+    ''' <summary>
+    ''' The path of a file in the Settings folder beside the executable (made when missing). Built
+    ''' with Path.Combine: native SQLite takes the path as it is.
+    ''' </summary>
+    Public Shared Function SettingsFile(FileName As String) As String
+        Return IO.Path.Combine(IO.Directory.CreateDirectory(IO.Path.Combine(Application.StartupPath, "Settings")).FullName, FileName)
+    End Function
+
+    ''' <summary>
+    ''' Row 1 of T in Settings\FileName; the file, T's table and row 1 (NewRow) are made when missing.
+    ''' </summary>
+    Private Shared Function Row1(Of T As New)(FileName As String, NewRow As T) As T
+        Dim db = New SQLiteAsyncConnection(SettingsFile(FileName), True)
+        db.CreateTableAsync(Of T)().Wait()
+        Dim row As T = db.FindAsync(Of T)(1).Result
+        If row Is Nothing Then db.InsertAsync(NewRow).Wait() : row = NewRow
+        Return row
+    End Function
+
+    ''' <summary>
+    ''' The logins store, Settings\CLogins.db3, made with its table when missing.
+    ''' </summary>
+    Public Shared Function TheCLogins_DB() As CloudsLoginAPI.CL
+        Dim api As New CloudsLoginAPI.CL(SettingsFile("CLogins.db3"))
+        Task.Run(Function() api.CreateDB()).Wait()
+        Return api
+    End Function
+
     Private _TheSettings_DB As OptionsTable
 
     ''' <summary>
-    ''' Each read opens a new connection and blocks on .Result until row 1 is loaded, so every
-    ''' access re-reads the file and the backing field is only the latest copy.
+    ''' Each read opens a new connection and blocks until row 1 is loaded, so every access re-reads
+    ''' the file and the backing field is only the latest copy.
     ''' </summary>
     Public ReadOnly Property TheSettings_DB As OptionsTable
         Get
-            ' The path depends on Application.StartupPath, so the Settings folder must sit beside
-            ' the executable.
-            Dim db = New SQLiteAsyncConnection(Application.StartupPath & "\Settings\Wtoolkit.db3", True, Nothing)
-            _TheSettings_DB = db.GetAsync(Of OptionsTable)(1).Result
+            _TheSettings_DB = Row1("Wtoolkit.db3", New OptionsTable With {.ID = 1})
             Return _TheSettings_DB
         End Get
     End Property
@@ -27,8 +52,7 @@ Class SettingModule
     ''' </summary>
     Public ReadOnly Property TheCloudsLogins_DB As CloudsLogins
         Get
-            Dim db = New SQLiteAsyncConnection(Application.StartupPath & "\Settings\Wtoolkit.db3", True, Nothing)
-            _TheCloudsLogins_DB = db.GetAsync(Of CloudsLogins)(1).Result
+            _TheCloudsLogins_DB = Row1("Wtoolkit.db3", New CloudsLogins With {.ID = 1})
             Return _TheCloudsLogins_DB
         End Get
     End Property
@@ -40,8 +64,7 @@ Class SettingModule
     ''' </summary>
     Public ReadOnly Property TheManipulationSettings_DB As ImageManipulationCls
         Get
-            Dim db = New SQLiteAsyncConnection(Application.StartupPath & "\Settings\ImageManipulation.db3", True, Nothing)
-            _TheManipulationSettings_DB = db.GetAsync(Of ImageManipulationCls)(1).Result
+            _TheManipulationSettings_DB = Row1("ImageManipulation.db3", New ImageManipulationCls With {.ID = 1})
             Return _TheManipulationSettings_DB
         End Get
     End Property
@@ -133,6 +156,9 @@ Public Class OptionsTable
 
     Property FileServers As FilesUploadServersEnum
     Property FileCompressBeforeUpload As Boolean
+
+    Property LastSelectedCloudIteminTslListbox11 As Integer
+    Property ShortenLinksOnStartUp_Of_NewImages As Boolean
 End Class
 
 ''' <summary>

@@ -152,6 +152,9 @@ Public Class Enums
         ShortenEnabled
         ShortenServers
         FileCompressBeforeUpload
+        RebrandlyAPIKey
+        TinyCCAPIKEY
+        TinyCCLoginName
     End Enum
 
     ''' <summary>
@@ -248,6 +251,16 @@ Public Class Enums
         CasImages
         ZupImages
         Gyazo
+        PictureNew
+        VIP_Images
+        FastPic
+        ImageCurl
+        TurboImage
+        FileSave
+        LoadFreeImage
+        LinkPic
+        StupidChan
+        Tnfox
     End Enum
 
     Enum Html2PdfServersEnum

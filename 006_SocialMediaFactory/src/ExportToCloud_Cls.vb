@@ -1,5 +1,5 @@
 Imports System.Threading
-Imports A = AllwayCloudSDK
+Imports AC = AllwayCloudSDK
 Imports B = fendaZa
 Imports CLD = CloudinarySDK
 Imports D = dropboxSDK
@@ -24,12 +24,12 @@ Partial Public Class ExportToCloud_Cls
     Public Shared Async Function AllwayCloud_Export(ByVal StreamToUpload As System.IO.Stream, Flename As String, ReportCls As IProgress(Of ReportStatus), _Token As CancellationToken) As Task(Of Boolean)
         ' The token is read from settings at call time and passed on without any check, so a
         ' missing value goes straight to the client.
-        Dim CClient As New A.ACClient(ReadOnlySettings.LLGN.AllwayCloud_Token)
+        Dim CClient As New AC.ACClient(ReadOnlySettings.LLGN.AllwayCloud_Token)
         ' Progress(Of T) captures the SynchronizationContext of the thread that creates it and
         ' posts each report there. When Export is awaited from the UI thread, ReportCls is
         ' therefore called on the UI thread. Because posting is asynchronous, the last reports can
         ' arrive after the task returned below has already completed.
-        Dim c As IProgress(Of A.ReportStatus) = New Progress(Of A.ReportStatus)(Sub(d)
+        Dim c As IProgress(Of AC.ReportStatus) = New Progress(Of AC.ReportStatus)(Sub(d)
                                                                                      ' Only five fields are copied from the SDK status
                                                                                      ' into the application's ReportStatus. Finished is
                                                                                      ' always False, so completion has to be signalled by
@@ -264,7 +264,7 @@ Partial Public Class ExportToCloud_Cls
     Public Shared Async Function Gett_Export(ByVal StreamToUpload As System.IO.Stream, Flename As String, ReportCls As IProgress(Of ReportStatus), _Token As CancellationToken) As Task(Of Boolean)
         ' Gett credentials are read at call time and passed without a check.
         Dim CClient As New G.GClient(ReadOnlySettings.LLGN.Gett_Username, ReadOnlySettings.LLGN.Gett_Password)
-        Dim c As IProgress(Of U.ReportStatus) = New Progress(Of U.ReportStatus)(Sub(d)
+        Dim c As IProgress(Of G.ReportStatus) = New Progress(Of G.ReportStatus)(Sub(d)
                                                                                     Dim prik As New ReportStatus With {.Finished = False, _
                                                                                                     .ProgressPercentage = d.ProgressPercentage, _
                                                                                                     .TextStatus = d.TextStatus, _
@@ -286,9 +286,9 @@ Partial Public Class ExportToCloud_Cls
     ''' <returns>Boolean.</returns>
     Public Shared Async Function Export(ByVal StreamToUpload As System.IO.Stream, Filename As String, CloudName As CloudNameEnum,
                                                  ReportCls As IProgress(Of ReportStatus), _Token As CancellationToken) As Task(Of Boolean)
-        ' There is no Case Else. AllSync, and any value outside the listed cases, reaches End
-        ' Select, and the task completes with False, the default for Boolean. The caller sees the
-        ' same result as a failed upload.
+        ' There is no Case Else. A value outside the listed cases reaches End Select, and the task
+        ' completes with False, the default for Boolean. The caller sees the same result as a
+        ' failed upload.
         Select Case CloudName
             Case = CloudNameEnum.Dropbox
                 Return Await Dropbox_Export(StreamToUpload, Filename, ReportCls, _Token)
@@ -311,7 +311,8 @@ Partial Public Class ExportToCloud_Cls
             Case CloudNameEnum.Box, CloudNameEnum.CloudMe, CloudNameEnum.DriveOnWeb, CloudNameEnum.FourShared, CloudNameEnum.HiDrive,
                  CloudNameEnum.Koofr, CloudNameEnum.MagentaCLOUD, CloudNameEnum.MyDrive, CloudNameEnum.OpenDrive, CloudNameEnum.OwnDrive,
                  CloudNameEnum.PowerFolder, CloudNameEnum.SmartFile, CloudNameEnum.StorageMadeEasy, CloudNameEnum.SwissDisk, CloudNameEnum.Woelkli,
-                 CloudNameEnum.Zaclys, CloudNameEnum.oCloud, CloudNameEnum.Filesfm, CloudNameEnum.PicturePush, CloudNameEnum.TeraCloud, CloudNameEnum.pCloud
+                 CloudNameEnum.Zaclys, CloudNameEnum.oCloud, CloudNameEnum.Filesfm, CloudNameEnum.PicturePush, CloudNameEnum.TeraCloud, CloudNameEnum.pCloud,
+                 CloudNameEnum.AllSync
                 Return Await Dav_Export(CloudName, StreamToUpload, Filename, ReportCls, _Token)
             Case CloudNameEnum.Hostr
                 Return Await Hostr_Export(StreamToUpload, Filename, ReportCls, _Token)
@@ -459,18 +460,83 @@ Partial Public Class ExportToCloud_Cls
         Return Nothing
     End Function
 
+    ''' <summary>
+    ''' Opens the explorer on the WebDAV cloud with its stored login; Nothing unless it closes with OK.
+    ''' </summary>
     Public Shared Async Function Dav_Import(Cloud As CloudNameEnum, _GetOnlyTypes As _CloudExplorer.GetOnlyTypes) As Task(Of List(Of _CloudExplorer.TheCloudImage))
-        If _GetOnlyTypes = _CloudExplorer.GetOnlyTypes.OnlyMedia = True Then Return Nothing
-        Return Await Task.Run(Function()
-                                  Return New List(Of _CloudExplorer.TheCloudImage)
-                              End Function)
+        Dim oForm As New _CloudExplorer With {.dav = Await GetProvider(Cloud),
+                                            .Cloudused = Cloud,
+                                            ._GetOnlyTypes = _GetOnlyTypes}
+        oForm.GrandRoot = New CloudItemNode With {.Text = "Home", ._Name = "Home", ._Path = DD.WClient.DAVbase, ._PathPart = DD.WClient.BasePath, ._FileOrFolder = CloudItemNode.TyPe.Root}
+        If oForm.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Return oForm.imgesStreamLst
+        End If
+        Return Nothing
     End Function
 
+    ''' <summary>
+    ''' Imports from the cloud its caller names, through that cloud's own import.
+    ''' </summary>
     Public Shared Async Function Import(Cloud As CloudNameEnum, _GetOnlyTypes As _CloudExplorer.GetOnlyTypes) As Task(Of List(Of _CloudExplorer.TheCloudImage))
-        If _GetOnlyTypes = _CloudExplorer.GetOnlyTypes.OnlyMedia = True Then Return Nothing
-        Return Await Task.Run(Function()
-                                  Return New List(Of _CloudExplorer.TheCloudImage)
-                              End Function)
+        Select Case Cloud
+            Case CloudNameEnum.Dropbox
+                Return Dropbox_Import(_GetOnlyTypes)
+            Case CloudNameEnum.Yandex
+                Return Yandex_Import(_GetOnlyTypes)
+            Case CloudNameEnum.Zoho
+                Return Zoho_Import(_GetOnlyTypes)
+            Case CloudNameEnum.Cloudinary
+                Return Cloudinary_Import(_GetOnlyTypes)
+            Case CloudNameEnum.Mediafire
+                Return Await Mediafire_Import(_GetOnlyTypes)
+            Case CloudNameEnum.Solnenex
+                Return Await Solnenex_Import(_GetOnlyTypes)
+            Case CloudNameEnum.AllwayCloud
+                Return Await AllwayCloud_Import(_GetOnlyTypes)
+            Case CloudNameEnum.UpThere
+                Return Await UpThere_Import(_GetOnlyTypes)
+            Case CloudNameEnum.Box, CloudNameEnum.CloudMe, CloudNameEnum.DriveOnWeb, CloudNameEnum.FourShared, CloudNameEnum.HiDrive,
+                 CloudNameEnum.Koofr, CloudNameEnum.MagentaCLOUD, CloudNameEnum.MyDrive, CloudNameEnum.OpenDrive, CloudNameEnum.OwnDrive,
+                 CloudNameEnum.PowerFolder, CloudNameEnum.SmartFile, CloudNameEnum.StorageMadeEasy, CloudNameEnum.SwissDisk, CloudNameEnum.Woelkli,
+                 CloudNameEnum.Zaclys, CloudNameEnum.oCloud, CloudNameEnum.Filesfm, CloudNameEnum.PicturePush, CloudNameEnum.TeraCloud, CloudNameEnum.pCloud,
+                 CloudNameEnum.AllSync
+                Return Await Dav_Import(Cloud, _GetOnlyTypes)
+        End Select
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' The WebDAV client of the cloud, with the login stored for it.
+    ''' </summary>
+    Private Shared Function GetProvider(Cloud As CloudNameEnum) As Task(Of DD.IClient)
+        Dim L As CloudsLoginAPI.Enums.LatestLogin = ReadOnlySettings.LLGN
+        Dim user As String = Nothing, pass As String = Nothing
+        Select Case Cloud
+            Case CloudNameEnum.Box : user = L.Box_User : pass = L.Box_Pass
+            Case CloudNameEnum.CloudMe : user = L.CloudMe_User : pass = L.CloudMe_Pass
+            Case CloudNameEnum.DriveOnWeb : user = L.DriveOnWeb_User : pass = L.DriveOnWeb_Pass
+            Case CloudNameEnum.FourShared : user = L.FourShared_User : pass = L.FourShared_Pass
+            Case CloudNameEnum.HiDrive : user = L.HiDrive_User : pass = L.HiDrive_Pass
+            Case CloudNameEnum.Koofr : user = L.Koofer_User : pass = L.Koofer_Pass
+            Case CloudNameEnum.MagentaCLOUD : user = L.MagentaCLOUD_User : pass = L.MagentaCLOUD_Pass
+            Case CloudNameEnum.MyDrive : user = L.MyDrive_User : pass = L.MyDrive_Pass
+            Case CloudNameEnum.OpenDrive : user = L.OpenDrive_User : pass = L.OpenDrive_Pass
+            Case CloudNameEnum.OwnDrive : user = L.OwnDrive_User : pass = L.OwnDrive_Pass
+            Case CloudNameEnum.PowerFolder : user = L.PowerFolder_User : pass = L.PowerFolder_Pass
+            Case CloudNameEnum.SmartFile : user = L.SmartFile_User : pass = L.SmartFile_Pass
+            Case CloudNameEnum.StorageMadeEasy : user = L.StorageMadeEasy_User : pass = L.StorageMadeEasy_Pass
+            Case CloudNameEnum.SwissDisk : user = L.SwissDisk_User : pass = L.SwissDisk_Pass
+            Case CloudNameEnum.Woelkli : user = L.Woelkli_User : pass = L.Woelkli_Pass
+            Case CloudNameEnum.Zaclys : user = L.Zaclys_User : pass = L.Zaclys_Pass
+            Case CloudNameEnum.oCloud : user = L.oCloud_User : pass = L.oCloud_Pass
+            Case CloudNameEnum.Filesfm : user = L.FilesFM_User : pass = L.FilesFM_Pass
+            Case CloudNameEnum.PicturePush : user = L.PicturePush_User : pass = L.PicturePush_Pass
+            Case CloudNameEnum.TeraCloud : user = L.TeraCloud_User : pass = L.TeraCloud_Pass
+            Case CloudNameEnum.pCloud : user = L.pCloud_User : pass = L.pCloud_Pass
+            Case CloudNameEnum.AllSync : user = L.AllSync_User : pass = L.AllSync_Pass
+        End Select
+        Dim provider As DD.CloudDav.ProvidersNameEnum = CType([Enum].Parse(GetType(DD.CloudDav.ProvidersNameEnum), Cloud.ToString()), DD.CloudDav.ProvidersNameEnum)
+        Return Task.FromResult(DD.CloudDav.GetProvider(provider, user, pass))
     End Function
 
 #End Region
@@ -478,8 +544,7 @@ Partial Public Class ExportToCloud_Cls
     ''' <summary>
     ''' Members take implicit values from 0 in declaration order, for example Dropbox = 0, pCloud =
     ''' 4 and Gett = 32. Inserting or reordering members changes the number of every later one
-    ''' wherever the value is kept or compared as an integer. AllSync has an icon in GetIcon but no
-    ''' case in Export.
+    ''' wherever the value is kept or compared as an integer.
     ''' </summary>
     Public Enum CloudNameEnum
         Dropbox

@@ -31,25 +31,35 @@ Namespace Global.ISisFunctions
             TheControl.Refresh()
         End Sub
 
+        Private ReadOnly SaveSettingLock As New SemaphoreSlim(1, 1)
+
         ''' <summary>
         ''' Writes one option to the settings row (ID 1) of Settings\Wtoolkit.db3. The option's name
-        ''' is the OptionsTable property of the same name.
+        ''' is the OptionsTable property of the same name. RO_Seting, which the program reads,
+        ''' becomes the row written.
         ''' </summary>
         Public Async Function SaveSetting(Setting As SocialMedia_Factory.Enums.SettingsEnum, Value As Object) As Task
             Dim prop = GetType(SocialMedia_Factory.OptionsTable).GetProperty(Setting.ToString())
             If prop Is Nothing Then Throw New ArgumentException(String.Format("No option is named {0}.", Setting), NameOf(Setting))
-            Dim db = New SQLite.SQLiteAsyncConnection(Application.StartupPath & "\Settings\Wtoolkit.db3", True, Nothing)
-            Await db.CreateTableAsync(Of SocialMedia_Factory.OptionsTable)()
-            Dim row = Await db.FindAsync(Of SocialMedia_Factory.OptionsTable)(1)
-            If row Is Nothing Then row = New SocialMedia_Factory.OptionsTable With {.ID = 1}
-            Dim target As Type = If(Nullable.GetUnderlyingType(prop.PropertyType), prop.PropertyType)
-            If target.IsEnum Then
-                prop.SetValue(row, [Enum].ToObject(target, Value))
-            Else
-                prop.SetValue(row, Convert.ChangeType(Value, target))
-            End If
-            Await db.InsertOrReplaceAsync(row)
-            Await db.CloseAsync()
+            ' One write at a time: each rewrites the whole row it read.
+            Await SaveSettingLock.WaitAsync()
+            Try
+                Dim db = New SQLite.SQLiteAsyncConnection(SocialMedia_Factory.SettingModule.SettingsFile("Wtoolkit.db3"), True)
+                Await db.CreateTableAsync(Of SocialMedia_Factory.OptionsTable)()
+                Dim row = Await db.FindAsync(Of SocialMedia_Factory.OptionsTable)(1)
+                If row Is Nothing Then row = New SocialMedia_Factory.OptionsTable With {.ID = 1}
+                Dim target As Type = If(Nullable.GetUnderlyingType(prop.PropertyType), prop.PropertyType)
+                If target.IsEnum Then
+                    prop.SetValue(row, [Enum].ToObject(target, Value))
+                Else
+                    prop.SetValue(row, Convert.ChangeType(Value, target))
+                End If
+                Await db.InsertOrReplaceAsync(row)
+                Await db.CloseAsync()
+                SocialMedia_Factory.ReadOnlySettings.RO_Seting = row
+            Finally
+                SaveSettingLock.Release()
+            End Try
         End Function
 
         ''' <summary>

@@ -18,6 +18,20 @@ Partial Class MainWindow
     Private Sub InitializeComponent()
         Me.MainMenu = New System.Windows.Forms.MenuStrip()
         Me.ScreensMenu = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ImageUploaderMenu = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "ImageUploaderMenu", .Text = "Image uploader"}
+        Me.FileUploaderMenu = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "FileUploaderMenu", .Text = "File uploader"}
+        Me.HTMLUploaderMenu = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "HTMLUploaderMenu", .Text = "HTML uploader"}
+        Me.CloudsLoginsMenu = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "CloudsLoginsMenu", .Text = "Cloud logins"}
+        Me.EditBritetroMenu = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "EditBritetroMenu", .Text = "Page editor"}
+        Me.PhotoEditorMenu = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "PhotoEditorMenu", .Text = "Photo editor"}
+        Me.ZipRarExplorerMenu = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "ZipRarExplorerMenu", .Text = "Archive explorer"}
+        Me.ShareMenu = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "ShareMenu", .Text = "Share"}
+        Me.InsertWordMenu = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "InsertWordMenu", .Text = "Word HTML cleaner"}
+        Me.Html2PDFMenu = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "Html2PDFMenu", .Text = "HTML to PDF"}
+        Me.Html2pdfConverterMenu = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "Html2pdfConverterMenu", .Text = "Web page to PDF"}
+        Me.SmallFunkMenu = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "SmallFunkMenu", .Text = "Small functions"}
+        Me.PublishMenu = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "PublishMenu", .Text = "Publish"}
+        Me.OpationsMenu = New System.Windows.Forms.ToolStripMenuItem() With {.Name = "OpationsMenu", .Text = "Settings"}
         Me.ShortenerLinksTabs_Panel = New System.Windows.Forms.FlowLayoutPanel()
         Me.Tab_ShortenLinkToday_Btn = New Win8Buttons.Win8Button()
         Me.Tab_ShortenLink_Last7Days_Btn = New Win8Buttons.Win8Button()
@@ -43,6 +57,7 @@ Partial Class MainWindow
         Me.MainMenu.Name = "MainMenu"
         Me.ScreensMenu.Name = "ScreensMenu"
         Me.ScreensMenu.Text = "Screens"
+        Me.ScreensMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ImageUploaderMenu, Me.FileUploaderMenu, Me.HTMLUploaderMenu, Me.CloudsLoginsMenu, Me.EditBritetroMenu, Me.PhotoEditorMenu, Me.ZipRarExplorerMenu, Me.ShareMenu, Me.InsertWordMenu, Me.Html2PDFMenu, Me.Html2pdfConverterMenu, Me.SmallFunkMenu, Me.PublishMenu, Me.OpationsMenu})
         '
         'ShortenerLinksTabs_Panel
         '
@@ -137,6 +152,20 @@ Partial Class MainWindow
 
     Friend WithEvents MainMenu As System.Windows.Forms.MenuStrip
     Friend WithEvents ScreensMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImageUploaderMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileUploaderMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HTMLUploaderMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CloudsLoginsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditBritetroMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PhotoEditorMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZipRarExplorerMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShareMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertWordMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Html2PDFMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Html2pdfConverterMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SmallFunkMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PublishMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpationsMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ShortenerLinksTabs_Panel As System.Windows.Forms.FlowLayoutPanel
     Friend WithEvents Tab_ShortenLinkToday_Btn As Win8Buttons.Win8Button
     Friend WithEvents Tab_ShortenLink_Last7Days_Btn As Win8Buttons.Win8Button

@@ -42,18 +42,90 @@ Partial Public Class MainWindow
         End Set
     End Property
 
-    Private Sub MainWindow_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Async Sub MainWindow_Load(sender As Object, e As EventArgs) Handles Me.Load
         TheHistory.DatabasePath()
         If File.Exists(TabHistoryPath) Then
             Using reader As New StreamReader(TabHistoryPath)
                 Form_Load_LoadHistory(reader)
             End Using
         End If
+        ' The cloud exports and imports read the latest stored logins from LLGN.
+        ReadOnlySettings.LLGN = Await ReadOnlySettings.CLoginAPI.CheckForLastLogins()
     End Sub
 
     Private Sub MainWindow_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Using writer As New StreamWriter(TabHistoryPath)
             Form_Load_SaveHistory(writer)
+        End Using
+    End Sub
+
+    Private Sub ImageUploaderMenu_Click(sender As Object, e As EventArgs) Handles ImageUploaderMenu.Click
+        Call New _ImageUploader().Show()
+    End Sub
+
+    Private Sub FileUploaderMenu_Click(sender As Object, e As EventArgs) Handles FileUploaderMenu.Click
+        Call New _FileUploader().Show()
+    End Sub
+
+    Private Sub HTMLUploaderMenu_Click(sender As Object, e As EventArgs) Handles HTMLUploaderMenu.Click
+        Using screen As New _HTMLUploader()
+            screen.ShowDialog()
+        End Using
+    End Sub
+
+    Private Sub CloudsLoginsMenu_Click(sender As Object, e As EventArgs) Handles CloudsLoginsMenu.Click
+        Call New _CloudsLogins().Show()
+    End Sub
+
+    Private Sub EditBritetroMenu_Click(sender As Object, e As EventArgs) Handles EditBritetroMenu.Click
+        Using screen As New _EditBritetro()
+            screen.ShowDialog()
+        End Using
+    End Sub
+
+    Private Sub PhotoEditorMenu_Click(sender As Object, e As EventArgs) Handles PhotoEditorMenu.Click
+        Call New _PhotoEditor().Show()
+    End Sub
+
+    Private Sub ZipRarExplorerMenu_Click(sender As Object, e As EventArgs) Handles ZipRarExplorerMenu.Click
+        Call New _ZipRarExplorer().Show()
+    End Sub
+
+    Private Sub ShareMenu_Click(sender As Object, e As EventArgs) Handles ShareMenu.Click
+        Call New _Share().Show()
+    End Sub
+
+    Private Sub InsertWordMenu_Click(sender As Object, e As EventArgs) Handles InsertWordMenu.Click
+        Call New _InsertWord().Show()
+    End Sub
+
+    Private Sub Html2PDFMenu_Click(sender As Object, e As EventArgs) Handles Html2PDFMenu.Click
+        Using screen As New _html2PDF()
+            screen.ShowDialog()
+        End Using
+    End Sub
+
+    Private Sub Html2pdfConverterMenu_Click(sender As Object, e As EventArgs) Handles Html2pdfConverterMenu.Click
+        Using screen As New html2pdf()
+            screen.ShowDialog()
+        End Using
+    End Sub
+
+    Private Sub SmallFunkMenu_Click(sender As Object, e As EventArgs) Handles SmallFunkMenu.Click
+        Using screen As New SmallFunk()
+            screen.ShowDialog()
+        End Using
+    End Sub
+
+    Private Sub PublishMenu_Click(sender As Object, e As EventArgs) Handles PublishMenu.Click
+        Using screen As New _Publish()
+            screen.ShowDialog()
+        End Using
+    End Sub
+
+    Private Sub OpationsMenu_Click(sender As Object, e As EventArgs) Handles OpationsMenu.Click
+        Using screen As New _Opations()
+            screen.ShowDialog()
         End Using
     End Sub
 

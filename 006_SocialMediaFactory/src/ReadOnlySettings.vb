@@ -6,7 +6,7 @@ Imports PrireLorBrowser
 Module ReadOnlySettings
     Public Property LLGN As CloudsLoginAPI.Enums.LatestLogin
 
-    Public Property CLoginAPI As New CloudsLoginAPI.CL(Application.StartupPath & "\Settings\CLogins.db3")
+    Public Property CLoginAPI As CloudsLoginAPI.CL = SettingModule.TheCLogins_DB()
 
     Public Property IHSDK As New ImageshackSDK.HClient
 

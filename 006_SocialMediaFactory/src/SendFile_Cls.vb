@@ -9,35 +9,34 @@ Public Class SendFile_Cls
     ''' Posts the file as field "file[]". Success is judged only by "file[]" appearing in the reply.
     ''' </summary>
     Public Shared Async Function Upload_SendFile(ByVal UploaderData As DataGridViewRow) As Task
-        Dim FileFullPath As String = CStr(UploaderData.Cells("Col_file").Value)
+        Dim FileFullPath As String = CStr(UploaderData.Cells("Col_imglocation").Value)
         Dim FileFullName As String = Path.GetFileNameWithoutExtension(FileFullPath)
-        UploaderData.Cells("Col_log").Value = My.Resources.ProgressUploader_uploading
+        UploaderData.Cells("Col_status").Value = My.Resources.ProgressUploader_uploading
         Dim httpClient As New HttpClient()
 
         Dim g As MultipartFormDataContent = New MultipartFormDataContent()
         g.Add(New StreamContent(New FileStream(FileFullPath, FileMode.Open)), "file[]", FileFullName)
-        Dim response = Await httpClient.PostAsync("http://www.send-file.com/upload.php", g).ConfigureAwait(False)
+        Dim response = Await httpClient.PostAsync("http://www.send-file.com/upload.php", g, DirectCast(UploaderData, DataGridViewFileUpRow)._Token)
 
         Dim responseString = Await response.Content.ReadAsStringAsync()
         Dim Result = responseString
         If Result.Contains("file[]") Then
             Dim url As String = Nothing
-            ' The empty lookbehind alternative always holds. The match is the text from the start
-            ' of the first line holding a double quote up to that quote, used as the link
-            ' unchanged.
-            Dim Regx As New Regex("(?<=|ftp_label'>]+href="")(.*?)(?="")")
+            ' The match is the ftp label's href value, up to its closing double quote, used as the
+            ' link unchanged.
+            Dim Regx As New Regex("(?<=ftp_label'>]+href="")(.*?)(?="")")
             Dim Match As Match = Regx.Match(Result)
             If Match.Success Then
                 Dim Id As String = Match.Groups(0).Value.ToString
                 url = Id
-                UploaderData.Cells("Col_Link").Value = url
-                UploaderData.Cells("Col_log").Value = My.Resources.ProgressUploader_Finished
+                UploaderData.Cells("Col_output").Value = url
+                UploaderData.Cells("Col_status").Value = My.Resources.ProgressUploader_Finished
             End If
             ' A failed match leaves the uploading status in place.
             Exit Function
         End If
 
-        UploaderData.Cells("Col_log").Value = My.Resources.ProgressUploader_Failed
+        UploaderData.Cells("Col_status").Value = My.Resources.ProgressUploader_Failed
     End Function
 
 End Class

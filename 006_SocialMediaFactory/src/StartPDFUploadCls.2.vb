@@ -1,6 +1,6 @@
 Imports CalneLinNotifications
 Imports SQLiteEasy
-Public Class StartPDFUploadCls
+Partial Public Class StartPDFUploadCls
     Public Shared Async Sub StartUploadingPDF(dgv_PDF As DataGridViewRow)
         ' The Col_servers text must exactly match an enum member name, or Enum.Parse throws. Other
         ' enum members upload nothing.

@@ -8,7 +8,7 @@ Imports DraviRioDocumentFunctions
 ''' <summary>
 ''' Returns a Task, so callers can await one grid row's upload without blocking the form.
 ''' </summary>
-Public Class StartPDFUploadCls
+Partial Public Class StartPDFUploadCls
     Public Shared Async Function StartUP(ByVal theone_DGVrow As DataGridViewPdfUpRow) As Task
 
     End Function

@@ -24,5 +24,13 @@ Imports GifCreator
 
 Partial Public Class TinyPic_Cls
 
+    ''' <summary>
+    ''' Posts the row's image as field "the_file" to the host's upload page and reads the direct link from the page it answers; the link goes to the row's output cell.
+    ''' </summary>
+    Public Shared Async Function Upload_TinyPic(ByVal MyRow As DataGridViewRow) As Task
+        Dim Result As String = Await StartIMGUploadCls.PostRowImage(MyRow, "https://tinypic.com/upload.php", "the_file")
+        Dim url As String = System.Text.RegularExpressions.Regex.Match(Result, "https?://[^\s""'<>\\]+\.(?:jpe?g|png|gif|bmp|webp)").ToString
+        StartIMGUploadCls.Finished(MyRow, url, Result)
+    End Function
 
 End Class

@@ -10,34 +10,33 @@ Public Class UploadEE_Cls
     ''' count as success.
     ''' </summary>
     Public Shared Async Function Upload_UploadEE(ByVal UploaderData As DataGridViewRow) As Task
-        Dim FileFullPath As String = CStr(UploaderData.Cells("Col_file").Value)
+        Dim FileFullPath As String = CStr(UploaderData.Cells("Col_imglocation").Value)
         Dim FileFullName As String = Path.GetFileNameWithoutExtension(FileFullPath)
-        UploaderData.Cells("Col_log").Value = My.Resources.ProgressUploader_uploading
+        UploaderData.Cells("Col_status").Value = My.Resources.ProgressUploader_uploading
         Dim httpClient As New HttpClient()
 
         Dim g As MultipartFormDataContent = New MultipartFormDataContent()
         g.Add(New StreamContent(New FileStream(FileFullPath, FileMode.Open)), "file", FileFullName)
-        Dim response = Await httpClient.PostAsync("https://www.upload.ee/ubup.php", g).ConfigureAwait(False)
+        Dim response = Await httpClient.PostAsync("https://www.upload.ee/ubup.php", g, DirectCast(UploaderData, DataGridViewFileUpRow)._Token)
 
         Dim responseString = Await response.Content.ReadAsStringAsync()
         Dim Result = responseString
         If Result.Contains("{""success"":true,") Then
             Dim url As String = Nothing
-            ' The empty lookbehind alternative always holds. The match runs from the start of the
-            ' first line holding `</textarea` up to it, used as the link unchanged.
-            Dim Regx As New Regex("(?<=|><textarea>)(.*?)(?=<\/textarea)")
+            ' The match is the text inside the textarea, used as the link unchanged.
+            Dim Regx As New Regex("(?<=><textarea>)(.*?)(?=<\/textarea)")
             Dim Match As Match = Regx.Match(Result)
             If Match.Success Then
                 Dim Namee As String = Match.Groups(0).Value.ToString
                 url = Namee
-                UploaderData.Cells("Col_Link").Value = url
-                UploaderData.Cells("Col_log").Value = My.Resources.ProgressUploader_Finished
+                UploaderData.Cells("Col_output").Value = url
+                UploaderData.Cells("Col_status").Value = My.Resources.ProgressUploader_Finished
             End If
             ' A failed match leaves the uploading status in place.
             Exit Function
         End If
 
-        UploaderData.Cells("Col_log").Value = My.Resources.ProgressUploader_Failed
+        UploaderData.Cells("Col_status").Value = My.Resources.ProgressUploader_Failed
     End Function
 
 End Class

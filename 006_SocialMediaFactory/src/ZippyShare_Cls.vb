@@ -10,35 +10,34 @@ Public Class ZippyShare_Cls
     ''' Posts the file as field "file[]". Success is judged only by "file[]" appearing in the reply.
     ''' </summary>
     Public Shared Async Function Upload_ZippyShare(ByVal UploaderData As DataGridViewRow) As Task
-        Dim FileFullPath As String = CStr(UploaderData.Cells("Col_file").Value)
+        Dim FileFullPath As String = CStr(UploaderData.Cells("Col_imglocation").Value)
         Dim FileFullName As String = Path.GetFileNameWithoutExtension(FileFullPath)
-        UploaderData.Cells("Col_log").Value = My.Resources.ProgressUploader_uploading
+        UploaderData.Cells("Col_status").Value = My.Resources.ProgressUploader_uploading
         Dim httpClient As New HttpClient()
 
         Dim g As MultipartFormDataContent = New MultipartFormDataContent()
         g.Add(New StreamContent(New FileStream(FileFullPath, FileMode.Open)), "file[]", FileFullName)
-        Dim response = Await httpClient.PostAsync("http://www.zippyshare.com/upload.php", g).ConfigureAwait(False)
+        Dim response = Await httpClient.PostAsync("http://www.zippyshare.com/upload.php", g, DirectCast(UploaderData, DataGridViewFileUpRow)._Token)
 
         Dim responseString = Await response.Content.ReadAsStringAsync()
         Dim Result = responseString
         If Result.Contains("file[]") Then
             Dim url As String = Nothing
-            ' Groups(0) is the whole match, covering both captured groups, and it is used as the
-            ' link.
-            Dim Regx As New Regex("(?<=|placeholder='')(.*?)(?='\/>]+href="")(.*?)(?="")")
+            ' The match is the input's placeholder value, up to `'/>`, and it is used as the link.
+            Dim Regx As New Regex("(?<=placeholder=')(.*?)(?='\/>)")
             Dim Match As Match = Regx.Match(Result)
             If Match.Success Then
                 ' Backslashes are stripped so escaped slashes become plain ones.
                 Dim Namee As String = Match.Groups(0).Value.ToString.Replace("\", Nothing)
                 url = Namee
-                UploaderData.Cells("Col_Link").Value = url
-                UploaderData.Cells("Col_log").Value = My.Resources.ProgressUploader_Finished
+                UploaderData.Cells("Col_output").Value = url
+                UploaderData.Cells("Col_status").Value = My.Resources.ProgressUploader_Finished
             End If
             ' A failed match leaves the uploading status in place.
             Exit Function
         End If
 
-        UploaderData.Cells("Col_log").Value = My.Resources.ProgressUploader_Failed
+        UploaderData.Cells("Col_status").Value = My.Resources.ProgressUploader_Failed
     End Function
 
 End Class

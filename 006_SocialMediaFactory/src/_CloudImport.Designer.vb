@@ -31,7 +31,14 @@ Partial Class _CloudImport
         Me.P_r = New System.Windows.Forms.Panel()
         Me.P_l = New System.Windows.Forms.Panel()
         Me.FlowLayoutPanel1 = New System.Windows.Forms.FlowLayoutPanel()
+        Me.TV_Files = New System.Windows.Forms.TreeView()
+        Me.P_Bottom = New System.Windows.Forms.Panel()
+        Me.B_Import = New System.Windows.Forms.Button()
+        Me.StatusLabel = New System.Windows.Forms.Label()
+        Me.flb = New SocialMedia_Factory.FolderAddressBar()
+        Me.flbWebDav = New SocialMedia_Factory.FolderAddressBar()
         Me.P_TITLE.SuspendLayout()
+        Me.P_Bottom.SuspendLayout()
         Me.SuspendLayout()
         '
         'L_apptitle
@@ -131,12 +138,72 @@ Partial Class _CloudImport
         Me.FlowLayoutPanel1.Size = New System.Drawing.Size(584, 304)
         Me.FlowLayoutPanel1.TabIndex = 103
         '
+        'TV_Files
+        '
+        Me.TV_Files.Dock = System.Windows.Forms.DockStyle.Right
+        Me.TV_Files.HideSelection = False
+        Me.TV_Files.Location = New System.Drawing.Point(286, 29)
+        Me.TV_Files.Name = "TV_Files"
+        Me.TV_Files.Size = New System.Drawing.Size(300, 274)
+        Me.TV_Files.TabIndex = 104
+        '
+        'P_Bottom
+        '
+        Me.P_Bottom.BackColor = System.Drawing.Color.White
+        Me.P_Bottom.Controls.Add(Me.StatusLabel)
+        Me.P_Bottom.Controls.Add(Me.flbWebDav)
+        Me.P_Bottom.Controls.Add(Me.flb)
+        Me.P_Bottom.Controls.Add(Me.B_Import)
+        Me.P_Bottom.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.P_Bottom.Location = New System.Drawing.Point(2, 303)
+        Me.P_Bottom.Name = "P_Bottom"
+        Me.P_Bottom.Size = New System.Drawing.Size(584, 30)
+        Me.P_Bottom.TabIndex = 105
+        '
+        'B_Import
+        '
+        Me.B_Import.Dock = System.Windows.Forms.DockStyle.Right
+        Me.B_Import.Enabled = False
+        Me.B_Import.Location = New System.Drawing.Point(509, 0)
+        Me.B_Import.Name = "B_Import"
+        Me.B_Import.Size = New System.Drawing.Size(75, 30)
+        Me.B_Import.TabIndex = 0
+        Me.B_Import.Text = "Import"
+        '
+        'flb
+        '
+        Me.flb.Dock = System.Windows.Forms.DockStyle.Left
+        Me.flb.Location = New System.Drawing.Point(0, 0)
+        Me.flb.Name = "flb"
+        Me.flb.Size = New System.Drawing.Size(220, 20)
+        Me.flb.TabIndex = 1
+        Me.flb.Visible = False
+        '
+        'flbWebDav
+        '
+        Me.flbWebDav.Dock = System.Windows.Forms.DockStyle.Left
+        Me.flbWebDav.Location = New System.Drawing.Point(220, 0)
+        Me.flbWebDav.Name = "flbWebDav"
+        Me.flbWebDav.ReadOnly = True
+        Me.flbWebDav.Size = New System.Drawing.Size(220, 20)
+        Me.flbWebDav.TabIndex = 2
+        Me.flbWebDav.Visible = False
+        '
+        'StatusLabel
+        '
+        Me.StatusLabel.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.StatusLabel.Location = New System.Drawing.Point(0, 0)
+        Me.StatusLabel.Name = "StatusLabel"
+        Me.StatusLabel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
         '_CloudImport
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(588, 335)
         Me.Controls.Add(Me.FlowLayoutPanel1)
+        Me.Controls.Add(Me.TV_Files)
+        Me.Controls.Add(Me.P_Bottom)
         Me.Controls.Add(Me.P_TITLE)
         Me.Controls.Add(Me.P_d)
         Me.Controls.Add(Me.P_u)
@@ -148,6 +215,7 @@ Partial Class _CloudImport
         Me.Text = "Import From Cloud"
         Me.P_TITLE.ResumeLayout(False)
         Me.P_TITLE.PerformLayout()
+        Me.P_Bottom.ResumeLayout(False)
         Me.ResumeLayout(False)
 
     End Sub
@@ -161,4 +229,10 @@ Partial Class _CloudImport
     Friend WithEvents P_r As Panel
     Friend WithEvents P_l As Panel
     Friend WithEvents FlowLayoutPanel1 As FlowLayoutPanel
+    Friend WithEvents TV_Files As TreeView
+    Friend WithEvents P_Bottom As Panel
+    Friend WithEvents B_Import As Button
+    Friend WithEvents StatusLabel As Label
+    Friend WithEvents flb As FolderAddressBar
+    Friend WithEvents flbWebDav As FolderAddressBar
 End Class

@@ -14,7 +14,7 @@ Public Class _CloudsLogins
     ''' exception thrown by any lookup is not returned to a caller. The fields after the failing
     ''' service are then left as they were.
     ''' </summary>
-    Private Async Sub _fActivated(sender As Object, e As EventArgs)
+    Private Async Sub _fActivated(sender As Object, e As EventArgs) Handles Me.Shown
 
         ' The window takes its icon from StartupForm, so both windows show the same icon.
         Icon = StartupForm.Icon
@@ -22,8 +22,8 @@ Public Class _CloudsLogins
         ' Environment.Version is the version of the running common language runtime, not of this
         ' application. On .NET Framework 4.5 this reads like "(4.0.30319.42000)".
         L_versionA.Text = "(" & Environment.Version.ToString & ")"
-        P_TITLE.Text = ReadOnlySettings._AppName
-        L_apptitle.Text = ReadOnlySettings._AppName
+        P_TITLE.Text = StartupForm.Text
+        L_apptitle.Text = StartupForm.Text
 
         ' Dragging either the title panel or the title label moves the window. Double-clicking
         ' does not maximise it. Both helpers are locals and are not kept in a field.
@@ -264,7 +264,7 @@ Public Class _CloudsLogins
     ''' login. The button is disabled for the whole run, so a second click cannot start a second
     ''' save while inserts are still awaited.
     ''' </summary>
-    Private Async Sub B_Save_Login_DETAILS_Click(sender As Object, e As EventArgs)
+    Private Async Sub B_Save_Login_DETAILS_Click(sender As Object, e As EventArgs) Handles B_Save_Login_DETAILS.Click
 
         ' Disabling comes before the first Await. Otherwise a quick second click could run before
         ' the handler yields and save every login twice.
@@ -311,6 +311,8 @@ Public Class _CloudsLogins
         ' The button is enabled again only after every insert has been awaited in order, so each
         ' click writes one complete set of logins.
         SetControlToEnable(True, B_Save_Login_DETAILS)
+        ' The exports and imports read the latest logins from LLGN.
+        ReadOnlySettings.LLGN = Await ReadOnlySettings.CLoginAPI.CheckForLastLogins()
 
     End Sub
 

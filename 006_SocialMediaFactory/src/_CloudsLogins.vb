@@ -1,4 +1,3 @@
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class _CloudsLogins
     Inherits System.Windows.Forms.Form
 
@@ -70,18 +69,5 @@ Partial Class _CloudsLogins
     Friend WithEvents TextboxButton1 As TextboxButton
     Friend WithEvents TextboxButton2 As TextboxButton
 
-#Region "Fields"
-
-    ''' <summary>
-    ''' This auto property has no initializer, so it is Nothing until a caller assigns a list.
-    ''' Reading it earlier and calling members on it fails.
-    ''' </summary>
-    Friend Property ImagesStreamList As List(Of _CloudExplorer.TheCloudImage)
-    ''' <summary>
-    ''' Holds the default value of its type until a caller sets it.
-    ''' </summary>
-    Friend Property _GetOnlyTypes As _CloudExplorer.GetOnlyTypes
-
-#End Region
 
 End Class

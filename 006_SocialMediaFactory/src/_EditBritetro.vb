@@ -20,6 +20,9 @@ Public Class _EditBritetro
 
     Property ThePage As BritetroPage
 
+    ''' <summary>The history reader of the last filter; set when a filter first runs.</summary>
+    Private CBdirectory As BritetroPage
+
     Private Async Sub B_filter_Click(ByVal sender As Object, ByVal e As EventArgs) Handles B_filter.Click
 
         Dim startD As Date = Nothing

@@ -2,7 +2,6 @@ Imports System.Net.Http
 Imports System.Web
 Imports ISisTreeListView
 
-<Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Public Class _EditBritetro
     Inherits System.Windows.Forms.Form
 
@@ -14,7 +13,7 @@ Partial Public Class _EditBritetro
 
         LB_BritetroPages.Items.Clear()
 
-        Dim MyConnection As New SQLiteEasy.SQLiteConnection(Application.StartupPath & "\Settings\SMFdb.db3", True, Nothing)
+        Dim MyConnection As New SQLiteEasy.SQLiteConnection(TheHistory.DatabasePath(), True)
 
         Dim getResult = MyConnection.Query(Of TheHistory)("SELECT * FROM TheHistory WHERE OutputType = ? AND InsertedDate BETWEEN ? AND ?",
                                                            TheHistory.Output_Type.Webpage, StartDate, EndDate)

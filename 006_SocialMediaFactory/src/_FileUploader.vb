@@ -26,6 +26,9 @@ Public Class _FileUploader
         CB_GetFileSize.Checked = ReadOnlySettings.RO_Seting.ShowImageSize
         CB_Shorten.Checked = ReadOnlySettings.RO_Seting.ShortenEnabled
         CB_CompressBeforeUpload.Checked = ReadOnlySettings.RO_Seting.FileCompressBeforeUpload
+        ' Mono makes the form's BindingContext when a server list is first opened; the grid then
+        ' rebinds and moves to its first cell, which ends that edit. It is made here instead.
+        Me.BindingContext = New BindingContext()
 
         ' Create a Progress<T> object:
         Dim progressHandler = New Progress(Of SpeedReportStatus) _
@@ -39,10 +42,17 @@ Public Class _FileUploader
     End Sub
 
     Private Async Sub _FileUploader_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-
+        ' Uploads still running are cancelled, and the speed meter started in Load is stopped.
+        StartFILEUploadCls.ForcEcancel = True
+        For Each FileRow As DataGridViewFileUpRow In DataGridView1.Rows
+            FileRow.cts.Cancel()
+        Next
+        If ReadOnlySettings.RO_Seting.SpeedMeterEnabled = True Then
+            FuncCore.MonitorSpeedMeter(False, Nothing)
+        End If
     End Sub
     Private Async Sub Button_close_Click(sender As Object, e As EventArgs) Handles Button_close.Click
-
+        Me.Close()
     End Sub
 
     Private Sub B_Minimize_Click(sender As Object, e As EventArgs) Handles B_Minimize.Click
@@ -114,8 +124,55 @@ Public Class _FileUploader
 
     Private Async Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
 
+        ' Header clicks report index -1 and are ignored.
+        If e.ColumnIndex = -1 OrElse e.RowIndex = -1 Then Exit Sub
+        Dim FileRow As DataGridViewFileUpRow = DataGridView1.Rows(e.RowIndex)
+
+        Select Case DataGridView1.Columns(e.ColumnIndex).Name
+            Case "Col_start"
+                ProgressIndicator1.Start()
+                Await UploadFileRow(FileRow)
+                ProgressIndicator1.Stop()
+            Case "Col_cancel"
+                ' The row's token stops the host's request; ForcEcancel stops an AnonymousFiles
+                ' upload, which runs on its own client.
+                StartFILEUploadCls.ForcEcancel = True
+                FileRow.cts.Cancel()
+        End Select
+
+        ' Sharing and copying need a result URL, so they stay disabled while the output cell is
+        ' empty. Only local files have a folder to open.
+        GB_ShareOutput.Enabled = Not String.IsNullOrEmpty(CStr(FileRow.Cells("Col_output").Value))
+        B_CopyOutputUrl.Enabled = Not String.IsNullOrEmpty(CStr(FileRow.Cells("Col_output").Value))
+        GB_OpenInputFolder.Enabled = FileRow._FilePathType = Enums.ImagePathTypeEnum.Local
+        GB_SaveInputFile.Enabled = True
+        B_SendToCloud.Enabled = True
 
     End Sub
+
+    ''' <summary>
+    ''' Uploads one row to the host in its Col_servers cell. A cancelled upload, or one that
+    ''' failed, marks the row failed and tells why in the status line.
+    ''' </summary>
+    Friend Async Function UploadFileRow(FileRow As DataGridViewFileUpRow) As Task
+        ' A row cancelled before gets a new token, so it can be started again.
+        If FileRow.cts.IsCancellationRequested Then
+            FileRow.cts = New System.Threading.CancellationTokenSource
+            FileRow._Token = FileRow.cts.Token
+        End If
+        StartFILEUploadCls.ForcEcancel = False
+        Try
+            Await StartFILEUploadCls.Upload_MultiFiles(FileRow)
+        Catch ex As OperationCanceledException
+            FileRow.Cells("Col_status").Value = My.Resources.ProgressUploader_Failed
+            FuncCore.Status(StatusLabel)
+            StatusLabel.Text = $"File [{FileRow._FileName}] upload cancelled"
+        Catch ex As Exception
+            FileRow.Cells("Col_status").Value = My.Resources.ProgressUploader_Failed
+            FuncCore.Status(StatusLabel)
+            StatusLabel.Text = $"File [{FileRow._FileName}] upload failed: {ex.Message}"
+        End Try
+    End Function
     Private Sub TSB_AddlocalFilePath_Click(sender As Object, e As EventArgs) Handles TSB_AddlocalFilePath.Click
         ProgressIndicator1.Start()
 
@@ -239,8 +296,17 @@ Public Class _FileUploader
                 .Tag = CloudName
             End With
 
+            ' A click imports the files picked in that cloud as Bytes rows and closes the dialog.
             AddHandler CloudPanel.Click, Async Sub(m, n)
-
+                                             Dim CloudFiles As List(Of _CloudExplorer.TheCloudImage) = Await ExportToCloud_Cls.Import(CType(CType(m, Control).Tag, ExportToCloud_Cls.CloudNameEnum), _CloudExplorer.GetOnlyTypes.Txts)
+                                             If CloudFiles IsNot Nothing Then
+                                                 For Each CloudFile As _CloudExplorer.TheCloudImage In CloudFiles
+                                                     Dim FileBytes As Byte() = FuncCore.StreamToBytes(CloudFile.ImageStream)
+                                                     DataGridView1.Rows.Add(New DataGridViewFileUpRow(FileBytes, Enums.ImagePathTypeEnum.Bytes, ReadOnlySettings.RO_Seting.FileServers, CloudFile.ImageName, Path.GetExtension(CloudFile.ImageName), False, Me.CB_GetFileSize.Checked))
+                                                 Next
+                                                 DataGridView1.ClearSelection()
+                                             End If
+                                             CloudImportFm.DialogResult = DialogResult.OK
                                          End Sub
 
             CloudImportFm.FlowLayoutPanel1.Controls.Add(CloudPanel)
@@ -289,14 +355,32 @@ Public Class _FileUploader
 
     End Sub
     Private Async Sub TSB_StartAll_Click(sender As Object, e As EventArgs) Handles TSB_StartAll.Click
+        ProgressIndicator1.Start()
 
+        ' Rows whose output already starts with "http" (https included) are skipped, so running
+        ' this again uploads only rows that have no link yet. Uploads run one at a time.
+        Dim rows As List(Of DataGridViewFileUpRow) =
+                (From row As DataGridViewFileUpRow In DataGridView1.Rows
+                 Where Not CStr(row.Cells("Col_output").Value).StartsWith("http")
+                 Select row).ToList
 
+        For Each FileRow As DataGridViewFileUpRow In rows
+            Await UploadFileRow(FileRow)
+        Next
+
+        ProgressIndicator1.Stop()
     End Sub
 
     Private Sub TSB_ClearList_Click(sender As Object, e As EventArgs) Handles TSB_ClearList.Click
 
         DataGridView1.Rows.Clear()
 
+        ' The row buttons act on the current row, and there is none left.
+        GB_OpenInputFolder.Enabled = False
+        GB_SaveInputFile.Enabled = False
+        B_SendToCloud.Enabled = False
+        B_CopyOutputUrl.Enabled = False
+        GB_ShareOutput.Enabled = False
     End Sub
     Private Sub DataGridView1_RowsRemoved(sender As Object, e As DataGridViewRowsRemovedEventArgs) Handles DataGridView1.RowsRemoved
         GB_SaveAllCheckedInputFiles.Enabled = If(Me.DataGridView1.RowCount.Equals(0) = True, False, True)
@@ -370,7 +454,23 @@ Public Class _FileUploader
     End Sub
 
     Public Async Function SaveFileLocation(TheImageObject As Object, TheObjectType As Enums.ImagePathTypeEnum, SavePath As String) As Task
-
+        ' The file is copied as it is: from its path, its bytes, its stream or its web address.
+        If TheObjectType = Enums.ImagePathTypeEnum.Local Then
+            File.Copy(CStr(TheImageObject), SavePath, True)
+        ElseIf TheObjectType = Enums.ImagePathTypeEnum.Bytes Then
+            File.WriteAllBytes(SavePath, CType(TheImageObject, Byte()))
+        Else
+            Dim SourceStream As Stream
+            If TheObjectType = Enums.ImagePathTypeEnum.Stream Then
+                SourceStream = CType(TheImageObject, Stream)
+                SourceStream.Position = 0
+            Else
+                SourceStream = Await FuncCore.GET_DownloadFileAsStream(CStr(TheImageObject), Nothing, Nothing, 10, Threading.CancellationToken.None)
+            End If
+            Using FileToWrite As New FileStream(SavePath, FileMode.Create)
+                Await SourceStream.CopyToAsync(FileToWrite)
+            End Using
+        End If
     End Function
     Private Sub GB_SaveAllCheckedInputFiles_Click(sender As Object, e As EventArgs) Handles GB_SaveAllCheckedInputFiles.Click
 
@@ -465,8 +565,32 @@ Public Class _FileUploader
             End With
 
 
+            ' A click sends the selected row's file to that cloud.
             AddHandler CloudPanel.Click, Async Sub(m, n)
-
+                                             Dim TheCloud As ExportToCloud_Cls.CloudNameEnum = CType(CType(m, Control).Tag, ExportToCloud_Cls.CloudNameEnum)
+                                             shx.Close()
+                                             ProgressIndicator1.Start()
+                                             ' Progress reports arrive posted to the form; one that comes after the
+                                             ' export has ended must not replace the final status.
+                                             Dim Ended As Boolean
+                                             Dim ReportCls As New Progress(Of ReportStatus)(Sub(ReportClass As ReportStatus)
+                                                                                                If Ended Then Exit Sub
+                                                                                                FuncCore.Status(StatusLabel)
+                                                                                                StatusLabel.Text = ReportClass.TextStatus
+                                                                                            End Sub)
+                                             Dim Sent As Boolean
+                                             Dim Failure As String = Nothing
+                                             Try
+                                                 Using RowStream As Stream = Await GetRowStream(SelectedRow, ReportCls, SelectedRow._Token)
+                                                     Sent = Await ExportToCloud_Cls.Export(RowStream, SelectedRow._FileName, TheCloud, ReportCls, SelectedRow._Token)
+                                                 End Using
+                                             Catch ex As Exception
+                                                 Failure = ex.Message
+                                             End Try
+                                             Ended = True
+                                             FuncCore.Status(StatusLabel)
+                                             StatusLabel.Text = If(Sent, $"File [{SelectedRow._FileName}] sent to {TheCloud}", $"File [{SelectedRow._FileName}] not sent to {TheCloud} {Failure}")
+                                             ProgressIndicator1.Stop()
                                          End Sub
 
             AddCloudContextMenu.FlowLayoutPanel1.Controls.Add(CloudPanel)
@@ -479,7 +603,7 @@ Public Class _FileUploader
 
 
     Public Async Function GetRowStream(R0W As DataGridViewFileUpRow, ReportCls As IProgress(Of ReportStatus), _Token As System.Threading.CancellationToken) As Task(Of Stream)
-
+        Return Await R0W.GetFileStream(_Token)
     End Function
 
     Private Sub AddLocalFilesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AddLocalFilesToolStripMenuItem.Click

@@ -14,18 +14,11 @@ Partial Public Class _HTMLUploader
             Status(StatusLabel)
             StatusLabel.Text = "Opening..."
             ProgressIndicator1.Start()
-            ' dodo contains no Await, so it finishes before the success status is shown.
-            dodo(.FileName)
+            Await dodo(.FileName)
             Status(StatusLabel)
             StatusLabel.Text = "Page loaded successfully"
             ProgressIndicator1.Stop()
         End With
-    End Sub
-
-    Private Async Sub dodo(fileName As String)
-        PrireLorHtmlEditor1.OpenFile(fileName, System.Text.Encoding.UTF8)
-        TSL_PagePath.Text = PrireLorHtmlEditor1.DocumentUrl
-        TST_PageTitel.Text = PrireLorHtmlEditor1.DocumentTitle
     End Sub
 
 #End Region

@@ -2,7 +2,11 @@ Imports PrireLorFolderBrowserAddressBar
 Imports RenneLin
 Imports CalneLinNotifications.Notification
 
-Public Class _HTMLUploader
+Partial Public Class _HTMLUploader
+    ''' <summary>
+    ''' Whether the last download from a cloud saved its file.
+    ''' </summary>
+    Private Similar_sitesResult As Boolean
     Private Sub _HTMLUploader_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Copying the startup form's icon keeps both windows looking the same in the taskbar.
@@ -91,13 +95,14 @@ Public Class _HTMLUploader
     End Sub
 
     ''' <summary>
-    ''' Opens the file as UTF-8 in the editor. The Boolean returned by OpenFile is not passed back
-    ''' to the caller.
+    ''' Opens the file as UTF-8 in the editor and shows its path and title. The Boolean returned by
+    ''' OpenFile is not passed back to the caller.
     ''' </summary>
     Public Async Function dodo(FileName As String) As Task
 
         If Await PrireLorHtmlEditor1.OpenFile(FileName, System.Text.Encoding.UTF8) = True Then
-
+            TSL_PagePath.Text = PrireLorHtmlEditor1.DocumentUrl
+            TST_PageTitel.Text = PrireLorHtmlEditor1.DocumentTitle
         End If
 
     End Function
@@ -223,6 +228,7 @@ Public Class _HTMLUploader
                                              Dim AddToCloudForm As New _CloudExportFilter
                                              AddToCloudForm.TheStrObj = PrireLorHtmlEditor1.DocumentHTML
                                              AddToCloudForm.TheFileName = TheFileName
+                                             AddToCloudForm.CloudName = CType(m, Control).Tag
                                              AddToCloudForm.ShowDialog()
 
                                          End Sub
@@ -265,7 +271,7 @@ Public Class _HTMLUploader
                 If _CloudImport.DropboxInstance.IsAuthenticated = True Then
 
 
-                    SegmentProgressBar1.Text = Similar_sitesResult = Await _CloudImport.DropboxInstance.DoDownloadFile(_CloudImport.flb.PathContents, _CloudImport.FileNamePath,
+                    Similar_sitesResult = Await _CloudImport.DropboxInstance.DoDownloadFile(_CloudImport.flb.PathContents, _CloudImport.FileNamePath,
                        Sub(ReportClass As dropboxSDK.ReportStatus)
                            ' Both byte counts go through SetBytes, so the status reads as
                            ' transferred/total in readable units.
@@ -282,14 +288,14 @@ Public Class _HTMLUploader
 
             If _CloudImport.GettInstance IsNot Nothing Then
                 If _CloudImport.GettInstance.IsAuthenticated = True Then
-                    Dim filesrv As GettSDK.GettSDK.bll.models.File = _CloudImport.TheSelectedFileFromTreeview
+                    Dim filesrv As GettSDK.bll.models.File = _CloudImport.TheSelectedFileFromTreeview
                     Dim _SaveFileDialog As New SaveFileDialog
                     ' The save dialog starts with the cloud file's own name filled in.
                     _SaveFileDialog.FileName = _CloudImport.FileName
                     If _SaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                         ' Only the folder of the chosen path is passed on. The file name typed in
                         ' the dialog is not sent to DownloadFileToFolder.
-                        SegmentProgressBar1.Text = Similar_sitesResult = Await _CloudImport.GettInstance.DownloadFileToFolder(filesrv, System.IO.Path.GetDirectoryName(_SaveFileDialog.FileName),
+                        Similar_sitesResult = Await _CloudImport.GettInstance.DownloadFileToFolder(filesrv, System.IO.Path.GetDirectoryName(_SaveFileDialog.FileName),
                        Sub(ReportClass As GettSDK.ReportStatus)
                            StatusLabel.Text = String.Format("{0}/{1}", ISisFunctions.Bytes_To_KbMbGb.SetBytes(CType(ReportClass.TransferredBytes, Long)), ISisFunctions.Bytes_To_KbMbGb.SetBytes(CType(ReportClass.TotalBytes, Long)))
                            SegmentProgressBar1.Value = CType(ReportClass.ProgressPercentage, Integer)
@@ -312,7 +318,7 @@ Public Class _HTMLUploader
                     If _SaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
                         ' Unlike the other providers, WebDAV gets the full chosen path, including
                         ' the file name.
-                        SegmentProgressBar1.Text = Similar_sitesResult = Await _CloudImport.PrireLorDAVt.Download(path, _SaveFileDialog.FileName)
+                        Similar_sitesResult = Await _CloudImport.PrireLorDAVt.Download(path, _SaveFileDialog.FileName)
                         ISisFunctions.FuncCore.Status(StatusLabel)
                         StatusLabel.Text = "File Downloaded."
                     End If
@@ -322,13 +328,13 @@ Public Class _HTMLUploader
             If _CloudImport.ZohoDocsInstance IsNot Nothing Then
                 If _CloudImport.ZohoDocsInstance.IsAuthenticated = True Then
 
-                    Dim flilesrv As ZohoDocsSDK.ZohoDocsSDK.bll.models.File = _CloudImport.TheSelectedFileFromTreeview
+                    Dim flilesrv As PrireLor.ZohoDocsSDK.bll.models.File = _CloudImport.TheSelectedFileFromTreeview
 
                     Dim _SaveFileDialog As New SaveFileDialog
                     _SaveFileDialog.FileName = _CloudImport.FileNamePath
                     If _SaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-                        SegmentProgressBar1.Text = Similar_sitesResult = Await _CloudImport.ZohoDocsInstance.DownloadFileToFolder(flilesrv, IO.Path.GetDirectoryName(_SaveFileDialog.FileName),
-                                       Sub(ReportClass As ZohoDocsSDK.ReportStatus)
+                        Similar_sitesResult = Await _CloudImport.ZohoDocsInstance.DownloadFileToFolder(flilesrv, IO.Path.GetDirectoryName(_SaveFileDialog.FileName),
+                                       Sub(ReportClass As PrireLor.ZohoDocsSDK.ReportStatus)
                                            StatusLabel.Text = String.Format("{0}/{1}", ISisFunctions.Bytes_To_KbMbGb.SetBytes(CType(ReportClass.TransferredBytes, Long)), ISisFunctions.Bytes_To_KbMbGb.SetBytes(CType(ReportClass.TotalBytes, Long)))
                                            SegmentProgressBar1.Value = CType(ReportClass.ProgressPercentage, Integer)
                                            ISisFunctions.FuncCore.Status(SegmentProgressBar1)
@@ -348,7 +354,7 @@ Public Class _HTMLUploader
                     Dim _SaveFileDialog As New SaveFileDialog
                     _SaveFileDialog.FileName = _CloudImport.FileNamePath
                     If _SaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-                        SegmentProgressBar1.Text = Similar_sitesResult = Await _CloudImport.CloudinaryInstance.DownloadFileToFolder(flilesrv, System.IO.Path.GetDirectoryName(_SaveFileDialog.FileName),
+                        Similar_sitesResult = Await _CloudImport.CloudinaryInstance.DownloadFileToFolder(flilesrv, System.IO.Path.GetDirectoryName(_SaveFileDialog.FileName),
                                        Sub(ReportClass As CloudinarySDK.ReportStatus)
                                            StatusLabel.Text = String.Format("{0}/{1}", ISisFunctions.Bytes_To_KbMbGb.SetBytes(CType(ReportClass.BytesTransferred, Long)), ISisFunctions.Bytes_To_KbMbGb.SetBytes(CType(ReportClass.TotalBytes, Long)))
                                            SegmentProgressBar1.Value = CType(ReportClass.ProgressPercentage, Integer)
@@ -362,13 +368,13 @@ Public Class _HTMLUploader
                 If _CloudImport.MediafireInstance IsNot Nothing Then
                     If _CloudImport.MediafireInstance.IsAuthenticated = True Then
 
-                        Dim flilesrv As ZohoDocsSDK.ZohoDocsSDK.bll.models.File = _CloudImport.TheSelectedFileFromTreeview
+                        Dim flilesrv As MediafireSDK.bll.models.File = _CloudImport.TheSelectedFileFromTreeview
 
                         Dim _SaveFileDialog As New SaveFileDialog
                     _SaveFileDialog.FileName = _CloudImport.FileNamePath
                     If _SaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-                        SegmentProgressBar1.Text = Similar_sitesResult = Await _CloudImport.MediafireInstance.DownloadFileToFolder(flilesrv, System.IO.Path.GetDirectoryName(_SaveFileDialog.FileName),
-                          Sub(ReportClass As ZohoDocsSDK.ReportStatus)
+                        Similar_sitesResult = Await _CloudImport.MediafireInstance.DownloadFileToFolder(flilesrv, System.IO.Path.GetDirectoryName(_SaveFileDialog.FileName),
+                          Sub(ReportClass As MediafireSDK.ReportStatus)
                               StatusLabel.Text = String.Format("{0}/{1}", ISisFunctions.Bytes_To_KbMbGb.SetBytes(CType(ReportClass.TransferredBytes, Long)), ISisFunctions.Bytes_To_KbMbGb.SetBytes(CType(ReportClass.TotalBytes, Long)))
                               SegmentProgressBar1.Value = CType(ReportClass.ProgressPercentage, Integer)
                               ISisFunctions.FuncCore.Status(SegmentProgressBar1)
@@ -380,12 +386,12 @@ Public Class _HTMLUploader
             If _CloudImport.SolnenexInstance IsNot Nothing Then
                     If _CloudImport.SolnenexInstance.IsAuthenticated = True Then
 
-                        Dim flilesrv As PrilaTec.PrilaTec.bll.models.File = _CloudImport.TheSelectedFileFromTreeview
+                        Dim flilesrv As PrilaTec.bll.models.File = _CloudImport.TheSelectedFileFromTreeview
 
                         Dim _SaveFileDialog As New SaveFileDialog
                         _SaveFileDialog.FileName = _CloudImport.FileNamePath
                         If _SaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-                            SegmentProgressBar1.Text = Similar_sitesResult = Await _CloudImport.SolnenexInstance.DownloadFileToFolder(flilesrv, System.IO.Path.GetDirectoryName(_SaveFileDialog.FileName),
+                            Similar_sitesResult = Await _CloudImport.SolnenexInstance.DownloadFileToFolder(flilesrv, System.IO.Path.GetDirectoryName(_SaveFileDialog.FileName),
                            Sub(ReportClass As PrilaTec.ReportStatus)
                                StatusLabel.Text = String.Format("{0}/{1}", ISisFunctions.Bytes_To_KbMbGb.SetBytes(CType(ReportClass.TransferredBytes, Long)), ISisFunctions.Bytes_To_KbMbGb.SetBytes(CType(ReportClass.TotalBytes, Long)))
                                SegmentProgressBar1.Value = CType(ReportClass.ProgressPercentage, Integer)
@@ -404,7 +410,7 @@ Public Class _HTMLUploader
                         Dim _SaveFileDialog As New SaveFileDialog
                         _SaveFileDialog.FileName = _CloudImport.FileNamePath
                         If _SaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-                            SegmentProgressBar1.Text = Similar_sitesResult = Await _CloudImport.AllwaySyncInstance.DownloadFileToFolder(flilesrv, System.IO.Path.GetDirectoryName(_SaveFileDialog.FileName),
+                            Similar_sitesResult = Await _CloudImport.AllwaySyncInstance.DownloadFileToFolder(flilesrv, System.IO.Path.GetDirectoryName(_SaveFileDialog.FileName),
                            Sub(ReportClass As AllwayCloudSDK.ReportStatus)
                                StatusLabel.Text = String.Format("{0}/{1}", ISisFunctions.Bytes_To_KbMbGb.SetBytes(CType(ReportClass.TransferredBytes, Long)), ISisFunctions.Bytes_To_KbMbGb.SetBytes(CType(ReportClass.TotalBytes, Long)))
                                SegmentProgressBar1.Value = CType(ReportClass.ProgressPercentage, Integer)
@@ -423,7 +429,7 @@ Public Class _HTMLUploader
                         Dim _SaveFileDialog As New SaveFileDialog
                         _SaveFileDialog.FileName = _CloudImport.FileNamePath
                         If _SaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
-                            SegmentProgressBar1.Text = Similar_sitesResult = Await _CloudImport.UpthereInstance.DownloadFileToFolder(flilesrv, System.IO.Path.GetDirectoryName(_SaveFileDialog.FileName),
+                            Similar_sitesResult = Await _CloudImport.UpthereInstance.DownloadFileToFolder(flilesrv, System.IO.Path.GetDirectoryName(_SaveFileDialog.FileName),
                            Sub(ReportClass As UpthereSDK.ReportStatus)
                                StatusLabel.Text = String.Format("{0}/{1}", ISisFunctions.Bytes_To_KbMbGb.SetBytes(CType(ReportClass.TransferredBytes, Long)), ISisFunctions.Bytes_To_KbMbGb.SetBytes(CType(ReportClass.TotalBytes, Long)))
                                SegmentProgressBar1.Value = CType(ReportClass.ProgressPercentage, Integer)

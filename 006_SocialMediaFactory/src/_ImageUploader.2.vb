@@ -353,22 +353,6 @@ Partial Public Class _ImageUploader
         ProgressIndicator1.Stop()
     End Sub
 
-    Private Async Sub TSB_AddImageFromCloud_Click(sender As Object, e As EventArgs) Handles TSB_AddImageFromCloud.Click, AddImagesFromYourCloudToolStripMenuItem.Click
-
-        Using Db As New DropBox_Handler
-
-            ' Only setting value 2 opens the browser. Any other value does nothing.
-            Select Case RO_Seting.LastSelectedCloudIteminTslListbox11
-                Case 2
-                    ' The handler is disposed only after this await completes, because the Using
-                    ' block wraps it.
-                    Await Db.OpenBrowserNew()
-            End Select
-
-        End Using
-
-    End Sub
-
     Private Sub TSB_ClipboardImage_Click(sender As Object, e As EventArgs) Handles TSB_ClipboardImage.Click
         If Clipboard.ContainsImage() Then
             Dim img As Image = Clipboard.GetImage

@@ -196,7 +196,7 @@ Partial Public Class _ImageUploader
                 Sub(imgurl As String)
                     ' Each line of the text box becomes one row. The name and extension are taken
                     ' from the part after the last slash.
-                    DataGridView1.Rows.Add(New DataGridViewImgUpRow(imgurl, Enums.ImagePathTypeEnum.Web,
+                    DataGridView1.Rows.Add(New DataGridViewImgUpRow(imgurl, Enums.ImagePathTypeEnum.Url,
                                                                 (ReadOnlySettings.RO_Seting.ImageServers),
                                                                 IO.Path.GetFileName(imgurl), IO.Path.GetExtension(imgurl), False, CB_GetImageSize.Checked))
                 End Sub)
@@ -257,7 +257,7 @@ Partial Public Class _ImageUploader
 
                                        Dim imgurl As String = DataGridView1.Rows.Add(New DataGridViewImgUpRow(
                                                                  DirectCast(dgrw, DataGridViewRow).Cells(1).Value,
-                                                                 Enums.ImagePathTypeEnum.Web, (ReadOnlySettings.RO_Seting.ImageServers),
+                                                                 Enums.ImagePathTypeEnum.Url, (ReadOnlySettings.RO_Seting.ImageServers),
                                                                  IO.Path.GetFileName(DirectCast(dgrw, DataGridViewRow).Cells(1).Value),
                                                                  IO.Path.GetExtension(DirectCast(dgrw, DataGridViewRow).Cells(1).Value), False, CB_GetImageSize.Checked))
 

@@ -7,7 +7,7 @@ Imports SocialMedia_Factory.DataGridViewImgUpRow
 Partial Public Class _ImageUploader
     Dim ImageUploader_HCL As HttpProgressClass.HttpClientLib
 
-    Private Async Sub CMB_DownloadImages_Click(sender As Object, e As EventArgs) Handles CMB_DownloadImages.Click
+    Private Async Sub CMB_DownloadImages_Click(sender As Object, e As EventArgs)
         ' Only selected rows whose path names an existing file are offered for saving; other rows
         ' are skipped silently.
         For Each row As SocialMedia_Factory.DataGridViewImgUpRow In Me.DataGridView1.SelectedRows
@@ -24,15 +24,6 @@ Partial Public Class _ImageUploader
                         If Functions.FuncCore.SaveFileDialog(file, row.ImageFileExtension, False, FileDialogTitle:=$"Default_File_{row.ImageFileNameNoExt}{row.ImageFileExtension}") = True Then overWrite = True
                 End Select
             End If
-        Next
-    End Sub
-
-    Private Async Sub B_UploadAll_Click(sender As Object, e As EventArgs)
-        ' An empty grid returns at once. Otherwise uploads run one after another, each awaited
-        ' before the next starts.
-        If DataGridView1.Rows.Count = 0 Then Exit Sub
-        For Each row As DataGridViewImgUpRow In DataGridView1.Rows
-            Await StartIMGUploadCls.StartUP(row)
         Next
     End Sub
 
@@ -114,9 +105,132 @@ Partial Public Class _ImageUploader
         Me.ProgressIndicator1.Stop()
     End Function
 
-    Private Async Sub CB_Shorten_CheckedChanged(sender As Object, e As EventArgs)
+    Private Async Sub CB_Shorten_CheckedChanged(sender As Object, e As EventArgs) Handles CB_Shorten.CheckedChanged
+        ' The running program reads the toggle from RO_Seting (StartIMGUploadCls.StartUP), so it is
+        ' set there as well as stored.
+        ReadOnlySettings.RO_Seting.ShortenEnabled = CB_Shorten.Checked
         Await FuncCore.SaveSetting(Enums.SettingsEnum.ShortenEnabled, CB_Shorten.Checked)
     End Sub
+
+    ''' <summary>
+    ''' Shortens the row's output link (StartIMGUploadCls.ShortenLink): the short link replaces it and
+    ''' the pair goes into the history.
+    ''' </summary>
+    Private Async Function CreateShortUrl(ByVal ImgRow As DataGridViewRow) As Task
+        Await StartIMGUploadCls.ShortenLink(ImgRow)
+    End Function
+
+    Private Sub Zip_FileExtractionStarted(sender As Object, e As SevenZip.FileInfoEventArgs)
+        Status(Me.StatusLabel)
+        Me.StatusLabel.Text = String.Format("Extracting: [{0}]", e.FileInfo.FileName)
+    End Sub
+
+#Region "Input and output buttons"
+
+    Private Async Sub GB_SaveInputImg_Click(sender As Object, e As EventArgs) Handles GB_SaveInputImg.Click
+        ' Requires a current cell, as in GB_ShareOutput_Click.
+        Dim SelectedIndex As Integer = DataGridView1.CurrentCell.RowIndex
+        Dim SelectedRow As DataGridViewImgUpRow = DataGridView1.Rows(SelectedIndex)
+
+        Using DLg_ToSaveImg As New PrireLor.FileFolderDialogs.VistaSaveFileDialog
+            DLg_ToSaveImg.Filter = "Image Files|*.jpg;*.jpeg;*.png;*.gif;*.bmp|All Files|*.*"
+            DLg_ToSaveImg.Title = "Save image"
+            DLg_ToSaveImg.FileName = SelectedRow._ImageName
+            DLg_ToSaveImg.AddExtension = True
+            ' The extension is taken from the row, dot included. With AddExtension set, a typed
+            ' name without an extension gets this one appended.
+            DLg_ToSaveImg.DefaultExt = SelectedRow._ImageExt
+            DLg_ToSaveImg.SupportMultiDottedExtensions = False
+
+            If DLg_ToSaveImg.ShowDialog() = DialogResult.OK AndAlso Not String.IsNullOrEmpty(DLg_ToSaveImg.FileName) Then
+                Me.ProgressIndicator1.Start()
+                Await Me.SaveImageToFile(DLg_ToSaveImg.FileName, SelectedRow._ImagePath, SelectedRow._ImagePathType)
+
+                FuncCore.Status(StatusLabel)
+                StatusLabel.Text = $"Image: [{SelectedRow._ImageName}] SavedTo: [{DLg_ToSaveImg.FileName}]"
+            End If
+
+        End Using
+
+    End Sub
+
+    Private Async Sub GB_SaveAllCheckedInputImgs_Click(sender As Object, e As EventArgs) Handles GB_SaveAllCheckedInputImgs.Click
+
+        Using DLg_ToSaveAllImgs As New PrireLor.FileFolderDialogs.VistaFolderBrowserDialog With {
+            .Description = "Set output dir",
+            .UseDescriptionForTitle = True,
+            .ShowNewFolderButton = True}
+            If DLg_ToSaveAllImgs.ShowDialog() = DialogResult.OK AndAlso Not String.IsNullOrEmpty(DLg_ToSaveAllImgs.SelectedPath) Then
+
+                Me.ProgressIndicator1.Start()
+                For Each f As DataGridViewImgUpRow In DataGridView1.Rows
+                    ' Only ticked rows are saved.
+                    If f.Cells("Col_CB").Value = False Then Continue For
+                    ' Names from archives keep the entry's inner path, such as "sub/a.png": only
+                    ' the bare file name is used, so every image lands in the chosen folder.
+                    Dim Alfilename As String = IO.Path.Combine(DLg_ToSaveAllImgs.SelectedPath, IO.Path.GetFileName(f._ImageName))
+                    Await Me.SaveImageToFile(Alfilename, f._ImagePath, f._ImagePathType)
+                    FuncCore.Status(StatusLabel)
+                    StatusLabel.Text = $"Image: [{f._ImageName}] SavedTo: [{Alfilename}]"
+                Next
+
+            End If
+        End Using
+
+    End Sub
+
+#End Region
+
+#Region "Grid context menu"
+
+    Private ReadOnly Property SelectedImgRow As DataGridViewImgUpRow
+        Get
+            Return CType(Me.DataGridView1.SelectedRows(0), DataGridViewImgUpRow)
+        End Get
+    End Property
+
+    Private Sub GoTo_AddHandeler(sender As Object, e As EventArgs)
+        DraviRioFunctions.OpeningFolderAndSelectingFile.FilePath(CStr(SelectedImgRow.Cells("Col_imglocation").Value))
+    End Sub
+
+    Private Sub CopyOutPut_AddHandeler(sender As Object, e As EventArgs)
+        Dim Output As String = CStr(SelectedImgRow.Cells("Col_output").Value)
+        ' Clipboard.SetText rejects empty text: a row without a link copies nothing.
+        If String.IsNullOrEmpty(Output) Then Exit Sub
+        Clipboard.SetText(Output)
+    End Sub
+
+    Private Sub CopyLocation_AddHandeler(sender As Object, e As EventArgs)
+        Dim Location As String = CStr(SelectedImgRow.Cells("Col_imglocation").Value)
+        If String.IsNullOrEmpty(Location) Then Exit Sub
+        Clipboard.SetText(Location)
+    End Sub
+
+    Private Sub SaveLocation_AddHandeler(sender As Object, e As EventArgs)
+        Me.CMB_DownloadImages_Click(sender, e)
+    End Sub
+
+    Private Sub Share_AddHandeler(sender As Object, e As EventArgs)
+        Dim theshare As New _ShareOutput
+        theshare.IMGurl = CStr(SelectedImgRow.Cells("Col_output").Value)
+        Dim PoC As New FreestyleContextMenuVB.PoperContainer(theshare)
+        With PoC
+            .DropShadowEnabled = False
+            .BackColor = Color.White
+            .AutoClose = True
+            .Show(Me.DataGridView1, Me.DataGridView1.PointToClient(Cursor.Position))
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Marks the row for the image manipulation and opens its settings.
+    ''' </summary>
+    Private Sub Edit_AddHandeler(sender As Object, e As EventArgs)
+        SelectedImgRow.Cells("Col_ApplyManipulation").Value = True
+        Me.TSB_ManipulationSettings_Click(sender, e)
+    End Sub
+
+#End Region
 
     Private Async Function GetImageStream(ByVal ImgRow As DataGridViewImgUpRow, ByVal HCL As HttpProgressClass.HttpClientLib, ByVal ct As CancellationToken) As Task(Of Stream)
         Dim ImgPath As Object = ImgRow._ImagePath

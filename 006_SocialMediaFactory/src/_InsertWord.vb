@@ -2,18 +2,17 @@ Imports System.Text.RegularExpressions
 Public Class _InsertWord
 
     Private Sub _InsertWord_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim str As String = System.IO.File.ReadAllText("filepath")
     End Sub
     Public Function CleanWordHtml(ByVal html As String) As String
         ' The bound 7 makes eight slots, so the pattern count must stay eight when one is added or
         ' removed.
         Dim expressions() As String = New String(7) {
-            "!--(\w|\W)+?--", _
-            "title(\w|\W)+?/title", _
+            "<!--(\w|\W)+?-->", _
+            "<title>(\w|\W)+?</title>", _
             "\s?class=\w+", _
             "\s+style='[^']+'", _
-            "(meta|link|/?o:|/?style|/?div|/?st\d|/?head|/?html|body|/?body|/?span|!\[)[^]*?", _
-            "(]+){1}nbsp;(){1}", _
+            "<(meta|link|/?o:|/?style|/?div|/?st\d|/?head|/?html|body|/?body|/?span|!\[)[^>]*?>", _
+            "(<[^>]+>){1}&nbsp;(</\w+>){1}", _
             "\s+v:\w+=""[^""]+""", _
             "(\n\r){2,}"
         }

@@ -380,7 +380,12 @@ Partial Class _Opations
         '
         'ImageList1
         '
-        Me.ImageList1.ImageStream = CType(resources.GetObject("ImageList1.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        ' An ImageStream from the resx can't be read under Mono: the tabs' images (blank
+        ' placeholders, the originals are missing) are added here.
+        Me.ImageList1.ImageSize = New System.Drawing.Size(24, 24)
+        For i As Integer = 0 To 7
+            Me.ImageList1.Images.Add(New System.Drawing.Bitmap(24, 24))
+        Next
         Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
         Me.ImageList1.Images.SetKeyName(0, "Pictures_24.png")
         Me.ImageList1.Images.SetKeyName(1, "pdf_24.png")
@@ -393,7 +398,9 @@ Partial Class _Opations
         '
         'ImageList2
         '
-        Me.ImageList2.ImageStream = CType(resources.GetObject("ImageList2.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        ' An ImageStream from the resx can't be read under Mono: the services' images are added
+        ' here from the program's resources.
+        Me.ImageList2.Images.AddRange({My.Resources.Resources.vgy_16, My.Resources.Resources.Imgur_16, My.Resources.Resources.rebrandly_16, My.Resources.Resources.tinycc_16, My.Resources.Resources.bitly_16})
         Me.ImageList2.TransparentColor = System.Drawing.Color.Transparent
         Me.ImageList2.Images.SetKeyName(0, "vgy_16.png")
         Me.ImageList2.Images.SetKeyName(1, "Imgur_16.png")

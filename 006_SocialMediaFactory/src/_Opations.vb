@@ -178,4 +178,157 @@ Partial Public Class _Opations
     ''' form must not assume it gets a fresh one.
     ''' </summary>
     Private Shared monitor As NetworkMonitor
+
+    ''' <summary>
+    ''' The servers B_GetProxyIP asks for a proxy (those 005 has a client for), in the order of
+    ''' CBox_ProxyProviders.
+    ''' </summary>
+    Private Shared ReadOnly ProxyProviders As Enums.ProxyServersEnum() = {Enums.ProxyServersEnum.GimmeProxy, Enums.ProxyServersEnum.GetProxyList, Enums.ProxyServersEnum.ProxyListDownload}
+
+    Private Sub _Opations_Load(sender As Object, e As EventArgs) Handles Me.Load
+        T_proxyIP.Text = RO_Seting.ProxyIP
+        T_proxyPort.Text = RO_Seting.ProxyPort
+        Togle_UseProxy.Checked = RO_Seting.ProxyUse
+        CBox_ProxyProviders.Items.AddRange(ProxyProviders.Select(Function(p) CObj(p.ToString())).ToArray())
+        CBox_ProxyProviders.SelectedIndex = Math.Max(0, Array.IndexOf(ProxyProviders, CType(RO_Seting.ProxyServers, Enums.ProxyServersEnum)))
+
+        T_VgyUserKey.Text = RO_Seting.VgyUserKey
+        T_PasteeeToken.Text = RO_Seting.PasteeeToken
+        T_RebrandlyAPIKey.Text = RO_Seting.RebrandlyAPIKey
+        T_TinyCCAPIKEY.Text = RO_Seting.TinyCCAPIKEY
+        T_TinyCCLoginName.Text = RO_Seting.TinyCCLoginName
+
+        If monitor Is Nothing Then
+            monitor = New NetworkMonitor
+            adapters = monitor.Adapters
+        End If
+        Switch_IntrntSped.Checked = RO_Seting.SpeedMeterEnabled
+        CB_Adapters.Items.AddRange(adapters)
+        If RO_Seting.SpeedMeterSelectedAdapter < adapters.Length Then CB_Adapters.SelectedIndex = RO_Seting.SpeedMeterSelectedAdapter
+    End Sub
+
+    ''' <summary>
+    ''' Shows a result in the program's notification window, as its settings say.
+    ''' </summary>
+    Private Sub Notify(Title As String, Body As String)
+        Dim Notfy As New Notifications.Notification(Title, Body,
+                                                    If(RO_Seting.NotificationDuration.Equals(0), -1, RO_Seting.NotificationDuration),
+                                                    RO_Seting.NotificationAnimation, RO_Seting.NotificationDirection, Nothing)
+        Notfy.Show()
+    End Sub
+
+    ''' <summary>
+    ''' The proxy in the fields is used by the uploaders (their ProxyConfig comes from RO_Seting)
+    ''' while the toggle is on.
+    ''' </summary>
+    Private Async Sub Togle_UseProxy_CheckedChanged(sender As Object, e As EventArgs) Handles Togle_UseProxy.CheckedChanged
+        P_Proxy.Visible = Togle_UseProxy.Checked
+        ' Opening the form sets the stored state: nothing to store then.
+        If Togle_UseProxy.Checked = RO_Seting.ProxyUse Then Exit Sub
+        Await FuncCore.SaveSetting(Enums.SettingsEnum.ProxyIP, T_proxyIP.Text)
+        Await FuncCore.SaveSetting(Enums.SettingsEnum.ProxyPort, T_proxyPort.Text)
+        Await FuncCore.SaveSetting(Enums.SettingsEnum.ProxyUse, Togle_UseProxy.Checked)
+    End Sub
+
+    ''' <summary>
+    ''' Asks checkerproxy.net whether the proxy in the fields answers.
+    ''' </summary>
+    Private Async Sub B_CheckProxyLiveOrDead_Click(sender As Object, e As EventArgs) Handles B_CheckProxyLiveOrDead.Click
+        Dim proxy As String = T_proxyIP.Text & ":" & T_proxyPort.Text
+        ProgressIndicator1.Start()
+        Try
+            Dim check = Await SolriRio.ProxyCheck.checkProxy(T_proxyIP.Text, T_proxyPort.Text)
+            If check._1852824918 Is Nothing Then
+                Notify("Proxy " & proxy, CStr(check.JSON("message")))
+            ElseIf check._1852824918.proxy = "yes" Then
+                Notify("Proxy " & proxy, "Live (" & check._1852824918.type & ")")
+            Else
+                Notify("Proxy " & proxy, "Dead")
+            End If
+        Catch ex As Exception
+            Notify("Proxy " & proxy, ex.Message)
+        Finally
+            ProgressIndicator1.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Gets a proxy from the server picked in CBox_ProxyProviders and shows its IP and port.
+    ''' </summary>
+    Private Async Sub B_GetProxyIP_Click(sender As Object, e As EventArgs) Handles B_GetProxyIP.Click
+        Dim server As Enums.ProxyServersEnum = ProxyProviders(Math.Max(0, CBox_ProxyProviders.SelectedIndex))
+        Dim ip As String = Nothing, port As String = Nothing
+        ProgressIndicator1.Start()
+        Try
+            Select Case server
+                Case Enums.ProxyServersEnum.GimmeProxy
+                    Dim p = Await SolriRio.GimmeProxy.GET_ProxyFromGimmeProxy()
+                    ip = p.ip : port = p.port
+                Case Enums.ProxyServersEnum.GetProxyList
+                    Dim p = Await SolriRio.GetProxyList.GET_ProxyFromGetProxyList()
+                    ip = p.ip : port = CStr(p.port)
+                Case Enums.ProxyServersEnum.ProxyListDownload
+                    Dim p = (Await SolriRio.ProxyListDownload.ProxyListDownload(SolriRio.Enum.EnumProxyProvider.US, SolriRio.Enum.EnumProxyType.http)).FirstOrDefault()
+                    If p IsNot Nothing Then ip = p.ip : port = p.port
+            End Select
+            If String.IsNullOrEmpty(ip) Then
+                Notify(server.ToString(), "No proxy was given.")
+            Else
+                T_proxyIP.Text = ip
+                T_proxyPort.Text = port
+                Await FuncCore.SaveSetting(Enums.SettingsEnum.ProxyServers, server)
+            End If
+        Catch ex As Exception
+            Notify(server.ToString(), ex.Message)
+        Finally
+            ProgressIndicator1.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The speed meter's adapters and figures show while it is on.
+    ''' </summary>
+    Private Async Sub Switch_IntrntSped_CheckedChanged(sender As Object, e As EventArgs) Handles Switch_IntrntSped.CheckedChanged
+        G_IntrntSped.Visible = Switch_IntrntSped.Checked
+        If Switch_IntrntSped.Checked <> RO_Seting.SpeedMeterEnabled Then Await FuncCore.SaveSetting(Enums.SettingsEnum.SpeedMeterEnabled, Switch_IntrntSped.Checked)
+    End Sub
+
+    ''' <summary>
+    ''' Watches the picked adapter; SpeedMeterTimer shows its speeds.
+    ''' </summary>
+    Private Async Sub CB_Adapters_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CB_Adapters.SelectedIndexChanged
+        If CB_Adapters.SelectedIndex < 0 Then Exit Sub
+        monitor.StopMonitoring()
+        monitor.StartMonitoring(adapters(CB_Adapters.SelectedIndex))
+        SpeedMeterTimer.Start()
+        ' Opening the form picks the stored adapter: nothing to store then.
+        If CB_Adapters.SelectedIndex <> RO_Seting.SpeedMeterSelectedAdapter Then Await FuncCore.SaveSetting(Enums.SettingsEnum.SpeedMeterSelectedAdapter, CB_Adapters.SelectedIndex)
+    End Sub
+
+    Private Sub SpeedMeterTimer_Tick(sender As Object, e As EventArgs) Handles SpeedMeterTimer.Tick
+        If CB_Adapters.SelectedIndex < 0 Then Exit Sub
+        Dim adapter As NetworkAdapter = adapters(CB_Adapters.SelectedIndex)
+        T_download.Text = Bytes_To_KbMbGb.SetBytes(adapter.DownloadSpeed) & "/s"
+        T_upload.Text = Bytes_To_KbMbGb.SetBytes(adapter.UploadSpeed) & "/s"
+    End Sub
+
+    Private Async Sub T_VgyUserKey_BTNButtonClicked(sender As Object, e As EventArgs) Handles T_VgyUserKey.BTNButtonClicked
+        Await FuncCore.SaveSetting(Enums.SettingsEnum.VgyUserKey, T_VgyUserKey.Text)
+    End Sub
+
+    Private Async Sub T_PasteeeToken_BTNButtonClicked(sender As Object, e As EventArgs) Handles T_PasteeeToken.BTNButtonClicked
+        Await FuncCore.SaveSetting(Enums.SettingsEnum.PasteeeToken, T_PasteeeToken.Text)
+    End Sub
+
+    Private Async Sub T_RebrandlyAPIKey_BTNButtonClicked(sender As Object, e As EventArgs) Handles T_RebrandlyAPIKey.BTNButtonClicked
+        Await FuncCore.SaveSetting(Enums.SettingsEnum.RebrandlyAPIKey, T_RebrandlyAPIKey.Text)
+    End Sub
+
+    ''' <summary>
+    ''' tiny.cc takes the key with the login name beside it (T_TinyCCLoginName has no button).
+    ''' </summary>
+    Private Async Sub T_TinyCCAPIKEY_BTNButtonClicked(sender As Object, e As EventArgs) Handles T_TinyCCAPIKEY.BTNButtonClicked
+        Await FuncCore.SaveSetting(Enums.SettingsEnum.TinyCCLoginName, T_TinyCCLoginName.Text)
+        Await FuncCore.SaveSetting(Enums.SettingsEnum.TinyCCAPIKEY, T_TinyCCAPIKEY.Text)
+    End Sub
 End Class

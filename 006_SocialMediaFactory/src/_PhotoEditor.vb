@@ -144,4 +144,40 @@ Public Class _PhotoEditor
         PicBoxEX_Original.Image = PicBoxEX_Preview.Image
 
     End Sub
+
+    ''' <summary>Opens an image file in the editor.</summary>
+    Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
+        Using Dlg As New OpenFileDialog With {.Filter = "Images|*.jpg;*.jpeg;*.png;*.bmp;*.gif;*.tif;*.tiff|All Files|*.*"}
+            If Dlg.ShowDialog(Me) = DialogResult.OK Then OpenImage(Dlg.FileName)
+        End Using
+    End Sub
+
+    ''' <summary>Saves the edited image in the format picked under Format.</summary>
+    Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
+        If PicBoxEX_Original.Image Is Nothing Then Exit Sub
+        Using Dlg As New SaveFileDialog With {.Filter = "All Files|*.*", .FileName = "Image" & FormatOf(CBox_Formats.Text).Extension}
+            If Dlg.ShowDialog(Me) = DialogResult.OK Then SaveImage(Dlg.FileName)
+        End Using
+    End Sub
+
+    Friend Sub OpenImage(FileName As String)
+        IMGbytes = IO.File.ReadAllBytes(FileName)
+        PicBoxEX_Preview.Image = Nothing
+        PicBoxEX_Original.Image = Orig_Img
+    End Sub
+
+    Friend Sub SaveImage(FileName As String)
+        PicBoxEX_Original.Image.Save(FileName, FormatOf(CBox_Formats.Text).Format)
+    End Sub
+
+    ''' <summary>The image format named in the Format list, and its file extension; PNG when none is picked.</summary>
+    Private Shared Function FormatOf(Name As String) As (Format As System.Drawing.Imaging.ImageFormat, Extension As String)
+        Select Case Name
+            Case "Bitmap" : Return (System.Drawing.Imaging.ImageFormat.Bmp, ".bmp")
+            Case "Gif" : Return (System.Drawing.Imaging.ImageFormat.Gif, ".gif")
+            Case "Jpeg" : Return (System.Drawing.Imaging.ImageFormat.Jpeg, ".jpg")
+            Case "Tiff" : Return (System.Drawing.Imaging.ImageFormat.Tiff, ".tif")
+            Case Else : Return (System.Drawing.Imaging.ImageFormat.Png, ".png")
+        End Select
+    End Function
 End Class

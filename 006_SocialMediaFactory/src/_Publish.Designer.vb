@@ -135,7 +135,9 @@ Partial Class _Publish
         '
         'ImageList1
         '
-        Me.ImageList1.ImageStream = CType(resources.GetObject("ImageList1.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        ' An ImageStream from the resx can't be read under Mono: the list's one image (a blank
+        ' placeholder, the original is missing) is added here.
+        Me.ImageList1.Images.Add(New System.Drawing.Bitmap(16, 16))
         Me.ImageList1.TransparentColor = System.Drawing.Color.Transparent
         Me.ImageList1.Images.SetKeyName(0, "Telegram_16.png")
         '

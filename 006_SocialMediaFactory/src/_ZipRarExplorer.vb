@@ -15,17 +15,70 @@ Public Class _ZipRarExplorer
         Dim archive As New SevenZip.SevenZipExtractor(T_CompressFilePath.Text())
         TreeListView1.ImageList = _CloudExplorer.ImageList1
         For Each _file As SevenZip.ArchiveFileInfo In archive.ArchiveFileData
-            ' Folder entries are skipped, so the list stays flat with one row per file.
+            ' Each folder of the entry's path is a node (made once, then reused); a file entry is a
+            ' CompressFileNode under the node of its folder, and a folder entry adds only its nodes.
+            Dim parts As String() = _file.FileName.Split("\"c)
+            Dim folders As WinControls.ListView.TreeListNodeCollection = TreeListView1.Nodes
+            For i As Integer = 0 To parts.Length - If(_file.IsDirectory, 1, 2)
+                Dim part As String = parts(i)
+                Dim folder As WinControls.ListView.TreeListNode = folders.FirstOrDefault(Function(n) Not TypeOf n Is CompressFileNode AndAlso n.Text = part)
+                If folder Is Nothing Then folder = folders.Add(New WinControls.ListView.TreeListNode With {.Text = part})
+                folders = folder.Nodes
+            Next
             If _file.IsDirectory Then
             Else
                 Dim CNode As New CompressFileNode(_file)
                 ' The second column shows the entry size in a readable unit.
                 CNode.SubItems.Add(Bytes_To_KbMbGb.SetBytes(CNode._Size))
-                TreeListView1.Nodes.Add(CNode)
+                folders.Add(CNode)
                 CNode.ImageIndex = 0
             End If
         Next
+        archive.Dispose()
     End Sub
+
+    ''' <summary>The files extracted by the last "Add checked images", in the order of the tree.</summary>
+    Friend ReadOnly Property ExtractedFiles As New List(Of String)
+
+    ''' <summary>
+    ''' Extracts the checked files, and every file under a checked folder, into a folder named after
+    ''' the archive beside it, keeping their folders.
+    ''' </summary>
+    Private Sub B_addAllChecked_Click(sender As Object, e As EventArgs) Handles B_addAllChecked.Click
+        ExtractedFiles.Clear()
+        Dim target As String = IO.Path.Combine(IO.Path.GetDirectoryName(T_CompressFilePath.Text), IO.Path.GetFileNameWithoutExtension(T_CompressFilePath.Text))
+        Using archive As New SevenZip.SevenZipExtractor(T_CompressFilePath.Text())
+            AddHandler archive.FileExtractionStarted, AddressOf Zip_FileExtractionStarted
+            For Each CNode As CompressFileNode In CheckedFiles(TreeListView1.Nodes, False)
+                Dim FilePath As String = IO.Path.Combine(target, IO.Path.Combine(CNode._FileName.Split("\"c)))
+                IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(FilePath))
+                Using output As New IO.FileStream(FilePath, IO.FileMode.Create)
+                    archive.ExtractFile(CNode._Index, output)
+                End Using
+                ExtractedFiles.Add(FilePath)
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>Shows in the title which entry is coming out of the archive.</summary>
+    Private Sub Zip_FileExtractionStarted(sender As Object, e As SevenZip.FileInfoEventArgs)
+        L_apptitle.Text = String.Format("Extracting: [{0}]", e.FileInfo.FileName)
+        L_apptitle.Refresh()
+    End Sub
+
+    ''' <summary>The checked file nodes, and all file nodes under a checked folder node.</summary>
+    Private Shared Iterator Function CheckedFiles(Nodes As WinControls.ListView.TreeListNodeCollection, UnderCheckedFolder As Boolean) As IEnumerable(Of CompressFileNode)
+        For Each node As WinControls.ListView.TreeListNode In Nodes
+            If TypeOf node Is CompressFileNode Then
+                If UnderCheckedFolder OrElse node.Checked Then Yield CType(node, CompressFileNode)
+            Else
+                For Each CNode As CompressFileNode In CheckedFiles(node.Nodes, UnderCheckedFolder OrElse node.Checked)
+                    Yield CNode
+                Next
+            End If
+        Next
+    End Function
+
     Sub PopulateTreeView(ByVal treeView As TreeView)
         Dim archive As New SevenZip.SevenZipExtractor(T_CompressFilePath.Text())
         Dim previousNode As TreeNode = Nothing

@@ -106,7 +106,7 @@ namespace WinControls.ListView
         internal TreeListNode Parent { get; set; }
         internal TreeListView ListView { get; private set; }
         public int ImageIndex { get { return _imageIndex; } set { _imageIndex = value; Refresh(); } }
-        internal bool Checked { get { return _checked; } set { _checked = value; Refresh(); } }
+        public bool Checked { get { return _checked; } set { _checked = value; Refresh(); } }
         internal bool IsExpanded { get { return _expanded; } }
         internal bool Selected { get; set; }
         internal TreeListNodeCollection ParentCollection { get; set; }

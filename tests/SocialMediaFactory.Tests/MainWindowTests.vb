@@ -63,4 +63,16 @@ Public Class MainWindowTests
         Assert.AreEqual("ShortenerLinks_NewLinks_CB", File.ReadAllLines(MainWindow.TabHistoryPath)(0))
     End Sub
 
+    <Test>
+    Public Sub TheScreensMenuOpensAScreen()
+        Using window As New MainWindow()
+            StartUp.StartupForm = window
+            window.Show()
+            window.FileUploaderMenu.PerformClick()
+            Dim opened = Application.OpenForms.OfType(Of _FileUploader)().SingleOrDefault()
+            Assert.IsNotNull(opened)
+            opened.Close()
+        End Using
+    End Sub
+
 End Class
