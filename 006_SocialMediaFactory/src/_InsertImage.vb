@@ -2,19 +2,20 @@
 ''' Asks for an image's address and its alternative text. OK leaves the img element's HTML in _Link.
 ''' </summary>
 Public Class _InsertImage
+    Inherits _InsertLink
 
-    Public Property _Link As String
-
-    Private Sub B_Insert_Click(sender As Object, e As EventArgs) Handles B_Insert.Click
-        If String.IsNullOrWhiteSpace(T_Url.Text) Then
-            Me.DialogResult = Windows.Forms.DialogResult.Cancel
-            Exit Sub
-        End If
-        Dim image = <img src="" alt=""/>
-        image.@src = T_Url.Text.Trim
-        image.@alt = T_Text.Text
-        _Link = image.ToString
-        Me.DialogResult = Windows.Forms.DialogResult.OK
+    Public Sub New()
+        L_Url.Text = "Image address:"
+        L_Text.Text = "Alt text:"
+        Name = "_InsertImage"
+        Text = "Insert Image"
     End Sub
+
+    Protected Overrides Function MakeHtml(address As String, text As String) As String
+        Dim image = <img src="" alt=""/>
+        image.@src = address
+        image.@alt = text
+        Return image.ToString
+    End Function
 
 End Class

@@ -10,12 +10,16 @@ Public Class _InsertLink
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Exit Sub
         End If
-        Dim link = <a href=""></a>
-        link.@href = T_Url.Text.Trim
-        ' Without a text of its own the link shows its address.
-        link.Value = If(String.IsNullOrWhiteSpace(T_Text.Text), T_Url.Text.Trim, T_Text.Text)
-        _Link = link.ToString
+        _Link = MakeHtml(T_Url.Text.Trim, T_Text.Text)
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
+
+    Protected Overridable Function MakeHtml(address As String, text As String) As String
+        Dim link = <a href=""></a>
+        link.@href = address
+        ' Without a text of its own the link shows its address.
+        link.Value = If(String.IsNullOrWhiteSpace(text), address, text)
+        Return link.ToString
+    End Function
 
 End Class
