@@ -1,10 +1,24 @@
-cd /work/main
-export WEBDAV_DIR=/work/main/stubs/.work/h32/webdav
-. stubs/WebDav/start.sh
-export STANDIN_SRC=stubs/.work/h32/ws STANDIN_PORT=18632
-. stubs/WebServices/start.sh
-cat > /tmp/h32/env.txt <<EOT
-export WEBDAV_SERVER=$WEBDAV_SERVER WEBDAV_BASE=$WEBDAV_BASE WEBDAV_USER=$WEBDAV_USER WEBDAV_PASS=$WEBDAV_PASS WEBDAV_URL=$WEBDAV_URL
-export http_proxy=$http_proxy https_proxy=$https_proxy HTTP_PROXY=$http_proxy HTTPS_PROXY=$https_proxy no_proxy=$no_proxy NO_PROXY=$no_proxy
-export STANDIN_PID=$STANDIN_PID STANDIN_DATA=$STANDIN_DATA
-EOT
+#!/usr/bin/env bash
+# ./start.sh smf|thumbsheet|video2frames [args]: builds if needed and starts that program under Mono,
+# inside xvfb-run when there is no DISPLAY, with the stand-in web services running.
+set -u
+cd "$(dirname "$0")"
+. ./scripts/env.sh
+which=${1:-}; shift || true
+case "$which" in
+    smf)          exe=006_SocialMediaFactory/src/bin/Debug/net48/SocialMediaFactory.exe ;;
+    thumbsheet)   exe=017_TorriTra/src/bin/Debug/net48/ThumbSheetCreator.exe ;;
+    video2frames) exe=021_Video2Frames/src/bin/Debug/net48/Video2Frames.exe ;;
+    *) echo "usage: ./start.sh smf|thumbsheet|video2frames [args]"; exit 2 ;;
+esac
+install_prerequisites || exit 1
+if [ ! -f "$exe" ]; then
+    dotnet build SocialMediaFactory.sln -nologo -v q -clp:ErrorsOnly >&2 || exit 1
+fi
+[ -f "$exe" ] || { echo "$which has no start yet: $exe is not built" >&2; exit 1; }
+start_standins >&2 || exit 1
+if [ -n "${DISPLAY:-}" ]; then
+    mono "$exe" "$@"
+else
+    xvfb-run -a -s "-screen 0 1280x1024x24" mono "$exe" "$@"
+fi

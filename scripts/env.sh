@@ -29,6 +29,7 @@ nunit_console() {
 start_standins() {
     local s
     trap 'for f in $(compgen -A function | grep "_stop$"); do $f; done' EXIT
+    trap 'exit 143' INT TERM
     for s in stubs/*/start.sh; do
         [ -f "$s" ] || continue
         # shellcheck disable=SC1090

@@ -35,6 +35,8 @@ Public Module Program
         Next
         Certificate = MakeCertificate(Services.Keys.OrderBy(Function(h) h).ToList())
         Dim listener As New TcpListener(IPAddress.Loopback, port)
+        ' A port whose earlier connections still wait to close is taken all the same.
+        listener.Server.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
         listener.Start()
         Log("listening on 127.0.0.1:" & port & " for " & Services.Count & " hosts")
         Console.WriteLine("ready " & port)
