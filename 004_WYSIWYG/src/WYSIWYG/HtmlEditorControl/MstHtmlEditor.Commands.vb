@@ -322,10 +322,7 @@ Partial Public Class MstHtmlEditor
             Exec("RemoveFormat")
             Return
         End If
-        Dim start As Integer = txtSource.SelectionStart
-        Dim plain As String = Regex.Replace(txtSource.SelectedText, "</?(b|strong|i|em|u|strike|s|sub|sup|font|span)\b[^>]*>", "", RegexOptions.IgnoreCase)
-        txtSource.SelectedText = plain
-        txtSource.Select(start, plain.Length)
+        StripSelectionTags("b|strong|i|em|u|strike|s|sub|sup|font|span")
     End Sub
 
     ''' <summary>
@@ -366,8 +363,16 @@ Partial Public Class MstHtmlEditor
             Exec("Unlink")
             Return
         End If
+        StripSelectionTags("a")
+    End Sub
+
+    ''' <summary>
+    ''' Removes the opening and closing tags of the given names from the selected source, keeping
+    ''' what they enclose, and keeps the result selected.
+    ''' </summary>
+    Private Sub StripSelectionTags(tagNames As String)
         Dim start As Integer = txtSource.SelectionStart
-        Dim plain As String = Regex.Replace(txtSource.SelectedText, "</?a\b[^>]*>", "", RegexOptions.IgnoreCase)
+        Dim plain As String = Regex.Replace(txtSource.SelectedText, "</?(" & tagNames & ")\b[^>]*>", "", RegexOptions.IgnoreCase)
         txtSource.SelectedText = plain
         txtSource.Select(start, plain.Length)
     End Sub
